@@ -1,0 +1,66 @@
+Imports System.Data
+Imports System.Data.OleDb
+Imports System
+Imports System.Net.Mail
+Imports CrystalDecisions.CrystalReports.Engine
+Module Module1
+
+    ''' <summary>
+    ''' The data source has no folder, so the database file is looked up relative to the process
+    ''' working directory.
+    ''' </summary>
+    Public st As String = "provider=Microsoft.Jet.OLEDB.4.0;Data Source=Store.mdb"
+    ''' <summary>
+    ''' One shared connection for the whole program; each routine opens it and closes it again.
+    ''' </summary>
+    Public cn As OleDbConnection = New OleDbConnection(st)
+    Public adp As New OleDbDataAdapter
+    Public cmd As OleDbCommand
+    Public ds, dsDepo, ds1, ds2, ds3, pds As New DataSet
+    Public sitem(12), sblock(5), smonth(12), mon(12) As String
+    Public stLeg As String = "provider=Microsoft.Jet.OLEDB.4.0;Data Source=Account.mdb"
+    Public cnLeg As OleDbConnection = New OleDbConnection(stLeg)
+    Public adpLeg As New OleDbDataAdapter
+    Public cmdLeg As OleDbCommand
+    Public startDat, uuid, uuname, utype, QPst, CH, tables() As String
+    Public BYear As String = "2526"
+    Public r, p As Integer
+    Public Type, stPrint As String
+    Public sPrint As String
+    Public uptoFlag As Integer = 0
+    Public Sub loadTables()
+        If (cn.State = ConnectionState.Closed) Then
+            cn.Open()
+        End If
+        ' The connection is closed afterwards even if it was already open when this was called.
+        Dim dt As DataTable = cn.GetSchema("tables")
+        Dim noOfRow As Integer = dt.Rows.Count
+
+        ' ReDim gives noOfRow + 1 slots, so the last entry stays Nothing.
+        ReDim tables(noOfRow)
+
+        For i As Integer = 0 To noOfRow - 1
+
+            ' Column 2 of the "tables" schema is TABLE_NAME; it is lowercased so lookups can
+            ' ignore case.
+            tables(i) = dt.Rows(i)(2).ToString().ToLower()
+        Next
+        cn.Close()
+    End Sub
+
+    Public Sub initItem()
+        ' Indexes 1 to 12 match Month() values; index 0 is never set.
+        smonth(1) = "Jan."
+        smonth(2) = "Feb."
+        smonth(3) = "Mar."
+        smonth(4) = "Apr."
+        smonth(5) = "May."
+        smonth(6) = "Jun."
+        smonth(7) = "Jul."
+        smonth(8) = "Aug."
+        smonth(9) = "Sept."
+        smonth(10) = "Oct."
+        smonth(11) = "Nov."
+        smonth(12) = "Dec."
+    End Sub
+End Module
