@@ -28,6 +28,19 @@ Module Module1
     Public Type, stPrint As String
     Public sPrint As String
     Public uptoFlag As Integer = 0
+    ' AlraBex: receipt/memo numbers for RepotPRINT's batch prints; the amount in words built in w
+    ' by RepotPRINT.fun from u (1-9), teen (11-19, by n Mod 10) and t (tens, by n \ 10).
+    Public arr() As String
+    Public w As String
+    Public u(9), teen(9), t(9) As String
+    ' Character offset into the memo text, carried across PrintPage calls (SaleOthersReport.4).
+    Public v As Integer
+    ' One row per rice of the cost-per-kg report (stock.8).
+    Public arrCom() As RiceCost
+    Public Structure RiceCost
+        Dim Rna, Pna As String
+        Dim Rqty, Pqty, Prat, Pcost, millingPercent, DayReq, DaysExp, TotCost, RatePerKg As Double
+    End Structure
     Public Sub loadTables()
         If (cn.State = ConnectionState.Closed) Then
             cn.Open()

@@ -322,4 +322,40 @@ Partial Public Class PurchaseCMR
         dg1.DataSource = dsDepo
         dg1.DataMember = "cha"
     End Sub
+
+    ' LedgerId and VoucherSave stand once, Shared, in PurchasePaddysReport.3.vb; VoucherSave runs on this form's vno and rdat.
+    Function LedgerId(ByVal ln As String) As Integer
+        Return PurchasePaddysReport.LedgerId(ln)
+    End Function
+    Sub VoucherSave()
+        PurchasePaddysReport.VoucherSave(vno, rdat)
+    End Sub
+
+    ' The CMR share of finalS_Click (PurchasePaddysReport.3.vb:341): the seller's ledger gets the receipt total
+    ' (gamt) as its Purchase Journal credit. That copy's other steps read PaddyMaster and NTb, uCh, kExp, adv,
+    ' OtherAmt, which this form has not.
+    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If cn.State = ConnectionState.Closed Then
+                cn.Open()
+            End If
+            Dim lid As Integer
+            lid = LedgerId(rBuy.Text)
+            st = "delete from L" & lid & " where vNo=? and vType='Purchase Journal'"
+            cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("?", vno.Text)
+            cmd.ExecuteNonQuery()
+            st = "insert into L" & lid & " values(?,?,'Dr',?,'Purchase Journal',0,?,?)"
+            cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("?", vno.Text)
+            cmd.Parameters.AddWithValue("?", rdat.Text)
+            cmd.Parameters.AddWithValue("?", "CMR Paddy (Rec.No.-" & rNo.Text & "),Veh-" & tno.Text)
+            cmd.Parameters.AddWithValue("?", gamt.Text)
+            cmd.Parameters.AddWithValue("?", rrem.Text)
+            cmd.ExecuteNonQuery()
+            MsgBox(" Successfully Saved Data.")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
 End Class

@@ -309,4 +309,12 @@ Partial Public Class PurchasePaddys
         rNo.Text = rNo.Items.Item(k)
 
     End Sub
+
+    ' LedgerId and VoucherSave stand once, Shared, in PurchasePaddysReport.3.vb; VoucherSave runs on this form's vno and rdat.
+    Function LedgerId(ByVal ln As String) As Integer
+        Return PurchasePaddysReport.LedgerId(ln)
+    End Function
+    Sub VoucherSave()
+        PurchasePaddysReport.VoucherSave(vno, rdat)
+    End Sub
 End Class

@@ -276,7 +276,7 @@ Partial Public Class PurchasePaddysReport
     Private Sub rShExRat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rShExRat.TextChanged
     End Sub
 
-    Function LedgerId(ByVal ln As String) As Integer
+    Shared Function LedgerId(ByVal ln As String) As Integer
         Try
             st = "select * from Ledger  where Lname=?"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -298,7 +298,7 @@ Partial Public Class PurchasePaddysReport
     ''' <summary>
     ''' On an error the message is shown and the function returns 0.
     ''' </summary>
-    Function VoucherNo() As Long
+    Shared Function VoucherNo() As Long
         Try
             Dim st As String = "select max(vNo) from Voucher"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -318,7 +318,8 @@ Partial Public Class PurchasePaddysReport
             MsgBox("Not Created." & ex.ToString)
         End Try
     End Function
-    Sub VoucherSave()
+    ' Shared, with LedgerId and VoucherNo: PurchaseCMR, PurchasePaddys and PurchasePaddysRetu run it on their own vno and rdat.
+    Shared Sub VoucherSave(ByVal vno As Control, ByVal rdat As Control)
         Try
             If cn.State = ConnectionState.Closed Then
                 cn.Open()

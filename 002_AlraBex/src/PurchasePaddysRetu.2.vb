@@ -292,4 +292,11 @@ Partial Public Class PurchasePaddysRetu
 
     End Sub
 
+    ' LedgerId and VoucherSave stand once, Shared, in PurchasePaddysReport.3.vb; VoucherSave runs on this form's vno and rdat.
+    Function LedgerId(ByVal ln As String) As Integer
+        Return PurchasePaddysReport.LedgerId(ln)
+    End Function
+    Sub VoucherSave()
+        PurchasePaddysReport.VoucherSave(vno, rdat)
+    End Sub
 End Class
