@@ -21,7 +21,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Workbook
         Public ReadOnly Property Sheets As New Sheets
-        Public Sub Close()
+        Public Sub Close(ParamArray options As Object())
         End Sub
     End Class
 
@@ -38,7 +38,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ReadOnly Property Cells As New Range
 
         ''' <summary>Writes the cells, row by row, as tab-separated text.</summary>
-        Public Sub SaveAs(fileName As String)
+        Public Sub SaveAs(fileName As String, ParamArray options As Object())
             File.WriteAllLines(fileName, Cells.Lines())
         End Sub
     End Class

@@ -2,7 +2,6 @@ Imports System.IO
 Partial Public Class fMat_purchase
     Inherits System.Windows.Forms.Form
 
-    Dim stock_flag As Integer
 
     Sub draw(ByVal mna As String, ByVal siz As String)
         Dim e As Integer
