@@ -38,7 +38,8 @@ Public Class StartTests
             Dim window = XDoTool("search --sync --onlyvisible --name ""^Developer$""")
             Assert.NotEqual("", window)
             Assert.False(p.HasExited)
-            XDoTool("windowclose " & window.Split(ControlChars.Lf)(0))
+            XDoTool("windowfocus " & window.Split(ControlChars.Lf)(0))
+            XDoTool("key Return")
             Assert.True(p.WaitForExit(30000), "the program did not end after the notice was closed")
             Assert.Equal(0, p.ExitCode)
         End Using
