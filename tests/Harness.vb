@@ -18,7 +18,6 @@ Public Class Harness
 
     Public Sub New()
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "job-" & Guid.NewGuid().ToString("N"))).FullName
-        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(Harness).Assembly.Location), "Store.sql"), "Store.sql")
         AddHandler watcher.Tick, AddressOf CloseMessageBoxes
         watcher.Start()
     End Sub
