@@ -95,3 +95,15 @@ End Class
 Public Class SalaryPrint
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 End Class
+Public Class IssuePrint
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class
+Public Class ShortagePrint
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class
+Public Class StockOpenClose
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class
+Public Class StockALLNewSite
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class

@@ -466,6 +466,42 @@ Public Class RepotPRINT
                 Report21bb1 = New StockALLNewDateBag
                 Report21bb1.SetDataSource(pds.Tables("INV"))
                 CRV1.ReportSource = Report21bb1
+            ElseIf Type = "issue" Then
+                st = stPrint
+                adp = New OleDb.OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+
+                Dim ReportIssuePrint As New IssuePrint
+                ReportIssuePrint.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = ReportIssuePrint
+            ElseIf Type = "short" Then
+                st = stPrint
+                adp = New OleDb.OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+
+                Dim ReportShortagePrint As New ShortagePrint
+                ReportShortagePrint.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = ReportShortagePrint
+            ElseIf Type = "openclose" Then
+                st = stPrint
+                adp = New OleDb.OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+
+                Dim ReportStockOpenClose As New StockOpenClose
+                ReportStockOpenClose.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = ReportStockOpenClose
+            ElseIf Type = "weekALLSite" Then
+                st = stPrint
+                adp = New OleDb.OleDbDataAdapter(st, cn)
+                pds = New DataSet
+                r = adp.Fill(pds, "INV")
+
+                Dim ReportStockALLNewSite As New StockALLNewSite
+                ReportStockALLNewSite.SetDataSource(pds.Tables("INV"))
+                CRV1.ReportSource = ReportStockALLNewSite
             ElseIf Type = "gatepass" Then
                 st = stPrint
                 adp = New OleDb.OleDbDataAdapter(st, cn)
