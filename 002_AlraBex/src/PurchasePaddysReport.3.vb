@@ -183,7 +183,7 @@ Partial Public Class PurchasePaddysReport
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        st = "select  mm.*,Commodity,Bags,KgPerBag,Qty,Rate,Amount,UnloadCharge,TRcharge,NetAmount from PaddyMaster mm,PaddyITEM ii where mm.Receipt_No=ii.Receipt_No"
+        st = "select  mm.*,Commodity,Bags,BaseQty,MoisPercent,MoisQty,LessPerQtl,LessQtl,Qty,Rate,Amount,UnderPaddy from PaddyMaster mm,PaddyITEM ii where mm.Receipt_No=ii.Receipt_No"
         adp = New OleDb.OleDbDataAdapter(st, cn)
         dsDepo = New DataSet
         dg1.DataSource = dsDepo

@@ -341,7 +341,11 @@ Partial Public Class PurchasePaddysReport
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        PrintDocument1.PrinterSettings.PrinterName = "RP3150 STAR(U) 1"
+        ' Mono (System.Drawing over CUPS) throws when no printer of this name is installed; Windows does not.
+        Try
+            PrintDocument1.PrinterSettings.PrinterName = "RP3150 STAR(U) 1"
+        Catch ex As Exception
+        End Try
 
     End Sub
     Public Sub PrintHeader()

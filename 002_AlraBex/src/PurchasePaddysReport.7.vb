@@ -85,8 +85,8 @@ Partial Public Class PurchasePaddysReport
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        If rBuy.Text = "" Then
-            MsgBox(" Empty Seller.")
+        If tno.Text = "" Then
+            MsgBox(" Empty Vehicle.")
 
         Else
             st = "select m.Receipt_NO,Receipt_Dat,Seller,Commodity,Bags,Qty,Rate,Amount,UnderPaddy from PaddyMaster m,PaddyItem i where Vehicle=? and m.Receipt_NO=i.Receipt_NO and cdate(Receipt_Dat) between cdate(?) and cdate(?) order by cdate(Receipt_Dat),m.Receipt_NO"

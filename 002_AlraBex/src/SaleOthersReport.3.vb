@@ -225,8 +225,32 @@ Partial Public Class SaleOthersReport
                 MsgBox(" Empty Data.") : Exit Sub
             End If
 
+            ' The memo takes the next voucher number, then its SaleMaster row, in the column order cNo_SelectedIndexChanged reads back.
+            VoucherSave()
             If cn.State = ConnectionState.Closed Then cn.Open()
+            st = "insert into SaleMaster values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             cmd = New OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", cdat.Text)
+            cmd.Parameters.AddWithValue("?", cBuy.Text)
+            cmd.Parameters.AddWithValue("?", cAdd.Text)
+            cmd.Parameters.AddWithValue("?", tno.Text)
+            cmd.Parameters.AddWithValue("?", crem.Text)
+            cmd.Parameters.AddWithValue("?", vno.Text)
+            cmd.Parameters.AddWithValue("?", OtherAmt1.Text)
+            cmd.Parameters.AddWithValue("?", fAmt.Text)
+            cmd.Parameters.AddWithValue("?", OtherLess1.Text)
+            cmd.Parameters.AddWithValue("?", lna.Text)
+            cmd.Parameters.AddWithValue("?", dchno.Text)
+            cmd.Parameters.AddWithValue("?", foil.Text)
+            cmd.Parameters.AddWithValue("?", ffa.Text)
+            cmd.Parameters.AddWithValue("?", oilP.Text)
+            cmd.Parameters.AddWithValue("?", oilR.Text)
+            cmd.Parameters.AddWithValue("?", ffaR.Text)
+            cmd.Parameters.AddWithValue("?", OtherLess2.Text)
+            cmd.Parameters.AddWithValue("?", OtherAmt2.Text)
+            cmd.Parameters.AddWithValue("?", OtherLess3.Text)
+            cmd.Parameters.AddWithValue("?", OtherAmt3.Text)
             ' Saving is disabled after one success, so a second click cannot run the statement
             ' again.
             cmd.ExecuteNonQuery() : SAVE.Enabled = False
@@ -349,8 +373,7 @@ Partial Public Class SaleOthersReport
 
                 qty += dsDepo.Tables("cha").Rows(n).Item(4).ToString
                 amnt += dsDepo.Tables("cha").Rows(n).Item(11).ToString
-                ' Only the first row's commodity is tested, so every row takes the same branch.
-                If dsDepo.Tables("cha").Rows(0).Item(1).ToString.ToLower.Contains("bran") Then
+                If dsDepo.Tables("cha").Rows(n).Item(1).ToString.ToLower.Contains("bran") Then
                     ' For bran, net is amount plus tax, e.g. 100 + 18 = 118.
                     net.Text = amt.Text + 0 + CGSTamt.Text + 0
                     fAmt.Text = net.Text + 0 + Val(net1.Text) + 0 + Val(OtherAmt1.Text) + Val(OtherAmt2.Text) + Val(OtherAmt3.Text)
@@ -421,7 +444,11 @@ Partial Public Class SaleOthersReport
 
         ' This fixed name must match a printer installed on the machine, or printing with
         ' PrintDocument1 fails.
-        PrintDocument1.PrinterSettings.PrinterName = "RP3150 STAR(U) 1"
+        ' Mono (System.Drawing over CUPS) throws when no printer of this name is installed; Windows does not.
+        Try
+            PrintDocument1.PrinterSettings.PrinterName = "RP3150 STAR(U) 1"
+        Catch ex As Exception
+        End Try
 
     End Sub
 

@@ -229,11 +229,6 @@ Partial Public Class SaleOthersReport
                        "') and cdate('" & dp2.Text & _
                        "') AND mm.Challan=ii.Challan and Ledger<>'Cash' group by Buyer"
 
-            st = "insert into SalePrint(Buyer,NetAmt) " & _
-                "select Buyer,sum(NetAmt) from SaleItem ii,SaleMaster mm where cdate(Challan_Date) between cdate('" & dp1.Text & _
-                "') and cdate('" & dp2.Text & _
-                "') AND mm.Challan=ii.Challan and Ledger<>'Cash' group by Buyer"
-
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
 
