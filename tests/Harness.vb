@@ -83,4 +83,14 @@ Public Class Harness
         StoreApp.Module1.cn.Close()
         AlraBex.Module1.cn.Close()
     End Sub
+
+    ''' <summary>
+    ''' Raises a control's event as the user's action does where PerformClick cannot reach it (a ComboBox or menu item
+    ''' clicked, a grid cell double-clicked, a button of a form not shown): onEvent names the control's On... method.
+    ''' </summary>
+    Public Sub Raise(control As Object, onEvent As String, Optional e As EventArgs = Nothing)
+        e = If(e, EventArgs.Empty)
+        control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+        Application.DoEvents()
+    End Sub
 End Class

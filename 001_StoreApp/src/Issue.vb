@@ -232,7 +232,7 @@ Public Class Issue
         adp.Fill(lds, "Issue_Master")
         cno.Items.Clear()
         For i = 0 To lds.Tables("issue_Master").Rows.Count - 1
-            cno.Items.Add(lds.Tables("issue_Master").Rows(i).Item(0))
+            cno.Items.Add(lds.Tables("issue_Master").Rows(i).Item(0).ToString)
         Next
     End Sub
 
@@ -241,7 +241,7 @@ Public Class Issue
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
-            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
                 Exit Sub
             End If
             ' The header row is deleted first, then every line with the same Issue_Id.
@@ -332,7 +332,7 @@ Public Class Issue
             If cno.Text = "" Or cnam1.Text.Trim = "" Then
                 MsgBox(" Empty Field Data.")
             Else
-                If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+                If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
                     Exit Sub
                 End If
                 ' This removes every line of this commodity in the issue, not only the row picked

@@ -66,6 +66,7 @@ Partial Class MainMenu
         Me.Button45 = New System.Windows.Forms.Button()
         Me.Button19 = New System.Windows.Forms.Button()
         Me.Button14 = New System.Windows.Forms.Button()
+        Me.Button62 = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.PictureBox2 = New System.Windows.Forms.PictureBox()
@@ -287,6 +288,7 @@ Partial Class MainMenu
         Me.GroupBox1.Controls.Add(Me.Button45)
         Me.GroupBox1.Controls.Add(Me.Button19)
         Me.GroupBox1.Controls.Add(Me.Button14)
+        Me.GroupBox1.Controls.Add(Me.Button62)
         Me.GroupBox1.FlatStyle = System.Windows.Forms.FlatStyle.System
         Me.GroupBox1.Location = New System.Drawing.Point(0, 96)
         Me.GroupBox1.Name = "GroupBox1"
@@ -504,6 +506,17 @@ Partial Class MainMenu
         Me.Button14.Text = "Material " & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & "Purchase Order (PO)"
         Me.Button14.UseVisualStyleBackColor = False
         '
+        'Button62
+        '
+        Me.Button62.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.Button62.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button62.Location = New System.Drawing.Point(293, 141)
+        Me.Button62.Name = "Button62"
+        Me.Button62.Size = New System.Drawing.Size(137, 55)
+        Me.Button62.TabIndex = 14
+        Me.Button62.Text = "Material Posting"
+        Me.Button62.UseVisualStyleBackColor = False
+        '
         'Label2
         '
         Me.Label2.AutoSize = True
@@ -624,5 +637,6 @@ Partial Class MainMenu
     Friend WithEvents Bt2 As System.Windows.Forms.Button
     Friend WithEvents Bt8 As System.Windows.Forms.Button
     Friend WithEvents Bt4 As System.Windows.Forms.Button
+    Friend WithEvents Button62 As System.Windows.Forms.Button
 
 End Class

@@ -570,7 +570,7 @@ Public Class MainMenu
     ''' update, delete and new buttons are hidden, and only the post button stays active. All of
     ''' this is set before Show, so the form first appears already restricted.
     ''' </summary>
-    Private Sub Button62_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button62_Click(sender As System.Object, e As System.EventArgs) Handles Button62.Click
         Dim x As New fMat_purchase
         x.Text = "Material Posting"
         x.WindowState = FormWindowState.Maximized
