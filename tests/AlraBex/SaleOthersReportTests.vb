@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 Imports AlraBex
 
@@ -46,14 +45,8 @@ Public Class SaleOthersReportTests
         Return f
     End Function
 
-    ''' <summary>A mouse click on a control that is not a button (the look-up lists fill on Click).</summary>
-    Private Shared Sub ClickOn(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub Choose(c As ComboBox, item As String)
-        ClickOn(c)
+    Private Shared Sub Choose(h As Harness, c As ComboBox, item As String)
+        h.Raise(c, "OnClick")
         c.SelectedItem = item
         Application.DoEvents()
     End Sub
@@ -71,7 +64,7 @@ Public Class SaleOthersReportTests
     Private Shared Function Saved(h As Harness) As SaleOthersReport
         Dim f = Opened(h)
         h.Click(f.cnew)
-        Choose(f.cBuy, "Ramesh")
+        Choose(h, f.cBuy, "Ramesh")
         f.tno.Text = "OD-09-0001"
         f.crem.Text = "Lot B"
         ' The report form keeps its memo entry (Panel6) hidden and nothing in the program shows it.
@@ -100,9 +93,9 @@ Public Class SaleOthersReportTests
     Public Sub LookUpsAndBankBalance()
         Using h As New Harness
             Dim f = Opened(h)
-            Choose(f.cBuy, "Ramesh")
+            Choose(h, f.cBuy, "Ramesh")
             Assert.Equal("Cuttack", f.cAdd.Text)
-            ClickOn(f.comm)
+            h.Raise(f.comm, "OnClick")
             Assert.Equal({"RICE_BOLD", "RICE_BRAN"}, f.comm.Items.Cast(Of String))
             f.comm.SelectedItem = "RICE_BRAN"
             Assert.Equal({"1800", "5"}, {f.rat.Text, f.CGSTrat.Text})
@@ -147,7 +140,7 @@ Public Class SaleOthersReportTests
     Public Sub SaveItemWritesSaleItemAndTheCommodityLedgerAndDeleteRemovesThem()
         Using h As New Harness
             Dim f = Saved(h)
-            Choose(f.comm, "RICE_BOLD")
+            Choose(h, f.comm, "RICE_BOLD")
             f.bag.Text = "10"
             f.qt.Text = "5"
             f.amt.Text = "15000"
@@ -168,12 +161,12 @@ Public Class SaleOthersReportTests
     Public Sub ItemRulesAndTheMemoTotal()
         Using h As New Harness
             Dim f = Saved(h)
-            Choose(f.comm, "RICE_BOLD")
+            Choose(h, f.comm, "RICE_BOLD")
             f.qt.Text = "0"
             h.Click(f.bsave_1)
             Assert.Contains("Quanty Error..", h.Messages)
             h.Execute("insert into Commo values('RICE_FINE',3200,0,'01-04-2026',0)")
-            Choose(f.comm, "RICE_FINE")
+            Choose(h, f.comm, "RICE_FINE")
             f.qt.Text = "1"
             h.Click(f.bsave_1)
             Assert.Contains("RICE_FINE Invalid Ledger. Create New Ledger.", h.Messages)
@@ -183,10 +176,10 @@ Public Class SaleOthersReportTests
             Assert.Equal(1, h.Query("select * from SaleItem where Challan=5").Rows.Count)
             h.Execute("delete from SaleItem where Challan=5")
             ' a bran line first, then a rice line: the memo total takes both
-            Choose(f.comm, "RICE_BRAN")
+            Choose(h, f.comm, "RICE_BRAN")
             f.qt.Text = "5" : f.amt.Text = "10000" : f.CGSTamt.Text = "500" : f.net.Text = "10500" : f.TyNa.Text = "Bran"
             h.Click(f.bsave_1)
-            Choose(f.comm, "RICE_BOLD")
+            Choose(h, f.comm, "RICE_BOLD")
             f.qt.Text = "5" : f.amt.Text = "15000" : f.CGSTamt.Text = "0" : f.net.Text = "15000" : f.TyNa.Text = "Gold"
             h.Click(f.bsave_1)
             Assert.Equal("25500", f.fAmt.Text)
@@ -198,7 +191,7 @@ Public Class SaleOthersReportTests
         Using h As New Harness
             Dim f = Opened(h)
             f.cNo.SelectedItem = "2"
-            Choose(f.comm, "RICE_BRAN")
+            Choose(h, f.comm, "RICE_BRAN")
             f.foil.Text = "23.5"
             f.ffa.Text = "6"
             Assert.Equal({"200", "10300.00"}, {f.ffaR.Text, f.net.Text})
@@ -279,7 +272,7 @@ Public Class SaleOthersReportTests
     End Sub
 
     <Fact>
-    Public Sub SavePdfAndSumOfCells()
+    Public Sub SavePdfExcelAndSumOfCells()
         Using h As New Harness
             Dim f = Opened(h)
             h.Click(f.Button20)
@@ -290,6 +283,8 @@ Public Class SaleOthersReportTests
             Assert.Contains("Successfully Saved :D:\SaleReport=01-12-2026 To 31-12-2026.pdf", h.Messages)
             f.cBuy.Text = "Ramesh"
             h.Click(f.totSeller)
+            h.Click(f.exp_excel)
+            Assert.Contains("RICE_BOLD", File.ReadAllText("report.xls"))
             f.dg1.ClearSelection()
             f.dg1.Rows(0).Cells("Amount").Selected = True
             f.dg1.Rows(0).Cells("Qty").Selected = True
