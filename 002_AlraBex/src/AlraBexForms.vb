@@ -219,18 +219,6 @@ Public Class BankDeposit
     End Sub
 End Class
 
-Public Class SaleOthers
-    Inherits Form
-    Public rd11 As New RadioButton With {.Text = "Cash"}
-    Public rd22 As New RadioButton With {.Text = "NEFT / RTGS"}
-    Public PanelBankto As Panel = PlainPanel("Bank To")
-    Public PanelBnk As Panel = PlainPanel("Bank")
-    Public Sub New()
-        Text = "Sale Others"
-        Controls.Add(PlainColumn(rd11, rd22, PanelBankto, PanelBnk))
-    End Sub
-End Class
-
 ''' <summary>
 ''' The statement MainMenu has just put in SalePrint, in a grid: receivables (Button72, rows 'rec':
 ''' NetAmt, LessAmt, Amount) or payables (Button73, rows 'pay': OtherChargeAmt2, OtherChargeAmt,

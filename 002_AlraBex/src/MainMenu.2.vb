@@ -72,7 +72,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub Button56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button56.Click
-        Dim pc As New SaleOthers
+        Dim pc As New SaleOthersReport
         pc.Show()
     End Sub
 
@@ -164,7 +164,7 @@ Partial Public Class MainMenu
     End Sub
 
     Private Sub SaleJournalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaleJournalToolStripMenuItem.Click
-        Dim pc As New SaleOthers
+        Dim pc As New SaleOthersReport
         pc.rd22.Visible = False
         pc.rd11.Visible = False
         pc.PanelBankto.Visible = False
