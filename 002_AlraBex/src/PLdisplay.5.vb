@@ -100,7 +100,7 @@ Partial Public Class PLdisplay
 
                 ' BAG PURCHASE is left out. Item(1) is the account name and Item(5) goes into the
                 ' third PLExp column.
-                st = "select * from Ledger  where gName='Indirect Expenses' and name<>'BAG PURCHASE'"
+                st = "select * from Ledger  where gName='Indirect Expenses' and Lname<>'BAG PURCHASE'"
                 adp = New OleDbDataAdapter(st, cn)
                 Dim ds2 As DataSet = New DataSet
                 expCount = adp.Fill(ds2, "cha")

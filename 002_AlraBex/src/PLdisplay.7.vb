@@ -88,7 +88,7 @@ Partial Public Class PLdisplay
                     jCr = dsJ.Tables("cha").Rows(0).Item(i + 41).ToString
                     i += 2
                     If Val(jCr) = 0 Then Continue For
-                    st = "insert into PLExp values(?,?)"
+                    st = "insert into PLExp(AcName,Amt) values(?,?)"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@p1", jDb)
                     cmd.Parameters.AddWithValue("@p2", Val(jCr))
@@ -299,7 +299,13 @@ Partial Public Class PLdisplay
     End Sub
 
     Private Sub LoanShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoanShow.Click
-
+        st = "select * from PLCost"
+        adp = New OleDb.OleDbDataAdapter(st, cn)
+        Dim dsJ1 As New DataSet
+        dg2.DataSource = dsJ1
+        Dim r As Integer = adp.Fill(dsJ1, "cha")
+        dg2.DataSource = dsJ1
+        dg2.DataMember = "cha"
     End Sub
 
     Private Sub LiabShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LiabShow.Click
@@ -314,13 +320,19 @@ Partial Public Class PLdisplay
     End Sub
 
     Private Sub BankShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankShow.Click
-
+        st = "select * from PLBank"
+        adp = New OleDb.OleDbDataAdapter(st, cn)
+        Dim dsJ1 As New DataSet
+        dg5.DataSource = dsJ1
+        Dim r As Integer = adp.Fill(dsJ1, "cha")
+        dg5.DataSource = dsJ1
+        dg5.DataMember = "cha"
     End Sub
 
     ''' <summary>
     ''' Builds the single PLpint row that the printed statement reads.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, BalSheet.Click
 
         ' Unbinds the grids before PLLoad runs.
         Dim ds As New DataSet

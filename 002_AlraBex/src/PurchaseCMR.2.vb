@@ -14,13 +14,12 @@ Partial Public Class PurchaseCMR
                 MsgBox("Selection is wrong. Double click on cell")
                 Exit Sub
             End If
-            ' Cells are read by position, so this depends on the column order of whatever query
-            ' last filled the grid. In the period and seller listings, 0 is Receipt_NO, 4 is Qty
-            ' and 5 is Amount.
-            cNam.Text = dg1.Rows(e.RowIndex).Cells(1).Value
-            totQ.Text = dg1.Rows(e.RowIndex).Cells(4).Value
-            camt.Text = dg1.Rows(e.RowIndex).Cells(5).Value
-            rNo.Text = dg1.Rows(e.RowIndex).Cells(0).Value
+            ' Cells are read by column name, so a row of any listing that holds the item columns
+            ' (the receipt's items, the seller details, all receipts) fills the fields.
+            cNam.Text = dg1.Rows(e.RowIndex).Cells("Commodity").Value
+            totQ.Text = dg1.Rows(e.RowIndex).Cells("Qty").Value
+            camt.Text = dg1.Rows(e.RowIndex).Cells("Amount").Value
+            rNo.Text = dg1.Rows(e.RowIndex).Cells("Receipt_NO").Value
         Catch ex As Exception
             MsgBox(" Database error." & e.ToString)
         Finally

@@ -194,7 +194,7 @@ Partial Public Class PurchaseCMR
         End If
     End Sub
 
-    Private Sub new_inv_Click(sender As Object, e As EventArgs) Handles new_inv.Click
+    Private Sub new_inv_Click(sender As Object, e As EventArgs) Handles new_inv.Click, MyBase.Load
         Panel1.Visible = False
         saveMaster.Visible = True
         finalS.Visible = False
@@ -334,7 +334,7 @@ Partial Public Class PurchaseCMR
     ' The CMR share of finalS_Click (PurchasePaddysReport.3.vb:341): the seller's ledger gets the receipt total
     ' (gamt) as its Purchase Journal credit. That copy's other steps read PaddyMaster and NTb, uCh, kExp, adv,
     ' OtherAmt, which this form has not.
-    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click
         Try
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
