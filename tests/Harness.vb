@@ -83,4 +83,10 @@ Public Class Harness
         StoreApp.Module1.cn.Close()
         AlraBex.Module1.cn.Close()
     End Sub
+
+    ''' <summary>Clicks a cell of a grid, as a user does.</summary>
+    Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+        Application.DoEvents()
+    End Sub
 End Class

@@ -238,6 +238,7 @@ Partial Class CashOB
         DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.Silver
         DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
         Me.dg1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dg1.AllowUserToAddRows = False
         Me.dg1.BackgroundColor = System.Drawing.Color.Silver
         Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft

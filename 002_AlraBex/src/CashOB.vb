@@ -39,8 +39,8 @@ Public Class CashOB
                 xlWorkSheet1.Cells(1, k + 1) = dg1.Columns(k).HeaderText
             Next
 
-            ' RowCount - 2 skips the grid's last row, the placeholder that carries the totals, so
-            ' only data rows are exported.
+            ' RowCount - 2 skips the grid's last row, the one that carries the totals, so only
+            ' data rows are exported.
             For i = 0 To dg1.RowCount - 2
                 For j = 0 To dg1.ColumnCount - 1
                     ' A leading apostrophe makes Excel keep date and code cells as typed text
@@ -316,13 +316,13 @@ Public Class CashOB
 
             ' total
             Dim I12 As Integer
-            ' The last grid row is the new-row placeholder, since AllowUserToAddRows is left at
-            ' its default. The totals are written into it.
+            ' A blank row is added at the end of the table, and the totals are written into it.
+            ds1.Tables("cha").Rows.Add()
             I12 = dg1.Rows.Count - 1
             Dim RowT As DataGridViewRow = dg1.Rows(I12)
             Dim tot As Double = 0
             Dim toti As Double = 0
-            RowT.Cells(4).Value = "  TOTAL ="
+            RowT.Cells(3).Value = "  TOTAL ="
             RowT.DefaultCellStyle.BackColor = Color.LightPink
             RowT.DefaultCellStyle.Font = New Font("Tahoma", 9)
 
@@ -493,11 +493,12 @@ Public Class CashOB
 
             ' total
             Dim I12 As Integer
+            ds1.Tables("cha").Rows.Add()
             I12 = dg1.Rows.Count - 1
             Dim RowT As DataGridViewRow = dg1.Rows(I12)
             Dim tot As Double = 0
             Dim toti As Double = 0
-            RowT.Cells(4).Value = "  TOTAL ="
+            RowT.Cells(3).Value = "  TOTAL ="
             RowT.DefaultCellStyle.BackColor = Color.LightPink
             RowT.DefaultCellStyle.Font = New Font("Tahoma", 9)
 
@@ -541,6 +542,7 @@ Public Class CashOB
 
         ' total
         Dim I12 As Integer
+        ds1.Tables("cha").Rows.Add()
         I12 = dg1.Rows.Count - 1
         Dim RowT As DataGridViewRow = dg1.Rows(I12)
         Dim tot As Double = 0
@@ -582,6 +584,7 @@ Public Class CashOB
 
         ' total
         Dim I12 As Integer
+        ds1.Tables("cha").Rows.Add()
         I12 = dg1.Rows.Count - 1
         Dim RowT As DataGridViewRow = dg1.Rows(I12)
         Dim tot As Double = 0

@@ -203,9 +203,9 @@ Public Class CashRecExpVehicle
                     'for category ledger
                     ln = LedgerId(cat.Text)
                     If rd11.Checked Then
-                        st = "insert into L" & ln & " values(" & vno.Text & ",'" & dDat.Text & "','Cr','" & vehName & "','Receipt'," & amt & ",0,'" & remText & "')"
+                        st = "insert into L" & ln & " values(" & vno.Text & ",'" & dDat.Text & "','Dr','" & vehName & "','Receipt',0," & amt & ",'" & remText & "')"
                     Else
-                        st = "insert into L" & ln & " values(" & vno.Text & ",'" & dDat.Text & "','Dr','" & vehName & "','Payment',0," & amt & ",'" & remText & "')"
+                        st = "insert into L" & ln & " values(" & vno.Text & ",'" & dDat.Text & "','Cr','" & vehName & "','Payment'," & amt & ",0,'" & remText & "')"
                     End If
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
@@ -362,6 +362,17 @@ Public Class CashRecExpVehicle
                 ' Rows are matched on the voucher number loaded by the last grid click.
                 st = "delete from L" & ln & " where vNo=" & vno.Text
                 cmd = New OleDbCommand(st, cn)
+                cmd.ExecuteNonQuery()
+                ' The category ledger is the one VehicleTran names for this voucher.
+                st = "select Category from VehicleTran where vNo=?"
+                adp = New OleDbDataAdapter(st, cn)
+                adp.SelectCommand.Parameters.AddWithValue("?", vno.Text)
+                Dim dsc As New DataSet
+                adp.Fill(dsc, "cha")
+                ln = LedgerId(dsc.Tables("cha").Rows(0).Item(0).ToString)
+                st = "delete from L" & ln & " where vNo=?"
+                cmd = New OleDbCommand(st, cn)
+                cmd.Parameters.AddWithValue("?", vno.Text)
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
 

@@ -229,6 +229,8 @@ Public Class CreditNote
             disp_Click(sender, e)
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            cn.Close()
         End Try
     End Sub
 

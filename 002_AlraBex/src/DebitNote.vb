@@ -78,7 +78,7 @@ Public Class DebitNote
         End If
         st = ("select * from L" & lid & " order by cdate(VDate),VNo")
         ' The select list order fixes cell positions: dispVoucher sums cells 5 and 6 as Debit and
-        ' Credit, and dg1_CellClick reads cells 0, 1, 3, 5 and 8. The parameters are positional,
+        ' Credit, and dg1_CellClick reads cells 0, 1, 3, 6 and 8. The parameters are positional,
         ' so the start date must come before the end date.
         st = "select vNo,vDate,DrCr,Lname,vType,Debit,Credit,Lname,Remark from L" & lid & " where cdate(vDate) between cdate(?) and cdate(?) " & " order by cdate(VDate),VNo"
         Call dispVoucher(st, New Object() {dp1.Text, dp2.Text})
@@ -196,7 +196,7 @@ Public Class DebitNote
             MsgBox(ex.ToString)
 
         Finally
-
+            cn.Close()
         End Try
     End Sub
 
@@ -211,8 +211,8 @@ Public Class DebitNote
 
             vno.Text = dg1.Rows(e.RowIndex).Cells(0).Value.ToString
             rdat.Text = dg1.Rows(e.RowIndex).Cells(1).Value.ToString
-            rBuy.Text = dg1.Rows(e.RowIndex).Cells(3).Value.ToString
-            adjAmt.Text = dg1.Rows(e.RowIndex).Cells(5).Value.ToString
+            pSup.Text = dg1.Rows(e.RowIndex).Cells(3).Value.ToString
+            adjAmt.Text = dg1.Rows(e.RowIndex).Cells(6).Value.ToString
             rema.Text = dg1.Rows(e.RowIndex).Cells(8).Value.ToString
         Catch ex As Exception
             MsgBox("Check Selection." & ex.ToString)
