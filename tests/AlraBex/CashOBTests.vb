@@ -1,3 +1,4 @@
+' Job tests of CashOB (A14-A17): opening balances, the two cash books, period listings, Excel export.
 Imports System.IO
 Imports Xunit
 Imports AlraBex
@@ -56,6 +57,21 @@ Public Class CashOBTests
             Assert.Equal(400.0, report.Rows(0)("OpenCredit"))
             Assert.Equal(300.0, report.Rows(0)("CloseCredit"))
             Assert.Empty(h.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MadhukundaBookTakesTheSavedOpeningDatedInThePeriod()
+        Using h As New Harness
+            h.Execute("insert into CashOB values('05-05-2025',0,0,0,250)")
+            CashEntry(h, 1, "10-04-2025", 900, 0, "Madhukunda")
+            CashEntry(h, 2, "07-05-2025", 700, 0, "Madhukunda")
+            Dim f = h.Open(New CashOB)
+            f.dp1.Value = New Date(2025, 5, 1) : f.dp2.Value = New Date(2025, 5, 31)
+            h.Click(f.Button2)
+            Dim report = ReportTable(h)
+            Assert.Equal({"05-05-2025", "Dr", "0", "250"}, {report.Rows(0)("OpenDate"), report.Rows(0)("OpenDrCr"), report.Rows(0)("OpenDebit").ToString(), report.Rows(0)("OpenCredit").ToString()})
+            Assert.Equal(450.0, report.Rows(0)("CloseCredit"))
         End Using
     End Sub
 

@@ -1,3 +1,4 @@
+' Job tests of CashRecExpVehicle (A18-A21): lists, saving and deleting a vehicle income/expense, displays.
 Imports Xunit
 Imports AlraBex
 

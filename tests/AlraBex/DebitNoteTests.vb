@@ -1,3 +1,4 @@
+' Job tests of DebitNote (A22-A24): save a note, show a ledger for a period, delete a note.
 Imports Xunit
 Imports AlraBex
 
