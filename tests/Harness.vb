@@ -91,6 +91,11 @@ Public Class Harness
     Public Sub Raise(control As Object, onEvent As String, Optional e As EventArgs = Nothing)
         e = If(e, EventArgs.Empty)
         control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+    End Sub
+
+    ''' <summary>Clicks a cell of a grid, as a user does.</summary>
+    Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
         Application.DoEvents()
     End Sub
 End Class
