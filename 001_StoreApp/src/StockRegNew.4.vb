@@ -27,13 +27,13 @@ Partial Public Class StockRegNew
                 If startDat = "" Then
                     st = "select * from stock" + chh + " order by CDate(SDate)"
                 Else
-                    st = "select * from stock" + chh + " where CDate(SDate)>=CDate(?) and CDate(SDate)<=CDate(?)   order by CDate(SDate)"
+                    st = "select * from stock" + chh + " where CDate(SDate)<=CDate(?)   order by CDate(SDate)"
                 End If
                 adp = New OleDbDataAdapter(st, cn)
-                ' The lower bound is startDat and the upper bound is dp.Text. With no startDat,
-                ' every stored row is read.
+                ' The upper bound is dp.Text. The register holds only its own pair's rows, from that
+                ' pair's opening date on, so startDat (the last pair's) is no lower bound here.
+                ' With no startDat, every stored row is read.
                 If startDat <> "" Then
-                    adp.SelectCommand.Parameters.AddWithValue("?", startDat)
                     adp.SelectCommand.Parameters.AddWithValue("?", dp.Text)
                 End If
                 dstock = New DataSet
@@ -333,7 +333,7 @@ Partial Public Class StockRegNew
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, balALL.Click
 
         Try
 

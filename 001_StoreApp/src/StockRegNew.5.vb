@@ -238,7 +238,7 @@ Partial Public Class StockRegNew
     ''' Prints the all-site report from the registers listed in the stock table. If that table is
     ''' empty, the user is told to create the registers first.
     ''' </summary>
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click, Button7.Click, Button8.Click
         Try
             st = "select * from stock order by Item_Name"
             adp = New OleDbDataAdapter(st, cn)

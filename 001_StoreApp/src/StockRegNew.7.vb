@@ -327,4 +327,12 @@ Partial Public Class StockRegNew
         st = "select Commodity&', '&SiteName,Unit  from PurchaseItem where SiteName='" & site & "' Union select Commodity&', '&SiteName,Unit  from Issue_Item where SiteName='" & site & "'"
         allStock2nd(st)
     End Sub
+
+    ''' <summary>
+    ''' Item Summary with Site: the Site based Stock report for every item at every site.
+    ''' </summary>
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        st = "select Commodity&', '&SiteName,Unit  from CommoLocation"
+        allStock2nd(st)
+    End Sub
 End Class

@@ -70,7 +70,7 @@ Partial Public Class StockRegNew
                 Dim toComm As String = commoLoca.Substring(0, commoLoca.IndexOf(","))
                 Dim toSite1 As String = commoLoca.Substring(commoLoca.IndexOf(",") + 2)
 
-                st = "select sum(OpeningQty) from CommoLocation where CONCAT(Commodity,', ',SiteName)=?"
+                st = "select sum(OpeningQty) from CommoLocation where Commodity & ', ' & SiteName=?"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", commoLoca)
                 Dim ds As New DataSet
@@ -94,7 +94,7 @@ Partial Public Class StockRegNew
                 End If
 
 
-                st = "select sum(Qty),max(Rate) from PurchaseMaster m,PurchaseItem i where m.PurchaseId=i.PurchaseId  and CONCAT(Commodity,', ',SiteName)=? and CDate(Purchase_Date)>=CDate(?)"
+                st = "select sum(Qty),max(Rate) from PurchaseMaster m,PurchaseItem i where m.PurchaseId=i.PurchaseId  and Commodity & ', ' & SiteName=? and CDate(Purchase_Date)>=CDate(?)"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", commoLoca)
                 adp.SelectCommand.Parameters.AddWithValue("?", startDat)
@@ -106,7 +106,7 @@ Partial Public Class StockRegNew
 
                 End If
 
-                st = "select sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and CONCAT(Commodity,', ',SiteName)=? and CDate(Issue_Date)>=CDate(?)"
+                st = "select sum(Qty) from Issue_Master mm, Issue_Item ii where mm.Issue_Id=ii.Issue_Id and Commodity & ', ' & SiteName=? and CDate(Issue_Date)>=CDate(?)"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", commoLoca)
                 adp.SelectCommand.Parameters.AddWithValue("?", startDat)
@@ -118,7 +118,7 @@ Partial Public Class StockRegNew
 
                 ' Only transfers leaving this site are counted. They reduce the site's closing
                 ' stock.
-                st = "select sum(Qty) from SiteToSiteMaster m,SiteToSiteItem i where m.ID=i.ID  and Commodity=? and FromSite=? and CDate(tDate)>=CDate(?)"
+                st = "select sum(Qty) from SiteToSiteMaster m,SiteToSiteItem i where m.ID=i.ID  and Commodity=? and FromSite=? and CDate(TransferDate)>=CDate(?)"
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", toComm)
                 adp.SelectCommand.Parameters.AddWithValue("?", toSite1)
@@ -152,7 +152,7 @@ Partial Public Class StockRegNew
 
                 ' Stores the closing figure as the new opening in the working copy. CommoLocation
                 ' itself is not changed.
-                st = "update CommoLocationTemp set OpeningQty=" & openCommo & " where CONCAT(Commodity,', ',SiteName)=?"
+                st = "update CommoLocationTemp set OpeningQty=" & openCommo & " where Commodity & ', ' & SiteName=?"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", commoLoca)
                 cmd.ExecuteNonQuery()

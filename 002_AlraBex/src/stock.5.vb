@@ -222,7 +222,7 @@ Partial Public Class stock
 
                 ' Sales are the first source to write the Iss columns and use plain assignment.
                 ' They must run before purchase returns and the second sales source, which add
-                ' bags and quantity on top.
+                ' on top.
                 st = "select Challan_Date,sum(Bags),sum(Qty),format(sum(NetAmt)/sum(Qty),'0.00'),sum(NetAmt) from SaleMaster mm,SaleItem ii  where mm.Challan = ii.Challan and Commodity=? and cdate(mm.Challan_Date)>=cdate(?) and cdate(mm.Challan_Date)<=cdate(?) group by Challan_Date"
                 adp = New OleDbDataAdapter(CreateStockCommand(st, cha, startDat, dp.Text))
                 Dim ds1 As New DataSet
@@ -254,7 +254,7 @@ Partial Public Class stock
                     Dim QTY As String = ds2.Tables("cha").Rows(k).Item(2).ToString()
                     Dim RAT As String = ds2.Tables("cha").Rows(k).Item(3).ToString()
                     Dim AMT As String = ds2.Tables("cha").Rows(k).Item(4).ToString()
-                    st = "Update Stock" + cha + " set IssBag=IssBag+" + BAG + ",IssQty=IssQty+" + QTY + ",IssRat=" + RAT + ",IssAmt=" + AMT + " where  SDate=?"
+                    st = "Update Stock" + cha + " set IssBag=IssBag+" + BAG + ",IssQty=IssQty+" + QTY + ",IssRat=IssRat+" + RAT + ",IssAmt=IssAmt+" + AMT + " where  SDate=?"
                     cmd = CreateStockCommand(st, DAT)
                     cnt1 = cmd.ExecuteNonQuery()
                     If cnt1 = 0 Then
@@ -274,7 +274,7 @@ Partial Public Class stock
                     Dim QTY As String = ds3.Tables("cha").Rows(k).Item(2).ToString()
                     Dim RAT As String = ds3.Tables("cha").Rows(k).Item(3).ToString()
                     Dim AMT As String = ds3.Tables("cha").Rows(k).Item(4).ToString()
-                    st = "Update Stock" + cha + " set IssBag=IssBag+" + BAG + ",IssQty=IssQty+" + QTY + ",IssRat=" + RAT + ",IssAmt=" + AMT + " where  SDate=?"
+                    st = "Update Stock" + cha + " set IssBag=IssBag+" + BAG + ",IssQty=IssQty+" + QTY + ",IssRat=IssRat+" + RAT + ",IssAmt=IssAmt+" + AMT + " where  SDate=?"
                     cmd = CreateStockCommand(st, DAT)
                     cnt1 = cmd.ExecuteNonQuery()
                     If cnt1 = 0 Then

@@ -99,7 +99,7 @@ Partial Public Class stock
                             End If
                             ' The values are inserted by position, so their order must match the
                             ' column order of CommoStockTemp.
-                            st = "Insert into CommoStockTemp values('" & naam & "','" & dp1.Text & "'," & OpenNet & "," & purNet & "," & totalNet & "," & isNet & "," & cloBag & "," & cloNet & ",'',''," & Format(purBa, "0") & ",'" & Format(totalbag, "0") & "'," & Format(isBag, "0") & ",'" & Format(cloBag, "0") & "')"
+                            st = "Insert into CommoStockTemp values('" & naam & "','" & dp1.Text & "'," & OpenNet & "," & purNet & "," & totalNet & "," & isNet & "," & cloBag & "," & cloNet & ",'',''," & Format(purBa, "0") & ",'" & Format(totalbag, "0") & "'," & Format(isBag, "0") & ",'" & Format(totalbag - isBag, "0") & "')"
                             cmd = New OleDbCommand(st, cn)
                             cmd.ExecuteNonQuery()
 
@@ -171,7 +171,7 @@ Partial Public Class stock
                             cloBag = 0
 
                         End If
-                        st = "Insert into CommoStockTemp values('" & naam2 & "','" & dp1.Text & "'," & OpenNet & "," & purNet & "," & totalNet & "," & isNet & "," & cloBag & "," & cloNet & ",'',''," & Format(purBa, "0") & ",'" & Format(totalbag, "0") & "'," & Format(isBag, "0") & ",'" & Format(cloBag, "0") & "')"
+                        st = "Insert into CommoStockTemp values('" & naam2 & "','" & dp1.Text & "'," & OpenNet & "," & purNet & "," & totalNet & "," & isNet & "," & cloBag & "," & cloNet & ",'',''," & Format(purBa, "0") & ",'" & Format(totalbag, "0") & "'," & Format(isBag, "0") & ",'" & Format(totalbag - isBag, "0") & "')"
                         cmd = New OleDbCommand(st, cn)
                         cmd.ExecuteNonQuery()
 
