@@ -75,7 +75,7 @@ Public Class StockTests
             h.Click(f.newLocaStock)
             Assert.Equal({"Stock Register Creation Takes Few Minutes, Confirm Create?"}, h.Messages)
             Assert.Equal(0, h.Query("select * from stock").Rows.Count)
-            Assert.Equal(0, h.Query("select * from sqlite_master where name='StockRICE_MOTA'").Rows.Count)
+            Assert.ThrowsAny(Of Exception)(Function() h.Query("select * from StockRICE_MOTA"))
         End Using
     End Sub
 
