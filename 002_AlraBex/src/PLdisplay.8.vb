@@ -265,8 +265,10 @@ Partial Public Class PLdisplay
         dg1.DataMember = "cha"
         dg1.Columns(0).Width = 250
 
-        ' The grid's last row is overwritten with the column totals.
-        Dim line As DataGridViewRow = dg1.Rows(dg1.Rows.Count - 1)
+        ' The column totals go into a blank row added at the end of the table, above the grid's
+        ' new-row placeholder (Mono's grid takes no values in the placeholder).
+        ds.Tables("cha").Rows.Add()
+        Dim line As DataGridViewRow = dg1.Rows(dg1.Rows.Count - 2)
         Dim sub1 As Double = 0
         Dim sub2 As Double = 0
         line.Cells(0).Value = "Balance  TOTAL ="

@@ -91,8 +91,9 @@ Public Class PLdisplayTests
             f.dp11.Value = New Date(2025, 4, 1)
             f.dp22.Value = New Date(2025, 6, 30)
             h.Click(f.Button3)
-            ' Under Mono the viewer does not open: balanceShow's write into the grid's new row throws.
             Assert.Equal({"0|Cash - O/B|800|0|0|800", "2|Cash Payment|0|0|5000|-5000", "6|(SBI) - O/B|0|0|0|0", "7|SBI- Received|0|1200|0|1200"}, Summary(h))
+            Assert.Equal("Balance  TOTAL =", f.dg1.Rows(4).Cells(0).Value)
+            Assert.Equal(4, CType(h.OpenForms(Of RepotPRINT)().Single().CRV1.ReportSource, PLCashBankBal).Table.Rows.Count)
             Assert.StartsWith("Cash Receive-Balance from MILL-OWNER-A/c upto the period :-9", h.Query("select DueDate from DueRecePrint").Rows(0)(0).ToString())
             Assert.Equal("01-04-2025 To 30-06-2025", h.Query("select Period from DueRecePrint").Rows(0)(0).ToString())
         End Using
