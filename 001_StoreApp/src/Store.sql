@@ -40,7 +40,7 @@ CREATE TABLE CostPerKg (RiceName TEXT COLLATE NOCASE, RiceQty DOUBLE, PaddyName 
   MillingPercent DOUBLE, DayReq DOUBLE, DaysExp DOUBLE, TotCost DOUBLE, RatePerKg DOUBLE);
 
 -- Material posting (fMat_purchase)
-CREATE TABLE mat_challan (challan_no TEXT COLLATE NOCASE, receive_date TEXT COLLATE NOCASE, excise_info TEXT COLLATE NOCASE, issue_type TEXT COLLATE NOCASE, receive_from TEXT COLLATE NOCASE,
+CREATE TABLE mat_challan (challan_no TEXT COLLATE NOCASE PRIMARY KEY, receive_date TEXT COLLATE NOCASE, excise_info TEXT COLLATE NOCASE, issue_type TEXT COLLATE NOCASE, receive_from TEXT COLLATE NOCASE,
   receive_address TEXT COLLATE NOCASE, invoice_no TEXT COLLATE NOCASE, supplier_name TEXT COLLATE NOCASE, supplier_address TEXT COLLATE NOCASE, Inward_No INTEGER,
   inward_date TEXT COLLATE NOCASE, Total_Wt DOUBLE, mPO_NO INTEGER, mPO_TYPE TEXT COLLATE NOCASE, mPO_DATE TEXT COLLATE NOCASE, Bill_Amt DOUBLE, Bill_Date TEXT COLLATE NOCASE);
 CREATE TABLE mat_challan_item (challan_no TEXT COLLATE NOCASE, job_id TEXT COLLATE NOCASE, mat_id TEXT COLLATE NOCASE, qty DOUBLE, length DOUBLE, width DOUBLE, challan_wt DOUBLE,

@@ -270,15 +270,22 @@ Partial Public Class fMat_purchase
                 If k1 = 0 Then
                     MsgBox(" Section not Availabe in Stock item.")
                 Else
-                    ' The reversal subtracts each posted weight from the stock row's weight and
-                    ' rounds to three places, so stock 12.500 with a posting of 2.250 becomes
-                    ' 10.250. Nothing stops the result going below zero.
-                    k2 = Format(CType(ds2.Tables("mat").Rows(0)(3).ToString, Double) + 0 - weight, "0.000")
+                    ' The reversal subtracts each posted weight, ×1000 as post_end adds it, from the
+                    ' stock row's weight and rounds to three places, so stock 5000 with a posting of
+                    ' 2.250 becomes 2750. Nothing stops the result going below zero.
+                    k2 = Format(CType(ds2.Tables("mat").Rows(0)(3).ToString, Double) + 0 - weight * 1000, "0.000")
                     sql = "update stock_mat set weight=? where spec=? and sec=? and work_shop=?"
                     cmd = New OleDbCommand(sql, cn)
                     cmd.Parameters.AddWithValue("?", k2)
                     cmd.Parameters.AddWithValue("?", wei_st)
                     cmd.Parameters.AddWithValue("?", sec)
+                    cmd.Parameters.AddWithValue("?", spec)
+                    cmd.ExecuteNonQuery()
+                    ' The workshop's running total in stock_work, which post_end adds to, loses it
+                    ' too; spec here holds the posting's location_id, the workshop.
+                    sql = "update stock_work set weight=weight-? where work_shop=?"
+                    cmd = New OleDbCommand(sql, cn)
+                    cmd.Parameters.AddWithValue("?", weight * 1000)
                     cmd.Parameters.AddWithValue("?", spec)
                     cmd.ExecuteNonQuery()
                 End If
@@ -315,9 +322,9 @@ Partial Public Class fMat_purchase
 
     Private Sub Period_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Period.Click
         Dim qu As String
-        ' The range runs from dat2 up to dat1 inclusive, so dat2 must hold the earlier date.
-        qu = "select * from mat_challan ch where  cdate(Receive_date) between cdate('" + dat2.Text + "')" + _
-        " and cdate('" + dat1.Text + "') order by Inward_No"
+        ' The range runs from dat1 up to dat2 inclusive.
+        qu = "select * from mat_challan ch where  cdate(Receive_date) between cdate('" + dat1.Text + "')" + _
+        " and cdate('" + dat2.Text + "') order by Inward_No"
         showChall(qu)
     End Sub
     Sub showChall(ByVal st As String)
@@ -466,8 +473,9 @@ Partial Public Class fMat_purchase
             End If
             dg1.DataSource = pds
             dg1.DataMember = "job"
-            ' Column 1 is kept in the bound data but given zero width in the grid.
-            dg1.Columns(1).Width = 0
+            ' Column 1 is kept in the bound data but hidden in the grid (a width of 0 is below the
+            ' column's MinimumWidth and throws).
+            dg1.Columns(1).Visible = False
 
             tw = 0
             For j = 0 To rs - 1

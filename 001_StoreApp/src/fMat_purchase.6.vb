@@ -44,7 +44,7 @@ Partial Public Class fMat_purchase
             End If
             dg1.DataSource = ds
             dg1.DataMember = "job"
-            dg1.Columns(1).Width = 0
+            dg1.Columns(1).Visible = False
             Dim wei As Double
             wei = 0
             For i As Integer = 0 To n - 1
@@ -79,8 +79,9 @@ Partial Public Class fMat_purchase
         End Try
     End Sub
 
-    Private Sub DateTimePicker1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged
-        ' rd holds the picker text in its display format, not a date value.
+    Private Sub DateTimePicker1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateTimePicker1.ValueChanged, MyBase.Load
+        ' rd holds the picker text in its display format, not a date value; on Load it takes the
+        ' picker's first date, so a challan saved without changing the picker has a receive date.
         rd.Text = DateTimePicker1.Text
     End Sub
 
@@ -153,7 +154,7 @@ Partial Public Class fMat_purchase
     End Sub
 
     Private Sub qid_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles qid.SelectedIndexChanged
-        ds = New DataSet
+        Dim ds As New DataSet
         Dim secu As String
         Dim sst As String = "select * from qchecker where qcid=?"
         Dim n As Integer
