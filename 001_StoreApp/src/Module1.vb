@@ -75,5 +75,9 @@ Module Module1
         smonth(10) = "Oct."
         smonth(11) = "Nov."
         smonth(12) = "Dec."
+        ' Number words for RepotPRINT's amount in words: u(1..9) units, teen(1..9) for 11..19, t(1..9) tens.
+        u = {"", "One", "Two", "Three", "Four", "Five", "Six", "Seven", "Eight", "Nine"}
+        teen = {"", "Eleven", "Twelve", "Thirteen", "Fourteen", "Fifteen", "Sixteen", "Seventeen", "Eighteen", "Nineteen"}
+        t = {"", "Ten", "Twenty", "Thirty", "Forty", "Fifty", "Sixty", "Seventy", "Eighty", "Ninety"}
     End Sub
 End Module

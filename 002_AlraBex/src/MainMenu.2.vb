@@ -332,15 +332,14 @@ Partial Public Class MainMenu
                             Dim dt As String = dss.Tables("cha").Rows(0).Item(7).ToString
                             pp = dss.Tables("cha").Rows(0).Item(8).ToString
                             qq = dss.Tables("cha").Rows(0).Item(9).ToString
-                            ' When the Ledger row is found and at most one of pp and qq is
-                            ' nonzero, this overwrites the opening values just set, on every
-                            ' LedgerPrint row.
+                            ' When the Ledger row is found, this overwrites the opening values
+                            ' just set, on every LedgerPrint row.
                             If pp = 0 And Not qq = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & qq
                             ElseIf qq = 0 And Not pp = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & pp & ",OpenCredit=0"
-                            ElseIf qq = 0 And pp = 0 Then
-                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & pp & ",OpenCredit=" & qq
                             End If
                             cmd = New OleDb.OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("?", dt)
@@ -469,8 +468,8 @@ Partial Public Class MainMenu
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & qq
                             ElseIf qq = 0 And Not pp = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & pp & ",OpenCredit=0"
-                            ElseIf qq = 0 And pp = 0 Then
-                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & pp & ",OpenCredit=" & qq
                             End If
                             cmd = New OleDb.OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("?", dt)

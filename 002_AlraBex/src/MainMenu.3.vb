@@ -119,8 +119,8 @@ Partial Public Class MainMenu
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & Crd
                         ElseIf Crd = 0 And Open <> 0 Then
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Open & ",OpenCredit=0"
-                        ElseIf Crd = 0 And Open = 0 Then
-                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & Open & ",OpenCredit=" & Crd
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@OpenDate", OpId)
@@ -287,8 +287,8 @@ Partial Public Class MainMenu
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & Crd
                         ElseIf Crd = 0 And Open <> 0 Then
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Open & ",OpenCredit=0"
-                        ElseIf Crd = 0 And Open = 0 Then
-                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & Open & ",OpenCredit=" & Crd
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@OpenDate", OpId)
