@@ -5,7 +5,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports Xunit
 Imports AlraBex
 
-Public Class MainMenuTests
+Public Class AlraBexMainMenuTests
     ''' <summary>Clicks a button or menu item of a menu that is never shown (its Load would end the process).</summary>
     Private Shared Sub ClickOn(m As MainMenu, name As String)
         Dim c = GetType(MainMenu).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(m)
@@ -39,7 +39,7 @@ Public Class MainMenuTests
     Public Sub ButtonsAndMenusOpenTheirForms()
         Dim opens = {
             "VoucherToolStripMenuItem|LedgerEntry|Ledger Entry", "AdviceListEntryOrEditToolStripMenuItem|LedgerEntry|Ledger Entry",
-            "SaleJournalToolStripMenuItem|SaleOthers|Sale Others", "PaddyToolStripMenuItem|PurchasePaddys|Paddy Purchase Receipt",
+            "SaleJournalToolStripMenuItem|SaleOthersReport|SALE  Report", "PaddyToolStripMenuItem|PurchasePaddys|Paddy Purchase Receipt",
             "RiceOthersToolStripMenuItem|PurchaseRice|Purchase Rice", "ArrivalReportToolStripMenuItem|PLdisplay|Profit && Loss A/c",
             "DeliveryOrderHandleToolStripMenuItem|BSdisplay|Balance Sheet", "StockToolStripMenuItem|stock|Stock",
             "BankBookToolStripMenuItem|BankBook|Bank Book", "AdviseListToolStripMenuItem|CashBook|Cash Book Display",
@@ -66,7 +66,7 @@ Public Class MainMenuTests
             "Button64|BankDeposit|Bank Deposit", "Button66|BankDeposit|Bank Deposit|MILL OWNER A/c", "Button42|CashWithdrawl|Cash Withdrawl",
             "Button58|BankToBankTranfer|Bank To Bank Transfer", "Button41|BankAccHandle|Bank Account Handle",
             "Button19|PurchasePaddys|Paddy Purchase Receipt", "Button45|PurchaseRice|Purchase Rice", "Button50|PurchaseCMR|CMR Paddy Purchase",
-            "Button56|SaleOthers|Sale Others", "Button68|SaleOthersComp|Sale Others Comp", "Button70|SaleOthersRetu|Sale Return",
+            "Button56|SaleOthersReport|SALE  Report", "Button68|SaleOthersComp|Sale Others Comp", "Button70|SaleOthersRetu|Sale Return",
             "Button71|PurchasePaddysRetu|Paddy Purchase Return", "Button103|CreditNote|Credit Note", "Button104|DebitNote|Debit Note",
             "Button51|MillWork|Mill Work", "Button39|MillingProcess|Milling Process", "Button53|GatePassToday|Gate Pass Today",
             "Button20|BagHandle|Bag Handle", "Button74|CashRecExpVehicle|Vehicle : Income && Expense", "Button4|DailySheet|Daily Sheet",
@@ -201,7 +201,7 @@ Public Class MainMenuTests
             ClickOn(New MainMenu, "EXITToolStripMenuItem1")
             Return
         End If
-        Dim args = String.Format("""{0}"" ""{1}"" -noshadow -method ""*.MainMenuTests.ExitEndsTheProgram""", Environment.GetCommandLineArgs()(0), GetType(MainMenuTests).Assembly.Location)
+        Dim args = String.Format("""{0}"" ""{1}"" -noshadow -method ""*.AlraBexMainMenuTests.ExitEndsTheProgram""", Environment.GetCommandLineArgs()(0), GetType(AlraBexMainMenuTests).Assembly.Location)
         Dim psi As New ProcessStartInfo("mono", args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         psi.EnvironmentVariables("MAINMENU_EXIT_CHILD") = "1"
         Using p = Process.Start(psi)
