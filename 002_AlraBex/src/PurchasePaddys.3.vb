@@ -21,14 +21,14 @@ Partial Public Class PurchasePaddys
             qty = 0
             ' Values are read by column position, so the PaddyItem column order must not change.
             For i As Integer = 0 To r - 1
-                tamt = tamt + (CDbl(ds1.Tables("cha").Rows(i)(4).ToString()))
-                qty = qty + (CDbl(ds1.Tables("cha").Rows(i)(6).ToString()))
+                tamt = tamt + (CDbl(ds1.Tables("cha").Rows(i)(8).ToString()))
+                qty = qty + (CDbl(ds1.Tables("cha").Rows(i)(10).ToString()))
                 CName = ds1.Tables("cha").Rows(i)(1).ToString().Trim().ToLower()
                 qt = ds1.Tables("cha").Rows(i)(2).ToString().Trim()
                 rs = ds1.Tables("cha").Rows(i)(3).ToString().Trim()
-                ts = ds1.Tables("cha").Rows(i)(4).ToString().Trim()
-                am = ds1.Tables("cha").Rows(i)(5).ToString().Trim()
-                rt = ds1.Tables("cha").Rows(i)(6).ToString().Trim()
+                ts = ds1.Tables("cha").Rows(i)(8).ToString().Trim()
+                am = ds1.Tables("cha").Rows(i)(9).ToString().Trim()
+                rt = ds1.Tables("cha").Rows(i)(10).ToString().Trim()
                 ts = CStr(Format(Val(ts), "0.00")) & " Qtl."
                 rt = "Rs." & CStr(Format(Val(rt), "0.00"))
                 qt = qt & " Bags"
@@ -49,7 +49,7 @@ Partial Public Class PurchasePaddys
                 TextToPrint = TextToPrint & st & Environment.NewLine & Environment.NewLine
             Next
             count = r
-            ' The column 6 sum, rounded to two places, is the total printFooter prints.
+            ' The column 10 (Amount) sum, rounded to two places, is the total printFooter prints.
             totamt = CDbl(Format(qty, "0.00"))
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -147,7 +147,7 @@ Partial Public Class PurchasePaddys
 
     End Sub
 
-    Private Sub moisRat_Leave(sender As Object, e As EventArgs) Handles moisRat.Leave
+    Private Sub moisRat_Leave(sender As Object, e As EventArgs) Handles moisRat.Leave, moisAmt.Click
         Try
             ' Example: rate 12.5 × 3.2 gives "40.00".
             moisAmt.Text = Format(CDbl(moisRat.Text) * CDbl(mQty.Text), "0.00")

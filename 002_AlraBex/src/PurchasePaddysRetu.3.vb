@@ -22,17 +22,17 @@ Partial Public Class PurchasePaddysRetu
             qty = 0
             amt1 = 0
             ' Columns are read by position from select *, so the PaddyITEMRetu column order must
-            ' stay fixed. Item 4 is quantity and item 6 is amount. Adding their text to a Double
+            ' stay fixed. Item 8 is quantity and item 10 is amount. Adding their text to a Double
             ' converts it, and a non-numeric value jumps to the Catch.
             For i = 0 To r - 1
-                qty = qty + ds1.Tables("cha").Rows(i).Item(4).ToString()
-                amt1 = amt1 + ds1.Tables("cha").Rows(i).Item(6).ToString()
+                qty = qty + ds1.Tables("cha").Rows(i).Item(8).ToString()
+                amt1 = amt1 + ds1.Tables("cha").Rows(i).Item(10).ToString()
                 ino = ds1.Tables("cha").Rows(i).Item(1).ToString().Trim.ToLower
                 bag = ds1.Tables("cha").Rows(i).Item(2).ToString.Trim()
                 ikg = ds1.Tables("cha").Rows(i).Item(3).ToString.Trim()
-                quin = ds1.Tables("cha").Rows(i).Item(4).ToString.Trim()
-                rat = ds1.Tables("cha").Rows(i).Item(5).ToString.Trim()
-                amt = ds1.Tables("cha").Rows(i).Item(6).ToString.Trim()
+                quin = ds1.Tables("cha").Rows(i).Item(8).ToString.Trim()
+                rat = ds1.Tables("cha").Rows(i).Item(9).ToString.Trim()
+                amt = ds1.Tables("cha").Rows(i).Item(10).ToString.Trim()
 
                 quin = Format(Val(quin), "0.00") & " Qtl."
                 amt = "Rs." & Format(Val(amt), "0.00")
@@ -174,7 +174,7 @@ Handles PrintDocument1.PrintPage
     Private Sub gamt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gamt.TextChanged
 
     End Sub
-    Private Sub moisRat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles moisRat.Leave
+    Private Sub moisRat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles moisRat.Leave, moisAmt.Click
         Try
             ' Example: a rate of 20 on 2.5 gives 50.00. Non-numeric input leaves moisAmt
             ' unchanged.
