@@ -63,6 +63,11 @@ Public Class Harness
         End Using
     End Function
 
+    ''' <summary>The rows of a query on Store.mdb, each as its values joined by "|".</summary>
+    Public Function Rows(sql As String, ParamArray values As Object()) As String()
+        Return Query(sql, values).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+    End Function
+
     ''' <summary>Runs a statement on Store.mdb, e.g. to lay down the data a job starts from.</summary>
     Public Sub Execute(sql As String, ParamArray values As Object())
         Using cn As New OleDbConnection(StoreApp.Module1.cn.ConnectionString)

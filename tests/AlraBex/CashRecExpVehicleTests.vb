@@ -20,9 +20,6 @@ Public Class CashRecExpVehicleTests
         Return f
     End Function
 
-    Private Shared Function Rows(t As DataTable) As String()
-        Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     <Fact>
     Public Sub LoadListsTheLedgersAndTheVehiclesWithEntries()
@@ -43,10 +40,10 @@ Public Class CashRecExpVehicleTests
         Using h As New Harness
             AddLedger(h, 12, "Truck Hire")
             Dim f = Entry(h, "OD-02-1234", "Truck Hire", True, "500", New Date(2025, 5, 5))
-            Assert.Equal({"1|05-05-2025"}, Rows(h.Query("select * from Voucher")))
-            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234|income|500|0|trip|Truck Hire"}, Rows(h.Query("select * from VehicleTran")))
-            Assert.Equal({"1|05-05-2025|Cr|OD-02-1234, Truck Hire|Receipt|500|0|trip"}, Rows(h.Query("select * from L8")))
-            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234|Receipt|0|500|trip"}, Rows(h.Query("select * from L12")))
+            Assert.Equal({"1|05-05-2025"}, h.Rows("select * from Voucher"))
+            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234|income|500|0|trip|Truck Hire"}, h.Rows("select * from VehicleTran"))
+            Assert.Equal({"1|05-05-2025|Cr|OD-02-1234, Truck Hire|Receipt|500|0|trip"}, h.Rows("select * from L8"))
+            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234|Receipt|0|500|trip"}, h.Rows("select * from L12"))
             Assert.Equal("1", f.co.Text)
             Assert.Equal("500.00", f.cbal.Text)
             Assert.Empty(h.Messages)
@@ -58,8 +55,8 @@ Public Class CashRecExpVehicleTests
         Using h As New Harness
             AddLedger(h, 12, "Diesel")
             Entry(h, "OD-02-1234", "Diesel", False, "300", New Date(2025, 5, 5))
-            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234, Diesel|Payment|0|300|trip"}, Rows(h.Query("select * from L8")))
-            Assert.Equal({"1|05-05-2025|Cr|OD-02-1234|Payment|300|0|trip"}, Rows(h.Query("select * from L12")))
+            Assert.Equal({"1|05-05-2025|Dr|OD-02-1234, Diesel|Payment|0|300|trip"}, h.Rows("select * from L8"))
+            Assert.Equal({"1|05-05-2025|Cr|OD-02-1234|Payment|300|0|trip"}, h.Rows("select * from L12"))
         End Using
     End Sub
 

@@ -19,18 +19,15 @@ Public Class CreditNoteTests
         Return f
     End Function
 
-    Private Shared Function Rows(t As DataTable) As String()
-        Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     <Fact>
     Public Sub SaveWritesTheVoucherAndBothLedgers()
         Using h As New Harness
             AddParty(h)
             Dim f = Note(h, "250", New Date(2025, 5, 5))
-            Assert.Equal({"1|05-05-2025"}, Rows(h.Query("select * from Voucher")))
-            Assert.Equal({"1|05-05-2025|Dr|Credit Note A/c|Credit Note|0|250|Sale-Return"}, Rows(h.Query("select * from L12")))
-            Assert.Equal({"1|05-05-2025|Cr|Ram Traders|Credit Note|250|0|Sale-Return"}, Rows(h.Query("select * from L5")))
+            Assert.Equal({"1|05-05-2025"}, h.Rows("select * from Voucher"))
+            Assert.Equal({"1|05-05-2025|Dr|Credit Note A/c|Credit Note|0|250|Sale-Return"}, h.Rows("select * from L12"))
+            Assert.Equal({"1|05-05-2025|Cr|Ram Traders|Credit Note|250|0|Sale-Return"}, h.Rows("select * from L5"))
             Assert.Equal({"Successfully Save."}, h.Messages)
             Assert.Equal("1", f.co.Text)
             Assert.Equal(ConnectionState.Closed, AlraBex.Module1.cn.State)

@@ -19,18 +19,15 @@ Public Class DebitNoteTests
         Return f
     End Function
 
-    Private Shared Function Rows(t As DataTable) As String()
-        Return t.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     <Fact>
     Public Sub SaveWritesTheVoucherAndBothLedgers()
         Using h As New Harness
             AddParty(h)
             Dim f = Note(h, "250", New Date(2025, 5, 5))
-            Assert.Equal({"1|05-05-2025"}, Rows(h.Query("select * from Voucher")))
-            Assert.Equal({"1|05-05-2025|Dr|Ram Traders|Debit Note|0|250|undercharged"}, Rows(h.Query("select * from L4")))
-            Assert.Equal({"1|05-05-2025|Cr|Debit Note A/c|Debit Note|250|0|undercharged"}, Rows(h.Query("select * from L12")))
+            Assert.Equal({"1|05-05-2025"}, h.Rows("select * from Voucher"))
+            Assert.Equal({"1|05-05-2025|Dr|Ram Traders|Debit Note|0|250|undercharged"}, h.Rows("select * from L4"))
+            Assert.Equal({"1|05-05-2025|Cr|Debit Note A/c|Debit Note|250|0|undercharged"}, h.Rows("select * from L12"))
             Assert.Equal({"Successfully Save."}, h.Messages)
             Assert.Equal({"1", "250"}, {f.co.Text, f.totc.Text})
             Assert.Equal(ConnectionState.Closed, AlraBex.Module1.cn.State)

@@ -25,9 +25,6 @@ Public Class PurchaseCMRTests
         h.Execute("insert into L40 values(?,?,'Dr','CMR Paddy','Purchase Journal',0,?,'')", vNo, dat, amount)
     End Sub
 
-    Private Shared Function Rows(h As Harness, sql As String) As String()
-        Return h.Query(sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     Private Shared Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
@@ -67,14 +64,14 @@ Public Class PurchaseCMRTests
             Dim f = h.Open(New PurchaseCMR)
             FillMaster(f)
             h.Click(f.saveMaster)
-            Assert.Equal({"1|15-06-2025|Ram||OD-1|BENFED A/C||Farmer A|Vill|1"}, Rows(h, "select * from CMRPaddyMaster"))
-            Assert.Equal({"1|15-06-2025"}, Rows(h, "select * from Voucher"))
+            Assert.Equal({"1|15-06-2025|Ram||OD-1|BENFED A/C||Farmer A|Vill|1"}, h.Rows("select * from CMRPaddyMaster"))
+            Assert.Equal({"1|15-06-2025"}, h.Rows("select * from Voucher"))
             Assert.True(f.Panel1.Visible)
             f.totQ.Text = "29.5" : f.crat.Text = "2300"
             h.Click(f.bsave_1)
-            Assert.Equal({"1|CMRPADDY|1|60|29.5|2300|67850"}, Rows(h, "select * from CMRPaddyItem"))
-            Assert.Equal({"1|15-06-2025|Cr|Ram|Purchase Journal|67850|0|"}, Rows(h, "select * from L41"))
-            Assert.Equal({"1|15-06-2025|Dr|CMR Paddy (Rec.No.-1),Veh-OD-1|Purchase Journal|0|67850|"}, Rows(h, "select * from L40"))
+            Assert.Equal({"1|CMRPADDY|1|60|29.5|2300|67850"}, h.Rows("select * from CMRPaddyItem"))
+            Assert.Equal({"1|15-06-2025|Cr|Ram|Purchase Journal|67850|0|"}, h.Rows("select * from L41"))
+            Assert.Equal({"1|15-06-2025|Dr|CMR Paddy (Rec.No.-1),Veh-OD-1|Purchase Journal|0|67850|"}, h.Rows("select * from L40"))
             Assert.Contains(" Successfully Saved Data.", h.Messages)
             Assert.Equal("2", f.rNo.Text)
         End Using
@@ -93,8 +90,8 @@ Public Class PurchaseCMRTests
             f.rBuy.Text = "Shyam"
             h.Click(f.bsave_1)
             Assert.Contains("Seller is New One. At first Create its Ledger.", h.Messages)
-            Assert.Empty(Rows(h, "select * from CMRPaddyItem"))
-            Assert.Empty(Rows(h, "select * from L41"))
+            Assert.Empty(h.Rows("select * from CMRPaddyItem"))
+            Assert.Empty(h.Rows("select * from L41"))
         End Using
     End Sub
 
@@ -111,7 +108,7 @@ Public Class PurchaseCMRTests
             Assert.Equal({"CMRPADDY", "29.5", "67850", "1"}, {f.cNam.Text, f.totQ.Text, f.camt.Text, f.rNo.Text})
             f.totQ.Text = "30" : f.camt.Text = "69000"
             h.Click(f.Button4)
-            Assert.Equal({"1|CMRPADDY|1|60|30|2300|69000"}, Rows(h, "select * from CMRPaddyItem"))
+            Assert.Equal({"1|CMRPADDY|1|60|30|2300|69000"}, h.Rows("select * from CMRPaddyItem"))
             Assert.Contains(" Successfully Commodity Updated.", h.Messages)
         End Using
     End Sub
@@ -194,20 +191,20 @@ Public Class PurchaseCMRTests
             h.Click(f.upMemo)
             h.Answers.Enqueue(DialogResult.No)
             h.Click(f.dele)
-            Assert.Equal(2, Rows(h, "select * from CMRPaddyMaster").Length)
+            Assert.Equal(2, h.Rows("select * from CMRPaddyMaster").Length)
             h.Click(f.dele)
-            Assert.Equal({"2"}, Rows(h, "select Receipt_NO from CMRPaddyMaster"))
-            Assert.Equal({"2"}, Rows(h, "select Receipt_NO from CMRPaddyItem"))
-            Assert.Equal({"2"}, Rows(h, "select vNo from Voucher"))
-            Assert.Equal({"2"}, Rows(h, "select vNo from L40"))
-            Assert.Equal({"2"}, Rows(h, "select vNo from L41"))
+            Assert.Equal({"2"}, h.Rows("select Receipt_NO from CMRPaddyMaster"))
+            Assert.Equal({"2"}, h.Rows("select Receipt_NO from CMRPaddyItem"))
+            Assert.Equal({"2"}, h.Rows("select vNo from Voucher"))
+            Assert.Equal({"2"}, h.Rows("select vNo from L40"))
+            Assert.Equal({"2"}, h.Rows("select vNo from L41"))
             Assert.Equal("3", f.rNo.Text)
             h.Click(f.upMemo)
             f.Panel1.Visible = True
             h.Click(f.delete_item)
-            Assert.Empty(Rows(h, "select * from CMRPaddyItem"))
-            Assert.Empty(Rows(h, "select * from L41"))
-            Assert.Equal({"2|16-06-2025|Dr|CMR Paddy (Rec.No.-2),Veh-OD-1|Purchase Journal|0|0|"}, Rows(h, "select * from L40"))
+            Assert.Empty(h.Rows("select * from CMRPaddyItem"))
+            Assert.Empty(h.Rows("select * from L41"))
+            Assert.Equal({"2|16-06-2025|Dr|CMR Paddy (Rec.No.-2),Veh-OD-1|Purchase Journal|0|0|"}, h.Rows("select * from L40"))
         End Using
     End Sub
 
@@ -221,11 +218,11 @@ Public Class PurchaseCMRTests
             h.Execute("delete from L40")
             RaiseClick(f.gamt)
             h.Click(f.finalS)
-            Assert.Equal({"1|15-06-2025|Dr|CMR Paddy (Rec.No.-1),Veh-OD-1|Purchase Journal|0|67850|"}, Rows(h, "select * from L40"))
+            Assert.Equal({"1|15-06-2025|Dr|CMR Paddy (Rec.No.-1),Veh-OD-1|Purchase Journal|0|67850|"}, h.Rows("select * from L40"))
             f.tno.Text = "OD-2" : f.lna.Text = "NAFED A/C"
             f.updat.Visible = True
             h.Click(f.updat)
-            Assert.Equal({"OD-2|NAFED A/C"}, Rows(h, "select Vehicle, Remark from CMRPaddyMaster"))
+            Assert.Equal({"OD-2|NAFED A/C"}, h.Rows("select Vehicle, Remark from CMRPaddyMaster"))
             f.Button3.Visible = True
             h.Click(f.Button3)
             Assert.Single(h.OpenForms(Of SetOpening)())

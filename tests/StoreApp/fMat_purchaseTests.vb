@@ -39,9 +39,6 @@ Public Class fMat_purchaseTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Rows(h As Harness, sql As String, ParamArray values As Object()) As String()
-        Return h.Query(sql, values).Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
-    End Function
 
     <Fact>
     Public Sub LoadListsChallansJobsCheckersAndTheNextInwardNo()
@@ -71,14 +68,14 @@ Public Class fMat_purchaseTests
             ClickControl(f.challan_save)
             Assert.Contains("Save Master Data Successfully.", h.Messages)
             Assert.Equal({"C9|" & f.DateTimePicker1.Text & "|NA|Self Purchase|NA|NA|INV9|Steel Co|NA|1|" & f.DateTimePicker1.Text & "|0"},
-                         Rows(h, "select challan_no,receive_date,excise_info,issue_type,receive_from,receive_address,invoice_no,supplier_name,supplier_address,Inward_No,inward_date,Total_Wt from mat_challan"))
+                         h.Rows("select challan_no,receive_date,excise_info,issue_type,receive_from,receive_address,invoice_no,supplier_name,supplier_address,Inward_No,inward_date,Total_Wt from mat_challan"))
             Assert.True(f.pur_gb1.Enabled)
             f.ei.Text = "late"
             ClickControl(f.challan_upda)
             Assert.Equal("late", h.Query("select excise_info from mat_challan").Rows(0)(0))
             f.billAmt.Text = "1500"
             h.Click(f.all_Inw)
-            Assert.Equal({"1500|" & f.billDate.Text}, Rows(h, "select Bill_Amt,Bill_Date from mat_challan"))
+            Assert.Equal({"1500|" & f.billDate.Text}, h.Rows("select Bill_Amt,Bill_Date from mat_challan"))
             ClickControl(f.challan_del)
             Assert.Contains("All Challan Data have been Deleted", h.Messages)
             Assert.Empty(h.Query("select * from mat_challan").Rows)
@@ -170,13 +167,13 @@ Public Class fMat_purchaseTests
             Assert.Equal({"0.086", "0.086"}, {f.chw_1.Text, f.wei_1.Text})
             h.Click(f.bsave_1)
             Assert.Equal({"C1|0|ISMC|2|6000|0|0.086|0.086|1|05-12-2026|75x40"},
-                         Rows(h, "select challan_no,job_id,mat_id,qty,length,width,challan_wt,weighment,Inward_No,inward_date,spec from mat_challan_item where mat_id='ISMC'"))
+                         h.Rows("select challan_no,job_id,mat_id,qty,length,width,challan_wt,weighment,Inward_No,inward_date,spec from mat_challan_item where mat_id='ISMC'"))
             Assert.Equal("2.586", f.twei.Text)
             Assert.Equal(2.586, CDbl(h.Query("select Total_Wt from mat_challan").Rows(0)(0)))
             ClickCell(f.dg1, 0)
             Assert.Equal({"ISMB", "100x50"}, {f.sec_1.Text, f.spe_1.Text})
             h.Click(f.delete_item)
-            Assert.Equal({"ISA", "ISMC"}, Rows(h, "select mat_id from mat_challan_item order by mat_id"))
+            Assert.Equal({"ISA", "ISMC"}, h.Rows("select mat_id from mat_challan_item order by mat_id"))
             Assert.Equal("1.086", f.twei.Text)
         End Using
     End Sub
@@ -216,8 +213,8 @@ Public Class fMat_purchaseTests
             End Using
             Assert.Equal({"Mohan", "98000"}, {f.qna.Text, f.qph.Text})
             h.Click(f.updatQC)
-            Assert.Equal({"TC5|" & f.tcdat.Text & "|ok|Q1|" & f.qdate.Text}, Rows(h, "select tcno,tcdate,tcrem,qcid,qcdate from mat_challan_item where mat_id='ISA'"))
-            Assert.Equal({"0"}, Rows(h, "select tcno from mat_challan_item where mat_id='ISMB'"))
+            Assert.Equal({"TC5|" & f.tcdat.Text & "|ok|Q1|" & f.qdate.Text}, h.Rows("select tcno,tcdate,tcrem,qcid,qcdate from mat_challan_item where mat_id='ISA'"))
+            Assert.Equal({"0"}, h.Rows("select tcno from mat_challan_item where mat_id='ISMB'"))
             ' A challan still loads after a QC code was looked up.
             f.cno.SelectedItem = "C2"
             Assert.Equal("INV2", f.inn.Text)
@@ -239,7 +236,7 @@ Public Class fMat_purchaseTests
             Assert.Contains("Invalid Security Code. Try with another.", h.Messages)
             Assert.Equal({"", ""}, {f.qna.Text, f.qph.Text})
             h.Click(f.updatQC)
-            Assert.Equal({"0"}, Rows(h, "select qcid from mat_challan_item where mat_id='ISA'"))
+            Assert.Equal({"0"}, h.Rows("select qcid from mat_challan_item where mat_id='ISA'"))
         End Using
     End Sub
 
@@ -267,9 +264,9 @@ Public Class fMat_purchaseTests
             f.wsh_1.Text = "WS1"
             h.Click(f.save)
             Assert.Equal({"C1|0|ISA|WS1|1|1|50x50", "C1|0|ISMB|WS1|1|1|100x50", "C1|0|ISMB|WS2|0.5|1|100x50"},
-                         Rows(h, "select challan_no,job_id,mat_id,location_id,weight,Inward_No,spec from mat_posting order by mat_id,location_id"))
-            Assert.Equal({"WS1|ISA|50x50|1000", "WS1|ISMB|100x50|1000", "WS2|ISMB|100x50|500"}, Rows(h, "select * from stock_mat order by sec,work_shop"))
-            Assert.Equal({"WS1|2000", "WS2|500"}, Rows(h, "select * from stock_work order by work_shop"))
+                         h.Rows("select challan_no,job_id,mat_id,location_id,weight,Inward_No,spec from mat_posting order by mat_id,location_id"))
+            Assert.Equal({"WS1|ISA|50x50|1000", "WS1|ISMB|100x50|1000", "WS2|ISMB|100x50|500"}, h.Rows("select * from stock_mat order by sec,work_shop"))
+            Assert.Equal({"WS1|2000", "WS2|500"}, h.Rows("select * from stock_work order by work_shop"))
             Assert.True(f.pur_gb1.Enabled)
         End Using
     End Sub
@@ -311,8 +308,8 @@ Public Class fMat_purchaseTests
             f.cno.SelectedItem = "C1"
             h.Click(f.Button6)
             Assert.Contains("Posting Data Successfully Deleted from stock. ", h.Messages)
-            Assert.Equal({"WS1|ISA|50x50|0", "WS1|ISMB|100x50|500"}, Rows(h, "select * from stock_mat order by sec"))
-            Assert.Equal({"WS1|500"}, Rows(h, "select * from stock_work"))
+            Assert.Equal({"WS1|ISA|50x50|0", "WS1|ISMB|100x50|500"}, h.Rows("select * from stock_mat order by sec"))
+            Assert.Equal({"WS1|500"}, h.Rows("select * from stock_work"))
             Assert.Empty(h.Query("select * from mat_posting").Rows)
         End Using
     End Sub
