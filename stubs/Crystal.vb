@@ -82,7 +82,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
             ExportToDisk(ExportOptions.ExportFormatType, dest.DiskFileName)
         End Sub
 
+        ''' <summary>Writes the table to the file, making the folder its name names (e.g. drive D:) when it is missing.</summary>
         Public Sub ExportToDisk(formatType As CrystalDecisions.Shared.ExportFormatType, fileName As String)
+            Directory.CreateDirectory(Path.GetDirectoryName(Path.GetFullPath(fileName)))
             File.WriteAllText(fileName, AsText())
         End Sub
 

@@ -13,6 +13,8 @@ Public Class Harness
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Answers for the next Yes/No questions, in order; when empty, a question is answered Yes.</summary>
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>Files to choose in the next file dialogs, in order.</summary>
+    Public ReadOnly Files As New Queue(Of String)
     Private ReadOnly watcher As New Timer With {.Interval = 50}
     Private ReadOnly shown As New List(Of Form)
 
@@ -24,6 +26,11 @@ Public Class Harness
 
     Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "DialogForm" AndAlso f.Visible AndAlso Files.Count > 0 Then
+                Dim dialog = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), ComboBox).Text = Files.Dequeue()
+                CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), Button).PerformClick()
+            End If
             If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
             Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
             Dim buttons = f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).ToString()

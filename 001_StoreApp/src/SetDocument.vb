@@ -55,8 +55,8 @@ Public Class SetDocumentIssue
         f.Filter = "Image Files|*.jpg;*.jpeg;*.png;*.bmp;*.gif|All Files|*.*"
         If f.ShowDialog() = DialogResult.OK Then
             Try
-                Using img As Image = Image.FromFile(f.FileName)
-                    img.Save(docFile(), System.Drawing.Imaging.ImageFormat.Jpeg)
+                Using img As Image = Image.FromFile(f.FileName), fs As New System.IO.FileStream(docFile(), System.IO.FileMode.Create)
+                    img.Save(fs, System.Drawing.Imaging.ImageFormat.Jpeg)
                 End Using
                 showDoc()
             Catch ex As Exception

@@ -339,10 +339,11 @@ Partial Public Class MainMenu
                             ElseIf qq = 0 And Not pp = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & pp & ",OpenCredit=0"
                             Else
-                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & pp & ",OpenCredit=" & qq
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
                             cmd = New OleDb.OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("?", dt)
+                            If st.EndsWith("OpenCredit=?") Then cmd.Parameters.AddWithValue("?", pp) : cmd.Parameters.AddWithValue("?", qq)
                             cmd.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
@@ -469,10 +470,11 @@ Partial Public Class MainMenu
                             ElseIf qq = 0 And Not pp = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & pp & ",OpenCredit=0"
                             Else
-                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & pp & ",OpenCredit=" & qq
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
                             cmd = New OleDb.OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("?", dt)
+                            If st.EndsWith("OpenCredit=?") Then cmd.Parameters.AddWithValue("?", pp) : cmd.Parameters.AddWithValue("?", qq)
                             cmd.ExecuteNonQuery()
                         End If
                     Catch ex As Exception

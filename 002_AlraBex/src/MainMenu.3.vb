@@ -120,10 +120,11 @@ Partial Public Class MainMenu
                         ElseIf Crd = 0 And Open <> 0 Then
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Open & ",OpenCredit=0"
                         Else
-                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & Open & ",OpenCredit=" & Crd
+                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=?,OpenCredit=?"
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@OpenDate", OpId)
+                        If st.EndsWith("OpenCredit=?") Then cmd.Parameters.AddWithValue("?", Open) : cmd.Parameters.AddWithValue("?", Crd)
                         cmd.ExecuteNonQuery()
                     End If
                 Catch ex As Exception
@@ -288,10 +289,11 @@ Partial Public Class MainMenu
                         ElseIf Crd = 0 And Open <> 0 Then
                             st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & Open & ",OpenCredit=0"
                         Else
-                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=" & Open & ",OpenCredit=" & Crd
+                            st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=?,OpenCredit=?"
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@OpenDate", OpId)
+                        If st.EndsWith("OpenCredit=?") Then cmd.Parameters.AddWithValue("?", Open) : cmd.Parameters.AddWithValue("?", Crd)
                         cmd.ExecuteNonQuery()
                     End If
                 Catch ex As Exception

@@ -21,8 +21,10 @@ Partial Public Class PurchaseCMR
             fna.Text = ds1.Tables("cha").Rows(0).Item(7).ToString
             fadd.Text = ds1.Tables("cha").Rows(0).Item(8).ToString
             vno.Text = ds1.Tables("cha").Rows(0).Item(9).ToString
-            st = "select  * from CMRPaddyItem where Receipt_NO=" & ds1.Tables("cha").Rows(0).Item(0).ToString
-            showItem(st)
+            st = "select  * from CMRPaddyItem where Receipt_NO=?"
+            adp = New OleDbDataAdapter(st, cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", ds1.Tables("cha").Rows(0).Item(0))
+            showItemRows(adp)
 
         Catch ex As Exception
             MsgBox(" Selection Error" & ex.ToString)
@@ -83,8 +85,10 @@ Partial Public Class PurchaseCMR
             cmd.Parameters.AddWithValue("?", vno.Text)
             cmd.ExecuteNonQuery()
 
-            st = "select  * from CMRPaddyITEM where Receipt_NO=" & CDbl(rNo.Text)
-            showItem(st)
+            st = "select  * from CMRPaddyITEM where Receipt_NO=?"
+            adp = New OleDbDataAdapter(st, cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", CDbl(rNo.Text))
+            showItemRows(adp)
             ' The seller's ledger is posted again with the new receipt total, as Save Item does.
             finalS_Click(sender, e)
         Catch ex As Exception

@@ -179,9 +179,6 @@ Public Class PurchasePaddysReportTests
         Using h As New Harness
             Dim f = Opened(h)
             h.Click(f.Button20)
-            Assert.Empty(h.Messages)
-            Directory.CreateDirectory("D:")
-            h.Click(f.Button20)
             Dim written = File.ReadAllText("D:/PurchaseReport=01-12-2026 To 31-12-2026.pdf")
             Assert.Contains("ALL Purchase Detail Report", written)
             Assert.Contains("Successfully Saved :D:\PurchaseReport=01-12-2026 To 31-12-2026.pdf", h.Messages)

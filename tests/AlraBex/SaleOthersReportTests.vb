@@ -276,9 +276,6 @@ Public Class SaleOthersReportTests
         Using h As New Harness
             Dim f = Opened(h)
             h.Click(f.Button20)
-            Assert.Empty(h.Messages)
-            Directory.CreateDirectory("D:")
-            h.Click(f.Button20)
             Assert.Contains("ALL Sale Detail Report", File.ReadAllText("D:/SaleReport=01-12-2026 To 31-12-2026.pdf"))
             Assert.Contains("Successfully Saved :D:\SaleReport=01-12-2026 To 31-12-2026.pdf", h.Messages)
             f.cBuy.Text = "Ramesh"

@@ -47,10 +47,12 @@ Public Class IssueTests
             f.iBy.Text = "Ramesh"
             f.tno.Text = "OD-02-1234"
             h.Click(f.saveMast)
+            h.Click(f.saveMast)
             Dim rows = h.Query("select * from Issue_Master")
             Assert.Equal(1, rows.Rows.Count)
             Assert.Equal({"1", f.cdat.Text, "Site A", "Ramesh", "OD-02-1234"}, rows.Rows(0).ItemArray.Take(5).Select(Function(v) v.ToString()))
-            Assert.Contains("Successful.", h.Messages)
+            Assert.Equal("Successful.", h.Messages(0))
+            Assert.StartsWith("Duplicate Data. ", h.Messages(1))
         End Using
     End Sub
 
@@ -281,12 +283,21 @@ Public Class IssueTests
     End Sub
 
     <Fact>
-    Public Sub ScannedDocumentOpensForTheIssueNumber()
+    Public Sub ScannedDocumentKeepsTheChosenImageForTheIssue()
         Using h As New Harness
             Dim f = h.Open(New Issue)
             h.Click(f.saveDocu)
-            Assert.Equal("1", h.OpenForms(Of SetDocumentIssue)().Single().bno)
-            Assert.True(Directory.Exists(Path.Combine(Application.StartupPath, "Photo")))
+            Dim d = h.OpenForms(Of SetDocumentIssue)().Single()
+            Assert.Equal("1", d.bno)
+            File.Delete(Path.Combine(Application.StartupPath, "Photo", "Issue_1.jpg"))
+            ' In a folder of its own: Mono's file dialog hangs when Open is pressed while it makes thumbnails of the images it lists.
+            Using scan As New Bitmap(40, 30)
+                scan.Save(Directory.CreateDirectory("scans").FullName & "/scan.png", Imaging.ImageFormat.Png)
+            End Using
+            h.Files.Enqueue(Path.GetFullPath("scans/scan.png"))
+            h.Click(d.choose)
+            Assert.Empty(h.Messages)
+            Assert.Equal(New Size(40, 30), d.pic.Image.Size)
         End Using
     End Sub
 End Class
