@@ -1,4 +1,4 @@
-' Forms that only AlraBex opens and no file holds: each has only the members its callers use, as
+' Forms that only AlraBex opens: each has only the members its callers use, as
 ' plain controls placed so the callers' settings show.
 Imports System.Data.OleDb
 

@@ -1,5 +1,5 @@
 ' PLdisplay's Add/Remove buttons of the cost, salary, expense and bank lists (PLCost, PLSalary, PLExp, PLBank),
-' Remove PL A/c, and the row click of their grids, which nothing handled.
+' Remove PL A/c, and the row click of their grids.
 Partial Public Class PLdisplay
     Inherits System.Windows.Forms.Form
 

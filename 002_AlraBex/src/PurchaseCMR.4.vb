@@ -1,5 +1,4 @@
-' PurchaseCMR's handlers for the controls nothing handled: receipt look-up, commodity list, delete, update,
-' New Commo. (adapted from PurchasePaddysReport.3/.4.vb and SaleOthersReport's counterparts).
+' PurchaseCMR: receipt look-up, commodity list, New Commo., item and receipt delete, update.
 Imports System.Data.OleDb
 Partial Public Class PurchaseCMR
     Inherits System.Windows.Forms.Form

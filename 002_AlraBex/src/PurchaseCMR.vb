@@ -331,9 +331,7 @@ Partial Public Class PurchaseCMR
         PurchasePaddysReport.VoucherSave(vno, rdat)
     End Sub
 
-    ' The CMR share of finalS_Click (PurchasePaddysReport.3.vb:341): the seller's ledger gets the receipt total
-    ' (gamt) as its Purchase Journal credit. That copy's other steps read PaddyMaster and NTb, uCh, kExp, adv,
-    ' OtherAmt, which this form has not.
+    ' The seller's ledger gets the receipt total (gamt) as its Purchase Journal credit.
     Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click
         Try
             If cn.State = ConnectionState.Closed Then

@@ -1,5 +1,4 @@
-' PurchasePaddys: the handlers nothing wired (Load, look-ups, calculators, receipt open/update/delete,
-' final save, memo print, listings), joined from PurchasePaddysReport.3/.4 or written for this form.
+' PurchasePaddys: Load, look-ups, calculators, receipt open/update/delete, final save, memo print, listings.
 Imports System.Data.OleDb
 Partial Public Class PurchasePaddys
     Inherits System.Windows.Forms.Form
@@ -196,23 +195,15 @@ Partial Public Class PurchasePaddys
         rShEx.Text = rd22.Text
     End Sub
 
-    Private Sub rShExRat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rShExRat.Leave
+    Private Sub rShExRat_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rShExRat.Leave, rShExAmt.Click
         Try
-            rShExAmt.Text = Format(rShExRat.Text * rShExQt.Text, "0.00")
+            rShExAmt.Text = Format(CDbl(rShExRat.Text) * CDbl(rShExQt.Text), "0.00")
         Catch ex As Exception
             MsgBox("Wrond Data Input.")
         End Try
     End Sub
 
     Private Sub rShExRat_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rShExRat.TextChanged
-    End Sub
-
-    Private Sub rShExAmt_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles rShExAmt.Click
-        Try
-            rShExAmt.Text = Format(CDbl(rShExRat.Text) * CDbl(rShExQt.Text), "0.00")
-        Catch ex As Exception
-            MsgBox("Wrond Data Input.")
-        End Try
     End Sub
 
     Private Sub rShExAmt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rShExAmt.TextChanged
@@ -299,26 +290,8 @@ Partial Public Class PurchasePaddys
     Private Sub dele_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele.Click
         If rNo.Text = "" Or Val(vno.Text) = 0 Then MsgBox("Receipt Not Selected.") : Exit Sub
         If MessageBox.Show("Confirm Delete Receipt No. " & rNo.Text & "?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No Then Exit Sub
-        deleteLedgerEntry(Val(vno.Text))
+        PurchasePaddysReport.deleteLedgerEntry(Val(vno.Text))
         new_inv_Click(sender, e)
-    End Sub
-
-    Sub deleteLedgerEntry(ByVal vn As Integer)
-        Try
-            If cn.State = ConnectionState.Closed Then cn.Open()
-            For i = 0 To tables.Length - 1
-                Try
-                    st = "delete from " & tables(i) & " where VNo=" & vn
-                    cmd = New OleDbCommand(st, cn)
-                    cmd.ExecuteNonQuery()
-                Catch ex As Exception
-
-                End Try
-            Next
-        Catch ex As Exception
-        Finally
-            cn.Close()
-        End Try
     End Sub
 
     Private Sub finalS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles finalS.Click

@@ -101,7 +101,7 @@ Partial Public Class PurchasePaddysReport
     Private Sub rShExAmt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rShExAmt.TextChanged
 
     End Sub
-    Sub deleteLedgerEntry(ByVal vn As Integer)
+    Shared Sub deleteLedgerEntry(ByVal vn As Integer)
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             ' Each table is deleted separately. A failure on one is ignored and the loop goes on
