@@ -53,7 +53,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class ReportDefinition
-        Public ReadOnly Property Sections As New List(Of Section) From {New Section, New Section, New Section, New Section, New Section}
+        Public ReadOnly Property Sections As New List(Of Section)
     End Class
 
     Public Class ReportDocument
@@ -128,13 +128,6 @@ Namespace CrystalDecisions.Windows.Forms
                 Dim report = TryCast(value, CrystalDecisions.CrystalReports.Engine.ReportDocument)
                 view.DataSource = If(report Is Nothing, Nothing, report.Table)
             End Set
-        End Property
-
-        ''' <summary>The grid that shows the report's rows.</summary>
-        Public ReadOnly Property Grid As DataGridView
-            Get
-                Return view
-            End Get
         End Property
     End Class
 End Namespace

@@ -15,8 +15,6 @@ Public Class OleDbConnection
     Inherits DbConnection
     Private _cs As String
     Friend Inner As SqliteConnection
-    Public Sub New()
-    End Sub
     Public Sub New(connectionString As String)
         _cs = connectionString
     End Sub
@@ -131,27 +129,12 @@ Public Class OleDbParameterCollection
     Public Sub AddWithValue(parameterName As String, value As Object)
         Values.Add(value)
     End Sub
-    Public ReadOnly Property Count As Integer
-        Get
-            Return Values.Count
-        End Get
-    End Property
-    Default Public ReadOnly Property Item(index As Integer) As Object
-        Get
-            Return Values(index)
-        End Get
-    End Property
-    Public Sub Clear()
-        Values.Clear()
-    End Sub
 End Class
 
 Public Class OleDbCommand
     Inherits DbCommand
     Private _conn As OleDbConnection
     Private ReadOnly _params As New OleDbParameterCollection
-    Public Sub New()
-    End Sub
     Public Sub New(cmdText As String, connection As OleDbConnection)
         CommandText = cmdText
         _conn = connection
@@ -244,16 +227,12 @@ End Class
 Namespace OleDb
     Public Class OleDbCommand
         Inherits Global.OleDbCommand
-        Public Sub New()
-        End Sub
         Public Sub New(cmdText As String, connection As Global.OleDbConnection)
             MyBase.New(cmdText, connection)
         End Sub
     End Class
     Public Class OleDbDataAdapter
         Inherits Global.OleDbDataAdapter
-        Public Sub New()
-        End Sub
         Public Sub New(selectCommandText As String, selectConnection As Global.OleDbConnection)
             MyBase.New(selectCommandText, selectConnection)
         End Sub
@@ -270,7 +249,7 @@ Friend Module Jet
     Private ReadOnly Lexer As New Regex("'(?:[^']|'')*'|\[[^\]]*\]|[\w]+|\s+|<>|<=|>=|.", RegexOptions.Singleline)
     ' Jet's functions that the program's SQL uses, with their SQLite names.
     Private ReadOnly Functions As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-        {"sum", "sum"}, {"count", "count"}, {"max", "max"}, {"min", "min"}, {"avg", "avg"},
+        {"sum", "sum"}, {"count", "count"}, {"max", "max"}, {"avg", "avg"},
         {"cdate", "cdate"}, {"format", "format"}, {"val", "val"}, {"ucase", "upper"}}
     Private ReadOnly NotFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "in", "values", "exists", "not", "and", "or", "select", "from", "where", "on", "as", "like",
@@ -278,8 +257,8 @@ Friend Module Jet
     ' Jet's column types in CREATE TABLE, with the SQLite type that reads back the same way.
     Private ReadOnly Types As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"text", "TEXT"}, {"char", "TEXT"}, {"varchar", "TEXT"}, {"memo", "TEXT"}, {"longtext", "TEXT"},
-        {"number", "DOUBLE"}, {"double", "DOUBLE"}, {"float", "DOUBLE"}, {"single", "DOUBLE"},
-        {"currency", "DOUBLE"}, {"long", "INTEGER"}, {"integer", "INTEGER"}, {"int", "INTEGER"},
+        {"number", "DOUBLE"}, {"float", "DOUBLE"}, {"single", "DOUBLE"},
+        {"currency", "DOUBLE"}, {"long", "INTEGER"}, {"int", "INTEGER"},
         {"short", "INTEGER"}, {"byte", "INTEGER"}, {"yesno", "INTEGER"}, {"bit", "INTEGER"},
         {"datetime", "DATETIME"}, {"date", "DATETIME"}}
 

@@ -80,6 +80,13 @@ Public Class Harness
         End Using
     End Sub
 
+    ''' <summary>Lays down a ledger as made by the user: its row in Ledger and its own entries table L&lt;id&gt;.</summary>
+    Public Sub Ledger(id As Integer, name As String, group As String, Optional address As String = "", Optional head As String = "",
+                      Optional openDate As String = "01-04-2025", Optional openDebit As Double = 0, Optional openCredit As Double = 0)
+        Execute("insert into Ledger values(?,?,?,'','',?,?,?,?,?)", id, name, group, head, address, openDate, openDebit, openCredit)
+        Execute("create table L" & id & " (vNo number, vDate text, DrCr text, Lname text, vType text, Debit number, Credit number, Remark text)")
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
@@ -91,16 +98,16 @@ Public Class Harness
 
     ''' <summary>
     ''' Raises a control's event as the user's action does where PerformClick cannot reach it (a ComboBox or menu item
-    ''' clicked, a grid cell double-clicked, a button of a form not shown): onEvent names the control's On... method.
+    ''' clicked, a grid cell double-clicked, a field left, a hidden button or one of a form not shown): onEvent names the control's On... method.
     ''' </summary>
     Public Sub Raise(control As Object, onEvent As String, Optional e As EventArgs = Nothing)
         e = If(e, EventArgs.Empty)
         control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Clicks a cell of a grid, as a user does.</summary>
     Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
         Raise(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
-        Application.DoEvents()
     End Sub
 End Class

@@ -6,24 +6,15 @@ Imports Xunit
 Imports AlraBex
 
 Public Class AlraBexMainMenuTests
-    ''' <summary>Clicks a button or menu item of a menu that is never shown (its Load would end the process).</summary>
-    Private Shared Sub ClickOn(m As MainMenu, name As String)
-        Dim c = GetType(MainMenu).GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(m)
-        c.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
+    ' The menu is never shown (its Load would end the process): its buttons and menu items are clicked with h.Raise.
     Private Shared Function Report(h As Harness) As DataTable
         Return CType(h.OpenForms(Of RepotPRINT)().Last().CRV1.ReportSource, ReportDocument).Table
     End Function
 
     ''' <summary>A buyer with credit sales (and a cash sale, left out) and a paddy seller, each with a ledger.</summary>
     Private Shared Sub LayParties(h As Harness, buyerOpenCredit As Double, sellerOpenDebit As Double)
-        h.Execute("insert into Ledger values(12,'Ravi Traders','Sundry Debtors','','','','','01-04-2025',1000,?)", buyerOpenCredit)
-        h.Execute("insert into Ledger values(13,'Gopal Paddy','Sundry Creditors','','','','','01-04-2025',?,500)", sellerOpenDebit)
-        For Each id In {12, 13}
-            h.Execute("create table L" & id & " (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
-        Next
+        h.Ledger(12, "Ravi Traders", "Sundry Debtors", openDebit:=1000, openCredit:=buyerOpenCredit)
+        h.Ledger(13, "Gopal Paddy", "Sundry Creditors", openDebit:=sellerOpenDebit, openCredit:=500)
         h.Execute("insert into L12 values(1,'05-05-2025','Dr','Sale','Sale',5000,0,'')")
         h.Execute("insert into L12 values(2,'20-05-2025','Cr','Cash','Receipt',0,2000,'')")
         h.Execute("insert into L13 values(3,'06-05-2025','Cr','Paddy Purchase','Purchase',0,8000,'')")
@@ -85,7 +76,7 @@ Public Class AlraBexMainMenuTests
                 Dim want = line.Split("|"c)
                 Dim before = Application.OpenForms.Cast(Of Form).ToList()
                 dialogs.Clear()
-                ClickOn(m, want(0))
+                h.Raise(GetType(MainMenu).GetProperty(want(0), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(m), "OnClick")
                 Dim opened = Application.OpenForms.Cast(Of Form).Except(before).Concat(dialogs).ToList()
                 Assert.True(opened.Count = 1, want(0) & " opened " & opened.Count & " forms")
                 Assert.Equal(want(1) & "|" & want(2), opened(0).GetType().Name & "|" & opened(0).Text)
@@ -102,7 +93,7 @@ Public Class AlraBexMainMenuTests
         Using h As New Harness, m As New MainMenu
             h.Execute("insert into PASSWORD values('1','admin','a','admin','y')")
             h.Execute("insert into PASSWORD values('2','clerk','c','user','y')")
-            ClickOn(m, "RefreshToolStripMenuItem")
+            h.Raise(m.RefreshToolStripMenuItem, "OnClick")
             Assert.Equal({"n", "n"}, h.Query("select useStatus from PASSWORD").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
             Assert.Contains("Refreshing Done.", h.Messages)
         End Using
@@ -116,7 +107,7 @@ Public Class AlraBexMainMenuTests
             For Each f In {"StoreApp.exe", "AlraBex.exe", "Stubs.dll", "Mono.Data.Sqlite.dll", "Store.sql"}
                 File.Copy(Path.Combine(bin, f), f)
             Next
-            ClickOn(m, "Button57")
+            h.Raise(m.Button57, "OnClick")
             ' The started program shows the expiry notice and waits there: wait for it, find the child, end it.
             Assert.NotEqual("", StartTests.XDoTool("search --sync --onlyvisible --name ""^Developer$"""))
             Dim started = Directory.GetDirectories("/proc").Select(Function(d) Path.GetFileName(d)).Where(Function(id)
@@ -140,7 +131,7 @@ Public Class AlraBexMainMenuTests
     Public Sub StatementOfAllPartiesShowsDebitAndCredit()
         Using h As New Harness, m As New MainMenu
             LayParties(h, 0, 0)
-            ClickOn(m, "Button69")
+            h.Raise(m.Button69, "OnClick")
             Dim rows = Report(h).Rows
             Assert.Equal(2, rows.Count)
             Assert.Equal({"Gopal Paddy", "pay", "8500", "3000", "5500"}, {rows(0)("Buyer"), rows(0)("BrandName"), rows(0)("OtherChargeAmt"), rows(0)("OtherChargeAmt2"), rows(0)("NetAmount")}.Select(Function(v) v.ToString()))
@@ -154,7 +145,7 @@ Public Class AlraBexMainMenuTests
     Public Sub ReceivablesShowTheBuyersBalances()
         Using h As New Harness, m As New MainMenu
             LayParties(h, 0, 0)
-            ClickOn(m, "Button72")
+            h.Raise(m.Button72, "OnClick")
             Dim board = h.OpenForms(Of DashBoardSelect)().Single()
             Assert.Equal("DashBoard - Receivables", board.Text)
             Assert.Equal(1, board.dg1.Rows.Count)
@@ -169,7 +160,7 @@ Public Class AlraBexMainMenuTests
     Public Sub PayablesShowTheSellersBalances()
         Using h As New Harness, m As New MainMenu
             LayParties(h, 0, 0)
-            ClickOn(m, "Button73")
+            h.Raise(m.Button73, "OnClick")
             Dim board = h.OpenForms(Of DashBoardSelect)().Single()
             Assert.Equal("DashBoard - Payables", board.Text)
             Assert.Equal(1, board.dg1.Rows.Count)
@@ -184,12 +175,12 @@ Public Class AlraBexMainMenuTests
     Public Sub OpeningOnBothSidesCountsOnceInEveryStatement()
         Using h As New Harness, m As New MainMenu
             LayParties(h, 300, 200)
-            ClickOn(m, "Button69")
+            h.Raise(m.Button69, "OnClick")
             Dim rows = Report(h).Rows
             Assert.Equal({"5300", "3700"}, {rows(0)("NetAmount"), rows(1)("Amount")}.Select(Function(v) v.ToString()))
-            ClickOn(m, "Button72")
+            h.Raise(m.Button72, "OnClick")
             Assert.Equal("3700", Report(h).Rows(0)("Amount").ToString())
-            ClickOn(m, "Button73")
+            h.Raise(m.Button73, "OnClick")
             Assert.Equal("5300", Report(h).Rows(0)("NetAmount").ToString())
         End Using
     End Sub
@@ -198,7 +189,7 @@ Public Class AlraBexMainMenuTests
     <Fact>
     Public Sub ExitEndsTheProgram()
         If Environment.GetEnvironmentVariable("MAINMENU_EXIT_CHILD") = "1" Then
-            ClickOn(New MainMenu, "EXITToolStripMenuItem1")
+            Call New Harness().Raise(New MainMenu().EXITToolStripMenuItem1, "OnClick")
             Return
         End If
         Dim args = String.Format("""{0}"" ""{1}"" -noshadow -method ""*.AlraBexMainMenuTests.ExitEndsTheProgram""", Environment.GetCommandLineArgs()(0), GetType(AlraBexMainMenuTests).Assembly.Location)

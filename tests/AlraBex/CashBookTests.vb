@@ -65,12 +65,9 @@ Public Class CashBookTests
     <Fact>
     Public Sub ExpenditureSummariesListEachHead()
         Using h As New Harness
-            h.Execute("insert into Ledger values(12,'Electric Expenses','Indirect Expenses','','','Power','','01-04-2025',0,0)")
-            h.Execute("insert into Ledger values(13,'Mill Expenses','Indirect Expenses','','','Power','','01-04-2025',0,0)")
-            h.Execute("insert into Ledger values(14,'SBI C/A','Cash & Bank Balances','','','','','01-04-2025',0,0)")
-            For Each id In {12, 13}
-                h.Execute("create table L" & id & " (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
-            Next
+            h.Ledger(12, "Electric Expenses", "Indirect Expenses", head:="Power")
+            h.Ledger(13, "Mill Expenses", "Indirect Expenses", head:="Power")
+            h.Ledger(14, "SBI C/A", "Cash & Bank Balances")
             h.Execute("insert into L12 values(1,'10-05-2025','Dr','Cash','Payment',500,0,'')")
             h.Execute("insert into L12 values(2,'12-05-2025','Dr','SBI C/A','Payment',300,0,'')")
             h.Execute("insert into L12 values(3,'15-05-2025','Dr','Ravi Traders','Journal',200,0,'')")
@@ -85,7 +82,7 @@ Public Class CashBookTests
             Dim wants = {"Electric Expenses=500,Mill Expenses=100", "Electric Expenses=800,Mill Expenses=100", "Electric Expenses=200", "Power=600", "Electric Expenses=500,Mill Expenses=100"}
             For i = 0 To buttons.Length - 1
                 ' Button5 is hidden in the designer, so no click reaches it; its Click is raised instead.
-                If buttons(i).Visible Then h.Click(buttons(i)) Else GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(buttons(i), {EventArgs.Empty})
+                If buttons(i).Visible Then h.Click(buttons(i)) Else h.Raise(buttons(i), "OnClick")
                 Dim t = Report(h)
                 Assert.Equal(buttons(i).Name & "|" & wants(i), buttons(i).Name & "|" & String.Join(",", t.Rows.Cast(Of DataRow).Select(Function(r) r("Buyer") & "=" & r("NetAmt"))))
                 Assert.All(t.Rows.Cast(Of DataRow), Sub(r) Assert.Equal("01-05-2025 To 31-05-2025", r("BrandName")))

@@ -3,11 +3,6 @@ Imports Xunit
 Imports AlraBex
 
 Public Class CashRecExpVehicleTests
-    Private Shared Sub AddLedger(h As Harness, id As Integer, name As String)
-        h.Execute("insert into Ledger values(?,?,'Indirect Expenses','','','','','01-04-2025',0,0)", id, name)
-        h.Execute("create table L" & id & " (vNo Integer, vDate Text(50), DrCr Text(10), Lname Text(255), vType Text(50), Debit Double, Credit Double, Remark Text(255))")
-    End Sub
-
     Private Shared Function Entry(h As Harness, vehicle As String, category As String, income As Boolean, amount As String, day As Date) As CashRecExpVehicle
         Dim f = h.Open(New CashRecExpVehicle)
         f.dDat.Value = day
@@ -24,7 +19,7 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub LoadListsTheLedgersAndTheVehiclesWithEntries()
         Using h As New Harness
-            AddLedger(h, 12, "Truck Hire")
+            h.Ledger(12, "Truck Hire", "Indirect Expenses")
             h.Execute("insert into VehicleTran values(1,'05-05-2025','Dr','OD-02-9','income',100,0,'','Truck Hire')")
             h.Execute("insert into VehicleTran values(2,'06-05-2025','Dr','OD-02-1','expense',0,50,'','Truck Hire')")
             h.Execute("insert into VehicleTran values(3,'07-05-2025','Dr','OD-02-9','income',100,0,'','Truck Hire')")
@@ -38,7 +33,7 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub SaveWritesTheVehicleTheCashAndTheCategoryLedger()
         Using h As New Harness
-            AddLedger(h, 12, "Truck Hire")
+            h.Ledger(12, "Truck Hire", "Indirect Expenses")
             Dim f = Entry(h, "OD-02-1234", "Truck Hire", True, "500", New Date(2025, 5, 5))
             Assert.Equal({"1|05-05-2025"}, h.Rows("select * from Voucher"))
             Assert.Equal({"1|05-05-2025|Dr|OD-02-1234|income|500|0|trip|Truck Hire"}, h.Rows("select * from VehicleTran"))
@@ -53,7 +48,7 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub AnExpensePaysFromCashIntoTheCategory()
         Using h As New Harness
-            AddLedger(h, 12, "Diesel")
+            h.Ledger(12, "Diesel", "Indirect Expenses")
             Entry(h, "OD-02-1234", "Diesel", False, "300", New Date(2025, 5, 5))
             Assert.Equal({"1|05-05-2025|Dr|OD-02-1234, Diesel|Payment|0|300|trip"}, h.Rows("select * from L8"))
             Assert.Equal({"1|05-05-2025|Cr|OD-02-1234|Payment|300|0|trip"}, h.Rows("select * from L12"))
@@ -63,7 +58,7 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub SaveRefusesAnUnknownLedgerAMissingTypeOrAnEmptyAmount()
         Using h As New Harness
-            AddLedger(h, 12, "Diesel")
+            h.Ledger(12, "Diesel", "Indirect Expenses")
             Entry(h, "OD-02-1234", "Petrol", False, "300", Today)
             Dim f = Entry(h, "OD-02-1234", "Diesel", False, "", Today)
             f.rd22.Checked = False
@@ -77,7 +72,7 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub DeleteRemovesTheEntryFromEveryTable()
         Using h As New Harness
-            AddLedger(h, 12, "Truck Hire")
+            h.Ledger(12, "Truck Hire", "Indirect Expenses")
             Dim f = Entry(h, "OD-02-1234", "Truck Hire", True, "500", New Date(2025, 5, 5))
             h.ClickCell(f.dg1, 0, 0)
             h.Click(f.dele)
@@ -91,8 +86,8 @@ Public Class CashRecExpVehicleTests
     <Fact>
     Public Sub DisplaysListTheCashLedgerThePeriodAVehicleAndALedger()
         Using h As New Harness
-            AddLedger(h, 12, "Truck Hire")
-            AddLedger(h, 13, "Diesel")
+            h.Ledger(12, "Truck Hire", "Indirect Expenses")
+            h.Ledger(13, "Diesel", "Indirect Expenses")
             Entry(h, "OD-02-1", "Truck Hire", True, "500", New Date(2025, 4, 30))
             Entry(h, "OD-02-1", "Truck Hire", True, "400", New Date(2025, 5, 5))
             Entry(h, "OD-02-2", "Diesel", False, "150", New Date(2025, 5, 6))

@@ -3,11 +3,6 @@ Imports Xunit
 Imports AlraBex
 
 Public Class DebitNoteTests
-    Private Shared Sub AddParty(h As Harness)
-        h.Execute("insert into Ledger values(12,'Ram Traders','Sundry Debtors','','','','Cuttack','01-04-2025',0,0)")
-        h.Execute("create table L12 (vNo Integer, vDate Text(50), DrCr Text(10), Lname Text(255), vType Text(50), Debit Double, Credit Double, Remark Text(255))")
-    End Sub
-
     Private Shared Function Note(h As Harness, amount As String, day As Date) As DebitNote
         Dim f = h.Open(New DebitNote)
         f.pSup.Text = "Ram Traders"
@@ -23,7 +18,7 @@ Public Class DebitNoteTests
     <Fact>
     Public Sub SaveWritesTheVoucherAndBothLedgers()
         Using h As New Harness
-            AddParty(h)
+            h.Ledger(12, "Ram Traders", "Sundry Debtors", "Cuttack")
             Dim f = Note(h, "250", New Date(2025, 5, 5))
             Assert.Equal({"1|05-05-2025"}, h.Rows("select * from Voucher"))
             Assert.Equal({"1|05-05-2025|Dr|Ram Traders|Debit Note|0|250|undercharged"}, h.Rows("select * from L4"))
@@ -37,7 +32,7 @@ Public Class DebitNoteTests
     <Fact>
     Public Sub SaveRefusesAnEmptyAmountOrAnUnknownLedger()
         Using h As New Harness
-            AddParty(h)
+            h.Ledger(12, "Ram Traders", "Sundry Debtors", "Cuttack")
             Dim f = Note(h, "", New Date(2025, 5, 5))
             f.adjAmt.Text = "100" : f.rBuy.Text = "Nobody"
             h.Click(f.Button2)
@@ -70,7 +65,7 @@ Public Class DebitNoteTests
     <Fact>
     Public Sub DeleteRemovesBothLedgerRowsAndTheVoucher()
         Using h As New Harness
-            AddParty(h)
+            h.Ledger(12, "Ram Traders", "Sundry Debtors", "Cuttack")
             Dim f = Note(h, "250", New Date(2025, 5, 5))
             f.pSup.Text = ""
             h.ClickCell(f.dg1, 0, 0)

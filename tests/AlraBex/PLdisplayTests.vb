@@ -1,15 +1,9 @@
 Imports System.IO
-Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 Imports Xunit
 Imports AlraBex
 
 Public Class PLdisplayTests
-    Private Shared Sub Ledger(h As Harness, id As Integer, name As String, group As String, head As String)
-        h.Execute("insert into Ledger values(?,?,?,'','',?,'','01-04-2025',0,0)", id, name, group, head)
-        h.Execute("create table L" & id & " (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
-    End Sub
-
     Private Shared Sub Entry(h As Harness, id As Integer, vNo As Integer, vDate As String, name As String, vType As String, debit As Double, credit As Double)
         h.Execute("insert into L" & id & " values(?,?,'',?,?,?,?,'')", vNo, vDate, name, vType, debit, credit)
     End Sub
@@ -18,11 +12,6 @@ Public Class PLdisplayTests
         Return CType(h.OpenForms(Of RepotPRINT)()(n).CRV1.ReportSource, ReportDocument)
     End Function
 
-    Private Shared Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
-        Application.DoEvents()
-    End Sub
-
     Private Shared Sub PaddyReceipt(h As Harness, no As Integer, dat As String, amount As Double)
         h.Execute("insert into PaddyMaster(Receipt_NO,Receipt_Dat,Seller) values(?,?,'Ram')", no, dat)
         h.Execute("insert into PaddyItem(Receipt_NO,Commodity,Bags,Qty,Rate,Amount,UnderPaddy) values(?,'PADDY_A',10,5,2000,?,'PADDY_A')", no, amount)
@@ -30,12 +19,12 @@ Public Class PLdisplayTests
 
     ' The cash and bank ledgers the summaries read: dp11..dp22 is 01-04-2025 to 30-06-2025.
     Private Shared Sub CashAndBank(h As Harness)
-        Ledger(h, 20, "Salary Exp", "Indirect Expenses", "Staff")
+        h.Ledger(20, "Salary Exp", "Indirect Expenses", head:="Staff")
         Entry(h, 8, 3, "01-03-2025", "Salary Exp", "Receipt", 800, 0)
         Entry(h, 8, 1, "10-05-2025", "Salary Exp", "Payment", 0, 5000)
         Entry(h, 8, 2, "12-05-2025", "MILL OWNER A/c", "Receipt", 9000, 0)
         Entry(h, 6, 2, "12-05-2025", "Cash", "Receipt", 0, 9000)
-        Ledger(h, 30, "SBI-C/A, 123", "Bank Accounts", "")
+        h.Ledger(30, "SBI-C/A, 123", "Bank Accounts")
         h.Execute("insert into BankMaster values(30,'SBI-C/A, 123','C/A','SBI','Main','123')")
         Entry(h, 30, 4, "13-05-2025", "Salary Exp", "Receipt Journal", 1200, 0)
     End Sub
@@ -49,7 +38,7 @@ Public Class PLdisplayTests
     Public Sub ProfitAndLossIsSavedToPLpintAndPrinted()
         Using h As New Harness
             PaddyReceipt(h, 1, "15-06-2025", 10000)
-            Ledger(h, 20, "Salary Exp", "Indirect Expenses", "Staff")
+            h.Ledger(20, "Salary Exp", "Indirect Expenses", head:="Staff")
             Entry(h, 20, 1, "10-05-2025", "Cash", "Payment", 5000, 0)
             Dim f = h.Open(New PLdisplay)
             h.Click(f.Button2)
@@ -69,11 +58,11 @@ Public Class PLdisplayTests
         Using h As New Harness
             PaddyReceipt(h, 1, "15-06-2025", 10000)
             PaddyReceipt(h, 2, "20-03-2025", 4000)
-            Ledger(h, 20, "Salary Exp", "Indirect Expenses", "Staff")
+            h.Ledger(20, "Salary Exp", "Indirect Expenses", head:="Staff")
             Entry(h, 20, 1, "10-05-2025", "Cash", "Payment", 5000, 0)
-            Ledger(h, 21, "BAG PURCHASE", "Indirect Expenses", "Bags")
+            h.Ledger(21, "BAG PURCHASE", "Indirect Expenses", head:="Bags")
             Entry(h, 21, 2, "11-05-2025", "Cash", "Payment", 700, 0)
-            Ledger(h, 22, "Rent", "Indirect Expenses", "Rent")
+            h.Ledger(22, "Rent", "Indirect Expenses", head:="Rent")
             Entry(h, 22, 3, "15-03-2025", "Cash", "Payment", 900, 0)
             Dim f = h.Open(New PLdisplay)
             h.Click(f.Button2)
@@ -120,10 +109,10 @@ Public Class PLdisplayTests
     <Fact>
     Public Sub AccountLookUpShowsThePeriodAmountAndHead()
         Using h As New Harness
-            Ledger(h, 20, "Salary Exp", "Indirect Expenses", "Staff")
+            h.Ledger(20, "Salary Exp", "Indirect Expenses", head:="Staff")
             Entry(h, 20, 1, "10-05-2025", "Cash", "Payment", 5000, 0)
             Entry(h, 20, 2, "10-03-2025", "Cash", "Payment", 300, 0)
-            Ledger(h, 30, "SBI-C/A, 123", "Bank Accounts", "")
+            h.Ledger(30, "SBI-C/A, 123", "Bank Accounts")
             Entry(h, 30, 4, "13-05-2025", "Salary Exp", "Receipt Journal", 1200, 0)
             Entry(h, 30, 5, "14-05-2025", "Cash", "Payment Journal", 0, 200)
             Dim f = h.Open(New PLdisplay)
@@ -175,9 +164,9 @@ Public Class PLdisplayTests
     <Fact>
     Public Sub ListButtonsAddAndRemoveAccountsAndARowClickFillsTheFields()
         Using h As New Harness
-            Ledger(h, 20, "Salary Exp", "Indirect Expenses", "Staff")
+            h.Ledger(20, "Salary Exp", "Indirect Expenses", head:="Staff")
             Entry(h, 20, 1, "10-05-2025", "Cash", "Payment", 5000, 0)
-            Ledger(h, 22, "Rent", "Indirect Expenses", "Office")
+            h.Ledger(22, "Rent", "Indirect Expenses", head:="Office")
             Entry(h, 22, 3, "15-05-2025", "Cash", "Payment", 900, 0)
             Dim f = h.Open(New PLdisplay)
             h.Click(f.Button2)
@@ -188,7 +177,7 @@ Public Class PLdisplayTests
             h.Click(f.ExpAdd)
             Assert.Equal({"Rent|900|Office", "Salary Exp|5000|Staff"}, h.Query("select * from PLExp order by AcName").Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)))
             Assert.Equal("(Amt:  5,900.00)", f.totD.Text)
-            ClickCell(f.dg4, 0, 0)
+            h.ClickCell(f.dg4, 0, 0)
             Assert.Equal({"Rent", "900", "Office"}, {f.expAc.Text, f.expAmt.Text, f.lna.Text})
             h.Click(f.ExpRemo)
             Assert.Equal({"Salary Exp"}, h.Query("select AcName from PLExp").Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString()))
@@ -205,7 +194,7 @@ Public Class PLdisplayTests
             Assert.Equal({"Power|300", "Partner A|1000", "SBI-C/A, 123|1200"}, {"PLCost", "PLSalary", "PLBank"}.Select(Function(t) String.Join("|", h.Query("select * from " & t).Rows(0).ItemArray)))
             Assert.Equal({"Power", "Partner A", "SBI-C/A, 123"}, {f.dg2(0, 0).Value, f.dg3(0, 0).Value, f.dg5(0, 0).Value})
             f.costAc.Text = "" : f.salAc.Text = "" : f.BankAc.Text = ""
-            ClickCell(f.dg2, 1, 0) : ClickCell(f.dg3, 1, 0) : ClickCell(f.dg5, 1, 0)
+            h.ClickCell(f.dg2, 1, 0) : h.ClickCell(f.dg3, 1, 0) : h.ClickCell(f.dg5, 1, 0)
             h.Click(f.CostRemo) : h.Click(f.SalRemo) : h.Click(f.BankRemo)
             Assert.Equal({0, 0, 0}, {"PLCost", "PLSalary", "PLBank"}.Select(Function(t) h.Query("select * from " & t).Rows.Count))
         End Using

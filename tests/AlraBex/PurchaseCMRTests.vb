@@ -1,18 +1,12 @@
-Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 Imports Xunit
 Imports AlraBex
 
 Public Class PurchaseCMRTests
-    Private Shared Sub Ledger(h As Harness, id As Integer, name As String, group As String, address As String)
-        h.Execute("insert into Ledger values(?,?,?,'','','',?,'01-04-2025',0,0)", id, name, group, address)
-        h.Execute("create table L" & id & " (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
-    End Sub
-
     ' The seller Ram (ledger 40) and the CMRPADDY commodity, which is also the purchase ledger (41).
     Private Shared Sub SellerAndCommodity(h As Harness)
-        Ledger(h, 40, "Ram", "Sundry Creditors", "Puri")
-        Ledger(h, 41, "CMRPADDY", "Purchase Accounts", "")
+        h.Ledger(40, "Ram", "Sundry Creditors", "Puri")
+        h.Ledger(41, "CMRPADDY", "Purchase Accounts")
         h.Execute("insert into Commo values('CMRPADDY',2300,0,'01-04-2025',0)")
     End Sub
 
@@ -23,12 +17,6 @@ Public Class PurchaseCMRTests
         h.Execute("insert into Voucher values(?,?)", vNo, dat)
         h.Execute("insert into L41 values(?,?,'Cr',?,'Purchase Journal',?,0,'')", vNo, dat, seller, amount)
         h.Execute("insert into L40 values(?,?,'Dr','CMR Paddy','Purchase Journal',0,?,'')", vNo, dat, amount)
-    End Sub
-
-
-    Private Shared Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
-        Application.DoEvents()
     End Sub
 
     Private Shared Sub FillMaster(f As PurchaseCMR)
@@ -104,7 +92,7 @@ Public Class PurchaseCMRTests
             h.Click(f.upMemo)
             f.Panel1.Visible = True
             f.cNam.Text = "" : f.totQ.Text = "0" : f.camt.Text = "0"
-            ClickCell(f.dg1, 2, 0)
+            h.ClickCell(f.dg1, 2, 0)
             Assert.Equal({"CMRPADDY", "29.5", "67850", "1"}, {f.cNam.Text, f.totQ.Text, f.camt.Text, f.rNo.Text})
             f.totQ.Text = "30" : f.camt.Text = "69000"
             h.Click(f.Button4)
@@ -127,23 +115,18 @@ Public Class PurchaseCMRTests
                 c.Focus() : Application.DoEvents()
             Next
             Assert.Equal({"29.5", "59000.00"}, {f.totQ.Text, f.camt.Text})
-            RaiseClick(f.cNam)
+            h.Raise(f.cNam, "OnClick")
             Assert.Equal({"CMRPADDY", "PADDY_B"}, f.cNam.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
             f.cNam.SelectedItem = "PADDY_B"
             Assert.Equal("2100", f.crat.Text)
-            RaiseClick(f.rBuy)
+            h.Raise(f.rBuy, "OnClick")
             f.rBuy.SelectedItem = "Ram"
             Assert.Equal("Puri", f.rAdd.Text)
-            RaiseClick(f.tno)
+            h.Raise(f.tno, "OnClick")
             Assert.Equal({"OD-1"}, f.tno.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
             f.fna.SelectedItem = "Farmer A"
             Assert.Equal("Vill", f.fadd.Text)
         End Using
-    End Sub
-
-    Private Shared Sub RaiseClick(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
     End Sub
 
     <Fact>
@@ -216,7 +199,7 @@ Public Class PurchaseCMRTests
             Dim f = h.Open(New PurchaseCMR)
             h.Click(f.upMemo)
             h.Execute("delete from L40")
-            RaiseClick(f.gamt)
+            h.Raise(f.gamt, "OnClick")
             h.Click(f.finalS)
             Assert.Equal({"1|15-06-2025|Dr|CMR Paddy (Rec.No.-1),Veh-OD-1|Purchase Journal|0|67850|"}, h.Rows("select * from L40"))
             f.tno.Text = "OD-2" : f.lna.Text = "NAFED A/C"

@@ -12,8 +12,7 @@ Public Class PurchasePaddysReportTests
         h.Execute("insert into PaddyMaster values(3,'20-11-2026','Ramesh','Cuttack','OD-02-1234','',0,10,20,50,0,10,20000,3,0,0,0,0,'0.00','')")
         h.Execute("insert into PaddyItem values(3,'PADDY_MOTA',20,10,0,0,0,0,10,2000,20000,3,'PADDY_MOTA')")
         h.Execute("insert into Commo values('PADDY_MOTA',2000,0,'01-04-2026',0)")
-        h.Execute("insert into Ledger values(12,'Ramesh','Sundry Creditors','','','','Cuttack','01-04-2026',0,0)")
-        h.Execute("create table L12 (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
+        h.Ledger(12, "Ramesh", "Sundry Creditors", "Cuttack", openDate:="01-04-2026")
     End Sub
 
     Private Shared Function Opened(h As Harness) As PurchasePaddysReport

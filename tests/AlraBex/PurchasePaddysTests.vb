@@ -1,17 +1,12 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 Imports AlraBex
 
 Public Class PurchasePaddysTests
-    Friend Const LedgerColumns = "(vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)"
-
     ''' <summary>A seller (ledger 20) and a paddy (commodity and ledger 21), with their ledger tables.</summary>
     Friend Shared Sub SellerAndPaddy(h As Harness)
-        h.Execute("insert into Ledger values(20,'Ramesh','Sundry Creditors','','','','Village X','01-04-2025',0,0)")
-        h.Execute("create table L20 " & LedgerColumns)
-        h.Execute("insert into Ledger values(21,'Paddy Swarna','Purchase Accounts','','','','','01-04-2025',0,0)")
-        h.Execute("create table L21 " & LedgerColumns)
+        h.Ledger(20, "Ramesh", "Sundry Creditors", "Village X")
+        h.Ledger(21, "Paddy Swarna", "Purchase Accounts")
         h.Execute("insert into commo values('Paddy Swarna',0,0,'01-04-2025',0)")
     End Sub
 
@@ -23,13 +18,6 @@ Public Class PurchasePaddysTests
         h.Execute("insert into Voucher values(1,'15-02-2026')")
         h.Execute("insert into L20 values(1,'15-02-2026','Dr','Paddy (Rec.No.-1),Veh-OD-02-1234','Purchase Journal',0,100250,'')")
         h.Execute("insert into L21 values(1,'15-02-2026','Cr','Ramesh','Purchase Journal',100000,0,'')")
-    End Sub
-
-    ''' <summary>Raises a control's event as a user's click or leaving the field does.</summary>
-    Friend Shared Sub Raise(control As Control, name As String, Optional args As EventArgs = Nothing)
-        args = If(args, EventArgs.Empty)
-        control.GetType().GetMethod("On" & name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
-        Application.DoEvents()
     End Sub
 
     Private Shared Sub EnterHeader(h As Harness, f As PurchasePaddys, day As Date, seller As String)
@@ -186,18 +174,18 @@ Public Class PurchasePaddysTests
         Using h As New Harness
             Dim f = h.Open(New PurchasePaddys)
             f.TRq.Text = "52" : f.KHq.Text = "1.5" : f.BGq.Text = "0.5" : f.NTb.Text = "80"
-            Raise(f.NetQ, "Click")
+            h.Raise(f.NetQ, "OnClick")
             Assert.Equal({"50.00", "0.62500"}, {f.NetQ.Text, f.ckg.Text})
-            f.cbag.Text = "80" : Raise(f.cbag, "Leave")
-            f.mPer.Text = "2" : Raise(f.mPer, "Leave")
-            f.lpq.Text = "0.5" : Raise(f.lpq, "Leave")
-            f.crat.Text = "2000" : Raise(f.crat, "Leave")
+            f.cbag.Text = "80" : h.Raise(f.cbag, "OnLeave")
+            f.mPer.Text = "2" : h.Raise(f.mPer, "OnLeave")
+            f.lpq.Text = "0.5" : h.Raise(f.lpq, "OnLeave")
+            f.crat.Text = "2000" : h.Raise(f.crat, "OnLeave")
             Assert.Equal({"50.00", "1.00", "25.00", "24", "48000.00"}, {f.cqt.Text, f.mQty.Text, f.lessq.Text, f.NTq.Text, f.camt.Text})
-            f.moisRat.Text = "20" : Raise(f.moisAmt, "Click")
-            f.rShExQt.Text = "2" : f.rShExRat.Text = "12.5" : Raise(f.rShExRat, "Leave")
-            Raise(f.rd11, "Click")
+            f.moisRat.Text = "20" : h.Raise(f.moisAmt, "OnClick")
+            f.rShExQt.Text = "2" : f.rShExRat.Text = "12.5" : h.Raise(f.rShExRat, "OnLeave")
+            h.Raise(f.rd11, "OnClick")
             Assert.Equal({"20.00", "25.00", "Short"}, {f.moisAmt.Text, f.rShExAmt.Text, f.rShEx.Text})
-            f.NTb.Text = "" : Raise(f.NTb, "Leave")
+            f.NTb.Text = "" : h.Raise(f.NTb, "OnLeave")
             Assert.Equal("1", f.NTb.Text)
         End Using
     End Sub
@@ -279,7 +267,7 @@ Public Class PurchasePaddysTests
             AlraBex.Module1.loadTables()
             Dim f = h.Open(New PurchasePaddys)
             f.rNo.SelectedIndex = 0
-            Raise(f.dg1, "CellClick", New DataGridViewCellEventArgs(1, 0))
+            h.ClickCell(f.dg1, 1, 0)
             Assert.Equal({"Paddy Swarna", "80", "2000", "100000", "Paddy Swarna"}, {f.cNam.Text, f.cbag.Text, f.crat.Text, f.camt.Text, f.TyNa.Text})
             h.Click(f.delete_item)
             Assert.Equal(0, h.Query("select * from PaddyItem").Rows.Count)
@@ -303,10 +291,10 @@ Public Class PurchasePaddysTests
         Using h As New Harness
             SavedReceipt(h)
             Dim f = h.Open(New PurchasePaddys)
-            Raise(f.rBuy, "Click")
+            h.Raise(f.rBuy, "OnClick")
             f.rBuy.SelectedIndex = f.rBuy.Items.IndexOf("Ramesh")
-            Raise(f.tno, "Click")
-            Raise(f.cNam, "Click")
+            h.Raise(f.tno, "OnClick")
+            h.Raise(f.cNam, "OnClick")
             Assert.Equal({"Village X", "OD-02-1234", "Paddy Swarna"}, {f.rAdd.Text, f.tno.Items(0), f.cNam.Items(0)})
             Assert.Equal({"Paddy Swarna"}, f.cNam1.Items.Cast(Of String))
             h.Click(f.creaSunCr)

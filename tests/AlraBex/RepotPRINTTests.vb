@@ -32,7 +32,7 @@ Public Class RepotPRINTTests
                 Dim f = h.Open(New RepotPRINT)
                 Dim report = TryCast(f.CRV1.ReportSource, ReportDocument)
                 Assert.Equal(line, AlraBex.Module1.Type & "|" & If(report Is Nothing, "", report.GetType().Name))
-                If report IsNot Nothing Then Assert.Equal("20252026", f.CRV1.Grid.Rows(0).Cells(0).Value)
+                If report IsNot Nothing Then Assert.Equal("20252026", report.Table.Rows(0)(0))
                 f.Close()
             Next
             Assert.Empty(h.Messages)

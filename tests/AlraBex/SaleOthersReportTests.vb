@@ -8,11 +8,11 @@ Public Class SaleOthersReportTests
     ''' December 2026, 3 (Ramesh) in November; ledgers of the buyers, the commodities and an SBI account.
     ''' </summary>
     Private Shared Sub LayDown(h As Harness)
-        Ledger(h, 12, "Ramesh", "Sundry Debtors", "Cuttack", 0)
-        Ledger(h, 13, "RICE_BOLD", "Sales", "", 0)
-        Ledger(h, 14, "RICE_BRAN", "Sales", "", 0)
-        Ledger(h, 15, "SBI-C/A, 1234", "Bank", "", 1000)
-        Ledger(h, 16, "Mohan", "Sundry Debtors", "Puri", 0)
+        h.Ledger(12, "Ramesh", "Sundry Debtors", "Cuttack", openDate:="01-04-2026")
+        h.Ledger(13, "RICE_BOLD", "Sales", openDate:="01-04-2026")
+        h.Ledger(14, "RICE_BRAN", "Sales", openDate:="01-04-2026")
+        h.Ledger(15, "SBI-C/A, 1234", "Bank", openDate:="01-04-2026", openDebit:=1000)
+        h.Ledger(16, "Mohan", "Sundry Debtors", "Puri", openDate:="01-04-2026")
         h.Execute("insert into Commo values('RICE_BOLD',3000,0,'01-04-2026',0)")
         h.Execute("insert into Commo values('RICE_BRAN',1800,0,'01-04-2026',0)")
         h.Execute("insert into Commo values('PADDY_MOTA',2000,0,'01-04-2026',0)")
@@ -25,11 +25,6 @@ Public Class SaleOthersReportTests
         h.Execute("insert into SaleItem values(3,'RICE_BOLD',4,50,2,3000,6000,0,0,0,0,6000,'Gold')")
         Master(h, 4, "08-12-2026", "Mohan", "Puri", "", 9000, "Mohan")
         h.Execute("insert into SaleItem values(4,'RICE_BRAN',9,50,4.5,2000,9000,0,0,0,0,9000,'')")
-    End Sub
-
-    Private Shared Sub Ledger(h As Harness, id As Integer, name As String, group As String, address As String, openDebit As Double)
-        h.Execute("insert into Ledger values(?,?,?,'','','',?,'01-04-2026',?,0)", id, name, group, address, openDebit)
-        h.Execute("create table L" & id & " (vNo INTEGER, vDate TEXT, DrCr TEXT, Lname TEXT, vType TEXT, Debit DOUBLE, Credit DOUBLE, Remark TEXT)")
     End Sub
 
     Private Shared Sub Master(h As Harness, no As Integer, dat As String, buyer As String, address As String, remark As String, net As Double, ledger As String)

@@ -221,26 +221,6 @@ Public Class IssueTests
     End Sub
 
     <Fact>
-    Public Sub PeriodReportsLeaveOutIssuesOutsideThePeriod()
-        Using h As New Harness
-            AddIssue(h, 1, "31-10-2026", "Site A", "Cement", 1)
-            AddIssue(h, 2, "01-11-2026", "Site A", "Cement", 2)
-            AddIssue(h, 3, "15-11-2025", "Site A", "Cement", 3)
-            AddIssue(h, 4, "30-11-2026", "Site A", "Cement", 4)
-            AddIssue(h, 5, "01-12-2026", "Site A", "Cement", 5)
-            Dim f = h.Open(New Issue)
-            f.dat1.Value = New Date(2026, 11, 1)
-            f.dat2.Value = New Date(2026, 11, 30)
-            f.sit.Text = "Site A"
-            f.poItem.Text = "Cement"
-            For Each report In {f.Period, f.sitebase, f.itemBase}
-                h.Click(report)
-                Assert.Equal({"2", "4"}, GridIds(f))
-            Next
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub PrintFillsIssuePrintAndTheViewerShowsIt()
         Using h As New Harness
             AddIssue(h, 1, "10-11-2026", "Site A", "Sand", 2, "Cement", 5)

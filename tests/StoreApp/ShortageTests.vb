@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 Imports StoreApp
 Imports CrystalDecisions.CrystalReports.Engine
@@ -19,17 +18,6 @@ Public Class ShortageTests
         h.Click(f.btnsave)
         Return f
     End Function
-
-    ' Print and Check Stock are hidden (Visible = False) in the designer, so PerformClick does nothing.
-    Private Shared Sub ClickHidden(button As Button)
-        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub DoubleClickCell(grid As DataGridView, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
-        Application.DoEvents()
-    End Sub
 
     <Fact>
     Public Sub NextIdFollowsTheHighestSavedShortage()
@@ -110,7 +98,7 @@ Public Class ShortageTests
             Assert.Equal({"Cement|Bag|2.5|torn|1", "Sand|Cft|1.25|torn|1"},
                          h.Query("select * from ShortageItem where ID=1 order by Commodity").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Skip(1))))
             Assert.Equal("3.750", f.woQty.Text)
-            DoubleClickCell(f.dg1, 0)
+            h.Raise(f.dg1, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, 0))
             Assert.Equal({"Cement", "Bag", "2.5", "torn"}, {f.cnam1.Text, f.uni1.Text, f.qty1.Text, f.Rem1.Text})
             h.Click(f.dele_item)
             Assert.Equal({"Sand"}, h.Query("select Commodity from ShortageItem").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
@@ -169,7 +157,7 @@ Public Class ShortageTests
     Public Sub PrintShowsTheShortageInTheReportViewer()
         Using h As New Harness
             Dim f = OpenWithShortage(h)
-            ClickHidden(f.printItem)
+            h.Raise(f.printItem, "OnClick")
             Dim table = CType(h.OpenForms(Of RepotPRINT)().Single().CRV1.ReportSource, ReportDocument).Table
             Assert.Equal({"1", f.cdat.Text, "1", "Broken bags", "Ramesh", "Cement", "Bag", "2.5", "torn"}, table.Rows(0).ItemArray.Select(Function(v) v.ToString()))
             Assert.Equal(1, h.Query("select * from ShortagePrint").Rows.Count)
@@ -226,10 +214,10 @@ Public Class ShortageTests
             Dim f = h.Open(New Shortage)
             f.staNo1.Text = "S1"
             f.cnam1.Text = "Cement"
-            ClickHidden(f.Button2)
+            h.Raise(f.Button2, "OnClick")
             Assert.Equal({"8", "400"}, {f.tBag1.Text, f.qty1.Text})
             f.staNo1.Text = "S2"
-            ClickHidden(f.Button2)
+            h.Raise(f.Button2, "OnClick")
             Assert.Contains("No. Stock of Cement, At Stack No=S2, GoDown= 1", h.Messages)
         End Using
     End Sub

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports Xunit
 Imports StoreApp
 
@@ -25,18 +24,6 @@ Public Class fMat_purchaseTests
         h.Execute("insert into mat_challan values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "C1", "05-12-2026", "NA", "Self Purchase", "NA", "NA", "INV1", "Steel Co", "Cuttack", 1, "05-12-2026", 2.5, 0, "NA", "", 0, "")
         h.Execute("insert into mat_challan_item values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "C1", "0", "ISMB", 2, 6000, 0, 1.5, 1.5, 1, "05-12-2026", "100x50", "0", "", "", "0", "", "")
         h.Execute("insert into mat_challan_item values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", "C1", "0", "ISA", 1, 6000, 0, 1.0, 1.0, 1, "05-12-2026", "50x50", "0", "", "", "0", "", "")
-    End Sub
-
-    ' Raises Click: for a list box (its list loads on Click), or a button the posting view hides
-    ' (challan save, update, delete), on which PerformClick does nothing.
-    Private Shared Sub ClickControl(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Sub ClickCell(grid As DataGridView, row As Integer)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, row)})
-        Application.DoEvents()
     End Sub
 
 
@@ -65,18 +52,18 @@ Public Class fMat_purchaseTests
             f.sp.Checked = True
             f.inn.Text = "INV9"
             f.sn.Text = "Steel Co"
-            ClickControl(f.challan_save)
+            h.Raise(f.challan_save, "OnClick")
             Assert.Contains("Save Master Data Successfully.", h.Messages)
             Assert.Equal({"C9|" & f.DateTimePicker1.Text & "|NA|Self Purchase|NA|NA|INV9|Steel Co|NA|1|" & f.DateTimePicker1.Text & "|0"},
                          h.Rows("select challan_no,receive_date,excise_info,issue_type,receive_from,receive_address,invoice_no,supplier_name,supplier_address,Inward_No,inward_date,Total_Wt from mat_challan"))
             Assert.True(f.pur_gb1.Enabled)
             f.ei.Text = "late"
-            ClickControl(f.challan_upda)
+            h.Raise(f.challan_upda, "OnClick")
             Assert.Equal("late", h.Query("select excise_info from mat_challan").Rows(0)(0))
             f.billAmt.Text = "1500"
             h.Click(f.all_Inw)
             Assert.Equal({"1500|" & f.billDate.Text}, h.Rows("select Bill_Amt,Bill_Date from mat_challan"))
-            ClickControl(f.challan_del)
+            h.Raise(f.challan_del, "OnClick")
             Assert.Contains("All Challan Data have been Deleted", h.Messages)
             Assert.Empty(h.Query("select * from mat_challan").Rows)
             f.cno.Text = "C9"
@@ -92,9 +79,9 @@ Public Class fMat_purchaseTests
             h.Execute("insert into mat_posting values(?,?,?,?,?,?,?,?)", "C1", "0", "ISMB", "WS1", 1.5, 1, "05-12-2026", "100x50")
             Dim f = OpenPosting(h)
             f.cno.Text = "C1"
-            ClickControl(f.challan_save)
+            h.Raise(f.challan_save, "OnClick")
             Assert.Contains(h.Messages, Function(m) m.StartsWith(" Duplicate Data or Not Properly Entered / Challan already exist."))
-            ClickControl(f.challan_del)
+            h.Raise(f.challan_del, "OnClick")
             Assert.Contains(h.Messages, Function(m) m.StartsWith("Challan Sections have been posted"))
             Assert.Equal(1, h.Query("select * from mat_challan").Rows.Count)
             f.cno.Text = "C2"
@@ -158,7 +145,7 @@ Public Class fMat_purchaseTests
             f.cno.SelectedItem = "C1"
             h.Click(f.all_Inw)
             Assert.True(f.pur_gb1.Enabled)
-            ClickControl(f.sec_1)
+            h.Raise(f.sec_1, "OnClick")
             f.sec_1.SelectedItem = "ISMC"
             Assert.Equal({"75x40", "7.14"}, {f.spe_1.Text, f.pauni.Text})
             f.qnt_1.Text = "2"
@@ -170,7 +157,7 @@ Public Class fMat_purchaseTests
                          h.Rows("select challan_no,job_id,mat_id,qty,length,width,challan_wt,weighment,Inward_No,inward_date,spec from mat_challan_item where mat_id='ISMC'"))
             Assert.Equal("2.586", f.twei.Text)
             Assert.Equal(2.586, CDbl(h.Query("select Total_Wt from mat_challan").Rows(0)(0)))
-            ClickCell(f.dg1, 0)
+            h.ClickCell(f.dg1, 0, 0)
             Assert.Equal({"ISMB", "100x50"}, {f.sec_1.Text, f.spe_1.Text})
             h.Click(f.delete_item)
             Assert.Equal({"ISA", "ISMC"}, h.Rows("select mat_id from mat_challan_item order by mat_id"))
@@ -189,7 +176,7 @@ Public Class fMat_purchaseTests
             f.sec_1.Text = "ISMC"
             h.Click(f.bsave_1)
             Assert.Contains("Weighment is empty.", h.Messages)
-            ClickCell(f.dg1, 0)
+            h.ClickCell(f.dg1, 0, 0)
             h.Click(f.delete_item)
             Assert.Contains("Material is already Posted. It can not be modified/deleted.", h.Messages)
             Assert.Equal(2, h.Query("select * from mat_challan_item").Rows.Count)
@@ -205,7 +192,7 @@ Public Class fMat_purchaseTests
             Dim f = OpenPosting(h)
             f.cno.SelectedItem = "C1"
             h.Click(f.all_Inw)
-            ClickCell(f.dg1, 1)
+            h.ClickCell(f.dg1, 0, 1)
             f.tcno.Text = "TC5"
             f.tcrem.Text = "ok"
             Using AnswerInputBox("4321")
@@ -229,7 +216,7 @@ Public Class fMat_purchaseTests
             Dim f = OpenPosting(h)
             f.cno.SelectedItem = "C1"
             h.Click(f.all_Inw)
-            ClickCell(f.dg1, 1)
+            h.ClickCell(f.dg1, 0, 1)
             Using AnswerInputBox("1111")
                 f.qid.SelectedItem = "Q1"
             End Using
@@ -252,7 +239,7 @@ Public Class fMat_purchaseTests
             Assert.Equal({"ISA", "ISMB"}, f.sec.Items.Cast(Of Object).Select(Function(v) v.ToString()).OrderBy(Function(v) v))
             f.sec.SelectedItem = "ISMB"
             Assert.Equal({"100x50", "1.500"}, {f.spe.Text, f.wei.Text})
-            ClickControl(f.wsh_1)
+            h.Raise(f.wsh_1, "OnClick")
             f.wsh_1.SelectedItem = "WS1"
             f.wei.Text = "1"
             h.Click(f.save)
