@@ -21,7 +21,7 @@ Partial Public Class PurchaseCMR
             fadd.Text = ds1.Tables("cha").Rows(0).Item(8).ToString
             vno.Text = ds1.Tables("cha").Rows(0).Item(9).ToString
             st = "select  * from CMRPaddyItem where Receipt_NO=?"
-            adp = New OleDbDataAdapter(st, cn)
+            adp = New OleDb.OleDbDataAdapter(st, cn)
             adp.SelectCommand.Parameters.AddWithValue("?", ds1.Tables("cha").Rows(0).Item(0))
             showItemRows(adp)
 
@@ -85,7 +85,7 @@ Partial Public Class PurchaseCMR
             cmd.ExecuteNonQuery()
 
             st = "select  * from CMRPaddyITEM where Receipt_NO=?"
-            adp = New OleDbDataAdapter(st, cn)
+            adp = New OleDb.OleDbDataAdapter(st, cn)
             adp.SelectCommand.Parameters.AddWithValue("?", CDbl(rNo.Text))
             showItemRows(adp)
             ' The seller's ledger is posted again with the new receipt total, as Save Item does.
