@@ -254,13 +254,8 @@ Friend Module Jet
     Private ReadOnly NotFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "in", "values", "exists", "not", "and", "or", "select", "from", "where", "on", "as", "like",
         "between", "is", "union", "all", "by", "having", "set", "distinct", "join"}
-    ' Jet's column types in CREATE TABLE, with the SQLite type that reads back the same way.
-    Private ReadOnly Types As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-        {"text", "TEXT"}, {"char", "TEXT"}, {"varchar", "TEXT"}, {"memo", "TEXT"}, {"longtext", "TEXT"},
-        {"number", "DOUBLE"}, {"float", "DOUBLE"}, {"single", "DOUBLE"},
-        {"currency", "DOUBLE"}, {"long", "INTEGER"}, {"int", "INTEGER"},
-        {"short", "INTEGER"}, {"byte", "INTEGER"}, {"yesno", "INTEGER"}, {"bit", "INTEGER"},
-        {"datetime", "DATETIME"}, {"date", "DATETIME"}}
+    ' The Jet column types the program's CREATE TABLEs use, with the SQLite type that reads back the same way.
+    Private ReadOnly Types As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {{"text", "TEXT"}, {"number", "DOUBLE"}}
 
     ' What a Jet function refused while SQLite ran the statement; Check raises it afterwards.
     <ThreadStatic> Friend Pending As String
