@@ -193,6 +193,39 @@ Partial Public Class PurchasePaddysReport
         dg1.DataMember = "cha"
     End Sub
 
+    ''' <summary>Fills a form's number-word arrays (units, tens, teens) that the memo's amount in words reads.</summary>
+    Shared Sub NumberWords(ByVal u() As String, ByVal t() As String, ByVal teen() As String)
+        u(1) = " One"
+        u(2) = " Two"
+        u(3) = " Three"
+        u(4) = " Four"
+        u(5) = " Five"
+        u(6) = " Six"
+        u(7) = " Seven"
+        u(8) = " Eight"
+        u(9) = " Nine"
+
+        t(1) = " Ten"
+        t(2) = " Twenty"
+        t(3) = " Thirty"
+        t(4) = " Fourty"
+        t(5) = " Fifty"
+        t(6) = " Sixty"
+        t(7) = " Seventy"
+        t(8) = " Eighty"
+        t(9) = " Ninety"
+
+        teen(1) = " Eleven"
+        teen(2) = " Twelve"
+        teen(3) = " Thirteen"
+        teen(4) = " Fourteen"
+        teen(5) = " Fifteen"
+        teen(6) = " Sixteen"
+        teen(7) = " Seventeen"
+        teen(8) = " Eighteen"
+        teen(9) = " Nineteen"
+    End Sub
+
     Private Sub PurchaseItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The _ stands for one character and % for any run, so only names that begin with Paddy
         ' and have at least one more character are listed.
@@ -205,35 +238,7 @@ Partial Public Class PurchasePaddysReport
             cNam1.Items.Add(ds1.Tables("cha").Rows(a).Item(0).ToString)
         Next
         Try
-            u(1) = " One"
-            u(2) = " Two"
-            u(3) = " Three"
-            u(4) = " Four"
-            u(5) = " Five"
-            u(6) = " Six"
-            u(7) = " Seven"
-            u(8) = " Eight"
-            u(9) = " Nine"
-
-            t(1) = " Ten"
-            t(2) = " Twenty"
-            t(3) = " Thirty"
-            t(4) = " Fourty"
-            t(5) = " Fifty"
-            t(6) = " Sixty"
-            t(7) = " Seventy"
-            t(8) = " Eighty"
-            t(9) = " Ninety"
-
-            teen(1) = " Eleven"
-            teen(2) = " Twelve"
-            teen(3) = " Thirteen"
-            teen(4) = " Fourteen"
-            teen(5) = " Fifteen"
-            teen(6) = " Sixteen"
-            teen(7) = " Seventeen"
-            teen(8) = " Eighteen"
-            teen(9) = " Nineteen"
+            NumberWords(u, t, teen)
             '**************************************************************************
             st = "select  * from PaddyMaster order by Receipt_No"
             adp = New OleDb.OleDbDataAdapter(st, cn)
