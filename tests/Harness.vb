@@ -107,7 +107,7 @@ Public Class Harness
     ''' Raises a control's event as the user's action does where PerformClick cannot reach it (a ComboBox or menu item
     ''' clicked, a grid cell double-clicked, a field left, a hidden button or one of a form not shown): onEvent names the control's On... method.
     ''' </summary>
-    Public Sub Raise(control As Object, onEvent As String, Optional e As EventArgs = Nothing)
+    Public Shared Sub Raise(control As Object, onEvent As String, Optional e As EventArgs = Nothing)
         e = If(e, EventArgs.Empty)
         control.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
         Application.DoEvents()

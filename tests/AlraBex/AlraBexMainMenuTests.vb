@@ -189,7 +189,7 @@ Public Class AlraBexMainMenuTests
     <Fact>
     Public Sub ExitEndsTheProgram()
         If Environment.GetEnvironmentVariable("MAINMENU_EXIT_CHILD") = "1" Then
-            Call New Harness().Raise(New MainMenu().EXITToolStripMenuItem1, "OnClick")
+            Harness.Raise(New MainMenu().EXITToolStripMenuItem1, "OnClick")
             Return
         End If
         Dim args = String.Format("""{0}"" ""{1}"" -noshadow -method ""*.AlraBexMainMenuTests.ExitEndsTheProgram""", Environment.GetCommandLineArgs()(0), GetType(AlraBexMainMenuTests).Assembly.Location)
