@@ -231,8 +231,8 @@ Public Class MainMenu
     Private Sub Button33_Click(sender As System.Object, e As System.EventArgs)
         Dim rep As New CommonExp
         rep.CommonExp_Load(sender, e)
-        rep.Text = "Courier && Post Expenses"
-        rep.ti.Text = "Courier & Post Expenses"
+        rep.Text = "Courier & Post Expenses"
+        rep.ti.Text = "Courier && Post Expenses"
         rep.lna.Text = "Courier & Post Expenses"
         rep.Show()
     End Sub
@@ -396,7 +396,7 @@ Public Class MainMenu
     Private Sub Button7_Click(sender As System.Object, e As System.EventArgs)
         Dim rep As New CommonExp
         rep.CommonExp_Load(sender, e)
-        rep.Text = "Insurance && Pollution Exp."
+        rep.Text = "Insurance & Pollution Exp."
         rep.ti.Text = "Insurance && Pollution Exp."
         rep.lna.Text = ""
         rep.Show()
@@ -441,7 +441,7 @@ Public Class MainMenu
         Dim rep As New CommonExp
         rep.CommonExp_Load(sender, e)
         rep.Text = "Payment for Advance & Deposits"
-        rep.ti.Text = "Payment for Advance & Deposits"
+        rep.ti.Text = "Payment for Advance && Deposits"
         rep.lna.Text = "<Advance & Deposits>"
         rep.lnagrp.Text = "Advance & Deposits"
         rep.Show()
