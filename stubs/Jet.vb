@@ -80,7 +80,7 @@ Public Class OleDbConnection
         Inner = c
     End Sub
     Protected Overrides Function BeginDbTransaction(isolationLevel As IsolationLevel) As DbTransaction
-        Throw New NotSupportedException()
+        Return New OleDbTransaction(Me)
     End Function
     Protected Overrides Function CreateDbCommand() As DbCommand
         Return New OleDbCommand("", Me)
@@ -131,13 +131,43 @@ Public Class OleDbParameterCollection
     End Sub
 End Class
 
+''' <summary>A transaction on the SQLite connection; after Commit or Rollback its Connection is Nothing.</summary>
+Public Class OleDbTransaction
+    Inherits DbTransaction
+    Private _conn As OleDbConnection
+    Private ReadOnly _inner As SqliteTransaction
+    Friend Sub New(connection As OleDbConnection)
+        _conn = connection
+        _inner = connection.Inner.BeginTransaction()
+    End Sub
+    Public Overrides ReadOnly Property IsolationLevel As IsolationLevel
+        Get
+            Return _inner.IsolationLevel
+        End Get
+    End Property
+    Protected Overrides ReadOnly Property DbConnection As DbConnection
+        Get
+            Return _conn
+        End Get
+    End Property
+    Public Overrides Sub Commit()
+        _inner.Commit()
+        _conn = Nothing
+    End Sub
+    Public Overrides Sub Rollback()
+        _inner.Rollback()
+        _conn = Nothing
+    End Sub
+End Class
+
 Public Class OleDbCommand
     Inherits DbCommand
     Private _conn As OleDbConnection
     Private ReadOnly _params As New OleDbParameterCollection
-    Public Sub New(cmdText As String, connection As OleDbConnection)
+    Public Sub New(cmdText As String, connection As OleDbConnection, Optional transaction As OleDbTransaction = Nothing)
         CommandText = cmdText
         _conn = connection
+        Me.Transaction = transaction
     End Sub
     Public Overrides Property CommandText As String
     Public Overrides Property CommandTimeout As Integer
@@ -172,16 +202,29 @@ Public Class OleDbCommand
         If _conn Is Nothing OrElse _conn.Inner Is Nothing Then Throw New InvalidOperationException("The command requires an open and available Connection. The connection's current state is closed.")
         Return Jet.Command(CommandText, _params.Values, _conn.Inner)
     End Function
-    ' A write runs in a transaction, so a value a Jet function refuses leaves the tables as they were.
+    ' A write runs in a savepoint (inside the program's own transaction, if one is open), so a value a
+    ' Jet function refuses leaves the tables as they were.
     Public Overrides Function ExecuteNonQuery() As Integer
-        Using c = ToSqlite(), tx = _conn.Inner.BeginTransaction()
-            c.Transaction = tx
-            Dim n As Integer = c.ExecuteNonQuery()
-            Jet.Check()
-            tx.Commit()
-            Return n
+        Using c = ToSqlite()
+            Savepoint("SAVEPOINT w")
+            Try
+                Dim n As Integer = c.ExecuteNonQuery()
+                Jet.Check()
+                Savepoint("RELEASE w")
+                Return n
+            Catch
+                Savepoint("ROLLBACK TO w")
+                Savepoint("RELEASE w")
+                Throw
+            End Try
         End Using
     End Function
+    Private Sub Savepoint(sql As String)
+        Using c = _conn.Inner.CreateCommand()
+            c.CommandText = sql
+            c.ExecuteNonQuery()
+        End Using
+    End Sub
     Public Overrides Function ExecuteScalar() As Object
         Using c = ToSqlite()
             Dim v As Object = c.ExecuteScalar()
@@ -227,8 +270,8 @@ End Class
 Namespace OleDb
     Public Class OleDbCommand
         Inherits Global.OleDbCommand
-        Public Sub New(cmdText As String, connection As Global.OleDbConnection)
-            MyBase.New(cmdText, connection)
+        Public Sub New(cmdText As String, connection As Global.OleDbConnection, Optional transaction As Global.OleDbTransaction = Nothing)
+            MyBase.New(cmdText, connection, transaction)
         End Sub
     End Class
     Public Class OleDbDataAdapter

@@ -194,30 +194,34 @@ Public Class Shortage
             MsgBox(" Empty Data.")
         Else
 
+            Dim tr As OleDbTransaction = Nothing
             Try
                 If cn.State = ConnectionState.Closed Then cn.Open()
+                tr = cn.BeginTransaction()
                 ' The update is done as a delete followed by a fresh insert of the master row.
                 ' Item lines in ShortageItem are not touched.
                 st = "delete from ShortageMaster where ID=?"
-                cmd = New OleDb.OleDbCommand(st, cn)
+                cmd = New OleDb.OleDbCommand(st, cn, tr)
                 cmd.Parameters.AddWithValue("?", CInt(Me.cNo.Text))
                 r = cmd.ExecuteNonQuery
                 ' The insert runs only when the delete removed a row, so an unsaved number is
                 ' reported instead of being created.
                 If r <> 0 Then
                     st = "insert into ShortageMaster values(?,?,?,?,?)"
-                    cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd = New OleDb.OleDbCommand(st, cn, tr)
                     cmd.Parameters.AddWithValue("?", CInt(Me.cNo.Text))
                     cmd.Parameters.AddWithValue("?", Me.cdat.Text)
                     cmd.Parameters.AddWithValue("?", Me.loc1.Text)
                     cmd.Parameters.AddWithValue("?", Me.tranRem.Text)
                     cmd.Parameters.AddWithValue("?", Me.iBy.Text)
                     cmd.ExecuteNonQuery()
+                    tr.Commit()
                     MsgBox(" Successfully Update.")
                 Else
                     MsgBox(" Invalid Transfer No.")
                 End If
             Catch ex As Exception
+                If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
                 MsgBox("Shortage Already Exist. Improper Data." + System.Environment.NewLine + ex.ToString)
             Finally
                 cn.Close()
@@ -279,13 +283,14 @@ Public Class Shortage
         new_inv_Click(sender, e)
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim oBook As Excel.Workbook = Nothing
+        Dim oSheet As Excel.Worksheet = Nothing
         Try
             Dim i As Integer
             Dim j As Integer
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim oExcel As New Microsoft.Office.Interop.Excel.Application
-            Dim oBook As Excel.Workbook
-            Dim oSheet As Excel.Worksheet
+            oExcel = New Microsoft.Office.Interop.Excel.Application
             'Start Excel and get Application object.
             oBook = oExcel.Workbooks.Add(misValue)
             oSheet = oBook.Sheets("sheet1")
@@ -320,17 +325,30 @@ Public Class Shortage
             oSheet.Cells.EntireColumn.AutoFit()
 
             'Save the Workbook and quit the application
-            oSheet.SaveAs("report.xls")
+            Dim rptPath As String = System.IO.Path.GetFullPath("report.xls")
+            oSheet.SaveAs(rptPath)
             oBook.Close()
             oExcel.Quit()
             'end of excel part
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
+            oExcel = Nothing
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" + rptPath + """")
 
         Catch ex As Exception
+            If oExcel IsNot Nothing Then
+                Try
+                    If oBook IsNot Nothing Then oBook.Close(False)
+                    oExcel.Quit()
+                Catch
+                End Try
+                releaseObject(oSheet)
+                releaseObject(oBook)
+                releaseObject(oExcel)
+            End If
+            MsgBox(" Export Error" + System.Environment.NewLine + ex.ToString)
         End Try
     End Sub
     Private Sub cnam1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
