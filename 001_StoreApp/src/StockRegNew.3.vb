@@ -194,6 +194,7 @@ Partial Public Class StockRegNew
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
@@ -215,6 +216,7 @@ Partial Public Class StockRegNew
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
 
@@ -230,6 +232,9 @@ Partial Public Class StockRegNew
 
                 stockCommNew(str)
             Catch ex As Exception
+                MsgBox(ex.ToString)
+                Me.Cursor = Cursors.Default
+                Exit Sub
             End Try
         Next
 
