@@ -95,10 +95,9 @@ Partial Public Class StockRegNew
             For i = 1 To nod - 1
                 Dim d11 As Date
                 d11 = d0.AddDays(i)
-                ' The date string is the first ten characters of the culture-formatted date, so it
-                ' equals a stored SDate only when both use the same text format; otherwise the day
-                ' counts as having no movement.
-                Dim da1 As String = d11.ToString.Substring(0, 10)
+                ' The date string uses the stored day-month-year text format, so it can equal a
+                ' stored SDate; otherwise the day counts as having no movement.
+                Dim da1 As String = d11.ToString("dd-MM-yyyy")
                 Dim dastock1, dabag1, daqty1, darat1, daamt1 As String
                 Dim daissbag1, daissqty1, daissrat1, daissamt1 As String
                 ' The stored rows act as a cursor over the ascending days, so p moves on only when
@@ -365,9 +364,9 @@ Partial Public Class StockRegNew
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
 
-        ' This still runs after an error above, using whatever arr holds at that point.
         stockCopyLocatNew()
 
         Type = "weekALL"
