@@ -160,6 +160,7 @@ Partial Public Class StockRegNew
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
@@ -191,6 +192,7 @@ Partial Public Class StockRegNew
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             ' The connection is closed before the per-register step, and the Finally blocks below
             ' reopen it as needed.
@@ -200,12 +202,17 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
-        ' A failure on one entry is ignored, so the remaining entries are still processed.
+        Dim failed As Boolean = False
+        ' A failure on one entry is reported and that entry is dropped, so the remaining entries
+        ' are still processed.
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
+                MsgBox(ex.ToString)
+                arr(i) = ""
+                failed = True
             End Try
         Next
 
@@ -219,13 +226,14 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
+                If vn = "" Then Continue For
                 ' Each row holds the "Site_Item" name, one empty text column and three zeros.
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Not failed Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -261,6 +269,7 @@ Partial Public Class StockRegNew
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
 
         stockCopyLocatNew()
@@ -293,6 +302,7 @@ Partial Public Class StockRegNew
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Balance Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
         Try
@@ -312,6 +322,7 @@ Partial Public Class StockRegNew
             Next
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Cursor = Cursors.Default
@@ -319,11 +330,15 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
+        Dim failed As Boolean = False
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
+                MsgBox(ex.ToString)
+                arr(i) = ""
+                failed = True
             End Try
         Next
 
@@ -335,12 +350,13 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
+                If vn = "" Then Continue For
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Not failed Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -373,6 +389,7 @@ Partial Public Class StockRegNew
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
@@ -385,6 +402,7 @@ Partial Public Class StockRegNew
             arr(k) = vnameSS + "_" + noun
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         Finally
             cn.Close()
             Cursor = Cursors.Default
@@ -392,11 +410,15 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
+        Dim failed As Boolean = False
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
+                MsgBox(ex.ToString)
+                arr(i) = ""
+                failed = True
             End Try
         Next
 
@@ -408,12 +430,13 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
+                If vn = "" Then Continue For
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            MsgBox("Successfully Stock Register Created.")
+            If Not failed Then MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
