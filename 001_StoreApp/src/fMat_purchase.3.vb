@@ -325,21 +325,21 @@ Partial Public Class fMat_purchase
             End If
 
             ' Cell indexes follow the column order used by the insert in bsave_1_Click.
-            jid_1.Text = dg1.Rows(e.RowIndex).Cells(1).Value
-            sec_1.Text = dg1.Rows(e.RowIndex).Cells(2).Value
-            qnt_1.Text = dg1.Rows(e.RowIndex).Cells(3).Value
-            len_1.Text = dg1.Rows(e.RowIndex).Cells(4).Value
-            wid_1.Text = dg1.Rows(e.RowIndex).Cells(5).Value
-            chw_1.Text = dg1.Rows(e.RowIndex).Cells(6).Value
-            wei_1.Text = dg1.Rows(e.RowIndex).Cells(7).Value
+            jid_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(1).Value)
+            sec_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(2).Value)
+            qnt_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(3).Value)
+            len_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(4).Value)
+            wid_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(5).Value)
+            chw_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(6).Value)
+            wei_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(7).Value)
 
-            spe_1.Text = dg1.Rows(e.RowIndex).Cells(10).Value
-            tcno.Text = dg1.Rows(e.RowIndex).Cells(11).Value
-            tcdat.Text = dg1.Rows(e.RowIndex).Cells(12).Value
-            tcrem.Text = dg1.Rows(e.RowIndex).Cells(13).Value
-            qid.Text = dg1.Rows(e.RowIndex).Cells(14).Value
-            qdate.Text = dg1.Rows(e.RowIndex).Cells(15).Value
-            remK.Text = dg1.Rows(e.RowIndex).Cells(16).Value
+            spe_1.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(10).Value)
+            tcno.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(11).Value)
+            tcdat.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(12).Value)
+            tcrem.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(13).Value)
+            qid.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(14).Value)
+            qdate.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(15).Value)
+            remK.Text = Convert.ToString(dg1.Rows(e.RowIndex).Cells(16).Value)
             delete_item.Enabled = True
         Catch ex As Exception
         Finally
