@@ -7,6 +7,7 @@ Partial Public Class fMat_purchase
         Dim ds As New DataSet
         Dim ds1 As New DataSet
         Dim x, j As Integer
+        Dim tr As OleDbTransaction = Nothing
         Dim qu As String = "select Format(SUM(weight),'0.000') from mat_posting_tmp"
         adp = New OleDb.OleDbDataAdapter(qu, cn)
         adp.Fill(ds, "com")
@@ -17,19 +18,22 @@ Partial Public Class fMat_purchase
         ' Format rounds both sums to three decimals, so the check compares at gram level. Any
         ' difference, positive or negative, stops the posting. For example, a challan of 12.500
         ' with 12.000 posted reports Remaining Weight=0.5.
-        If CDbl(ds1.Tables("com").Rows(0).Item(0).ToString) - CDbl(ds.Tables("com").Rows(0).Item(0).ToString) <> 0 Then
-            MsgBox(" Posting Not Completed. Remaining Weight=" & CStr(CDbl(ds1.Tables("com").Rows(0).Item(0).ToString) - CDbl(ds.Tables("com").Rows(0).Item(0).ToString)) & ". Post Now or Cancel for Fresh Posting. ")
+        If sum_value(ds1.Tables("com").Rows(0).Item(0)) - sum_value(ds.Tables("com").Rows(0).Item(0)) <> 0 Then
+            MsgBox(" Posting Not Completed. Remaining Weight=" & CStr(sum_value(ds1.Tables("com").Rows(0).Item(0)) - sum_value(ds.Tables("com").Rows(0).Item(0))) & ". Post Now or Cancel for Fresh Posting. ")
             Return
         End If
         Try
             cn.Open()
-            ' Every temporary row is copied to mat_posting before stock is touched. The catch
-            ' block removes them again by inward number.
+            tr = cn.BeginTransaction()
+            ' Every temporary row is copied to mat_posting before stock is touched. On an error the
+            ' catch block rolls the copy and the stock changes back.
             qu = "insert into mat_posting select * from mat_posting_tmp"
             cmd = New OleDb.OleDbCommand(qu, cn)
+            cmd.Transaction = tr
             cmd.ExecuteNonQuery()
             qu = "select * from mat_posting_tmp"
             adp = New OleDb.OleDbDataAdapter(qu, cn)
+            adp.SelectCommand.Transaction = tr
             ds = New DataSet
             ' Column positions are fixed: 2 is section, 3 is workshop, 4 is weight and 7 is spec.
             ' Changing the column order of mat_posting_tmp shifts these.
@@ -43,6 +47,7 @@ Partial Public Class fMat_purchase
                 Dim spec As Object = ds.Tables("com").Rows(j).Item(7).ToString
                 qu = "select * from stock_mat where sec=? and work_shop=? and spec=?"
                 adp = New OleDb.OleDbDataAdapter(qu, cn)
+                adp.SelectCommand.Transaction = tr
                 adp.SelectCommand.Parameters.AddWithValue("?", sec)
                 adp.SelectCommand.Parameters.AddWithValue("?", wigh)
                 adp.SelectCommand.Parameters.AddWithValue("?", spec)
@@ -53,6 +58,7 @@ Partial Public Class fMat_purchase
                     ' spec, weight.
                     qu = "insert into stock_mat values(?,?,?,?)"
                     cmd = New OleDb.OleDbCommand(qu, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", wigh)
                     cmd.Parameters.AddWithValue("?", sec)
                     cmd.Parameters.AddWithValue("?", spec)
@@ -66,6 +72,7 @@ Partial Public Class fMat_purchase
                     ' below must follow spec, sec, work_shop exactly as written in the SQL.
                     qu = "update stock_mat set weight=? where spec=? and sec=? and work_shop=?"
                     cmd = New OleDb.OleDbCommand(qu, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", wei)
                     cmd.Parameters.AddWithValue("?", spec)
                     cmd.Parameters.AddWithValue("?", sec)
@@ -77,12 +84,14 @@ Partial Public Class fMat_purchase
                 stock_flag = 1
                 qu = "select * from stock_work where work_shop=?"
                 adp = New OleDb.OleDbDataAdapter(qu, cn)
+                adp.SelectCommand.Transaction = tr
                 adp.SelectCommand.Parameters.AddWithValue("?", wigh)
                 ds1 = New DataSet
                 row = adp.Fill(ds1, "mat")
                 If row = 0 Then
                     qu = "insert into stock_work values(?,?)"
                     cmd = New OleDb.OleDbCommand(qu, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", wigh)
                     cmd.Parameters.AddWithValue("?", achi)
                     cmd.ExecuteNonQuery()
@@ -92,28 +101,37 @@ Partial Public Class fMat_purchase
                     Dim wei As Double = Format(ds1.Tables("mat").Rows(0).Item(1) + 0 + achi, "0.000")
                     qu = "update stock_work set weight=? where work_shop=?"
                     cmd = New OleDb.OleDbCommand(qu, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", wei)
                     cmd.Parameters.AddWithValue("?", wigh)
                     cmd.ExecuteNonQuery()
                 End If
             Next j
+            tr.Commit()
             pur_gb1.Enabled = True
             post_gb.Enabled = False
         Catch ex As Exception
             ss1.Items(0).Text = "Empty/Duplicate Field or Database  Read/write Error "
             MsgBox(" Data Not Properly Entered. " & ex.ToString)
-            qu = "delete from mat_posting_tmp"
-            cmd = New OleDb.OleDbCommand(qu, cn)
-            cmd.ExecuteNonQuery()
-            ' Inward_No is compared as a number, so inw_no must hold numeric text.
-            qu = "delete from mat_posting where Inward_No=?"
-            cmd = New OleDb.OleDbCommand(qu, cn)
-            cmd.Parameters.AddWithValue("?", CDbl(inw_no.Text))
-            cmd.ExecuteNonQuery()
+            ' The rollback takes this run's rows back out of mat_posting and stock.
+            stock_flag = 0
+            Try
+                If tr IsNot Nothing Then tr.Rollback()
+                qu = "delete from mat_posting_tmp"
+                cmd = New OleDb.OleDbCommand(qu, cn)
+                cmd.ExecuteNonQuery()
+            Catch ex2 As Exception
+                ss1.Items(0).Text = "Empty/Duplicate Field or Database  Read/write Error "
+            End Try
         Finally
             cn.Close()
         End Try
     End Sub
+
+    Private Function sum_value(ByVal v As Object) As Double
+        If IsDBNull(v) OrElse v.ToString = "" Then Return 0
+        Return CDbl(v.ToString)
+    End Function
 
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Zero means nothing from this posting reached stock, so leaving discards it. The user may

@@ -236,6 +236,9 @@ Public Class fMat_purchaseTests
             f.cno.SelectedItem = "C1"
             h.Click(f.post_bt)
             Assert.True(f.post_gb.Enabled)
+            ' finishing before anything is posted tells the weight still to post
+            h.Raise(f.post_end, "OnClick")
+            Assert.Contains(" Posting Not Completed. Remaining Weight=2.5. Post Now or Cancel for Fresh Posting. ", h.Messages)
             Assert.Equal({"ISA", "ISMB"}, f.sec.Items.Cast(Of Object).Select(Function(v) v.ToString()).OrderBy(Function(v) v))
             f.sec.SelectedItem = "ISMB"
             Assert.Equal({"100x50", "1.500"}, {f.spe.Text, f.wei.Text})
