@@ -57,11 +57,13 @@ Partial Public Class fMat_purchase
                 adp.SelectCommand.Parameters.AddWithValue("?", CDbl(inw_no.Text))
                 ds1 = New DataSet
                 k = adp.Fill(ds1, "mat_posting")
-                ' Fill returns a row count, and any non-zero count counts as true. Once a receipt
-                ' has postings, item deletion stays hidden for it.
+                ' Fill returns a row count, and any non-zero count counts as true. When a receipt
+                ' has postings, item deletion is hidden for it.
                 If k Then
                     MsgBox("The challan's  Materials are already posted. Posted Material can not be edited.")
                     delete_item.Visible = False
+                Else
+                    delete_item.Visible = True
                 End If
                 ' A fresh DataSet is used so the posting grid binds only to the "com" table, not
                 ' to the challan table loaded above.
@@ -179,8 +181,10 @@ Partial Public Class fMat_purchase
         ' weight per spec. The sum is formatted to three places by the database.
         qu = "select Spec,Format(sum(weighment),'0.000') from mat_challan_item where inward_no=?" + _
         " and mat_id=? group by mat_id,spec"
+        Dim inw As Double
+        If Not Double.TryParse(inw_no.Text, inw) Then Exit Sub
         adp = New OleDbDataAdapter(qu, cn)
-        adp.SelectCommand.Parameters.AddWithValue("?", CDbl(inw_no.Text))
+        adp.SelectCommand.Parameters.AddWithValue("?", inw)
         adp.SelectCommand.Parameters.AddWithValue("?", sec.Text)
         rs = adp.Fill(ds, "com")
         spe.Items.Clear()
@@ -194,8 +198,8 @@ Partial Public Class fMat_purchase
             Else
                 wei.Text = iwei
             End If
+            spe.SelectedIndex = 0
         End If
-        spe.SelectedIndex = 0
     End Sub
 
 
@@ -229,7 +233,7 @@ Partial Public Class fMat_purchase
             End If
 
         Catch ex As Exception
-
+            MsgBox("  Database Read Error. " & ex.ToString)
         End Try
 
     End Sub
@@ -239,10 +243,13 @@ Partial Public Class fMat_purchase
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        Dim tr As OleDbTransaction = Nothing
         Try
             cn.Open()
+            tr = cn.BeginTransaction()
             qu = "select * from mat_posting where challan_no=?"
             adp = New OleDbDataAdapter(qu, cn)
+            adp.SelectCommand.Transaction = tr
             adp.SelectCommand.Parameters.AddWithValue("?", cno.Text)
             Dim ds1, ds2 As DataSet
             Dim rs As Integer
@@ -262,6 +269,7 @@ Partial Public Class fMat_purchase
                 ' shown and the loop moves on to the next posting.
                 sql = "select * from stock_mat where sec=? and work_shop=? and spec=?"
                 adp = New OleDbDataAdapter(sql, cn)
+                adp.SelectCommand.Transaction = tr
                 adp.SelectCommand.Parameters.AddWithValue("?", sec)
                 adp.SelectCommand.Parameters.AddWithValue("?", spec)
                 adp.SelectCommand.Parameters.AddWithValue("?", wei_st)
@@ -276,6 +284,7 @@ Partial Public Class fMat_purchase
                     k2 = Format(CType(ds2.Tables("mat").Rows(0)(3).ToString, Double) + 0 - weight * 1000, "0.000")
                     sql = "update stock_mat set weight=? where spec=? and sec=? and work_shop=?"
                     cmd = New OleDbCommand(sql, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", k2)
                     cmd.Parameters.AddWithValue("?", wei_st)
                     cmd.Parameters.AddWithValue("?", sec)
@@ -285,6 +294,7 @@ Partial Public Class fMat_purchase
                     ' too; spec here holds the posting's location_id, the workshop.
                     sql = "update stock_work set weight=weight-? where work_shop=?"
                     cmd = New OleDbCommand(sql, cn)
+                    cmd.Transaction = tr
                     cmd.Parameters.AddWithValue("?", weight * 1000)
                     cmd.Parameters.AddWithValue("?", spec)
                     cmd.ExecuteNonQuery()
@@ -299,14 +309,18 @@ Partial Public Class fMat_purchase
             ' neither table keeps rows the other has lost.
             qu = "delete from mat_posting_tmp where challan_no=?"
             cmd = New OleDbCommand(qu, cn)
+            cmd.Transaction = tr
             cmd.Parameters.AddWithValue("?", cno.Text)
             cmd.ExecuteNonQuery()
             qu = "delete from mat_posting where challan_no=?"
             cmd = New OleDbCommand(qu, cn)
+            cmd.Transaction = tr
             cmd.Parameters.AddWithValue("?", cno.Text)
             cmd.ExecuteNonQuery()
+            tr.Commit()
             MsgBox("Posting Data Successfully Deleted from stock. ")
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             MsgBox(" Data Error." & ex.ToString)
         Finally
             cn.Close()
