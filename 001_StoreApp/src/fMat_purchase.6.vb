@@ -320,12 +320,15 @@ Partial Public Class fMat_purchase
 
     Private Sub excelCon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles excelCon.Click
         Dim i, j As Integer
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim xlApp As New Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = xlApp.Workbooks.Add(misValue)
-            Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = xlWorkBook.Sheets("sheet1")
+            xlApp = New Microsoft.Office.Interop.Excel.Application
+            xlWorkBook = xlApp.Workbooks.Add(misValue)
+            xlWorkSheet = xlWorkBook.Sheets("sheet1")
             '*******For Header**********
             For i = 0 To dg1.ColumnCount - 1
                 xlWorkSheet.Cells(1, i + 1) = dg1.Columns(i).HeaderText
@@ -337,18 +340,31 @@ Partial Public Class fMat_purchase
                 Next
             Next
 
-            xlWorkSheet.SaveAs("report1.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report1.xls"))
             xlWorkBook.Close()
             ' The workbook is closed and Excel quit before the COM references are released.
             xlApp.Quit()
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlApp = Nothing
             MsgBox("You can find the file report1.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report1.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report1.xls") & """")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.ToString)
+            If xlApp IsNot Nothing Then
+                Try
+                    If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+                    xlApp.Quit()
+                Catch
+                End Try
+                releaseObject(xlWorkSheet)
+                releaseObject(xlWorkBook)
+                releaseObject(xlApp)
+            End If
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
     Private Sub releaseObject(ByVal obj As Object)
