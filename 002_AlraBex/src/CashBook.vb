@@ -111,11 +111,11 @@ Public Class CashBook
                     st = "select * from BonusSalaryItem where vNo=" & vNo
                     adp = New OleDbDataAdapter(st, cn)
                     Dim rs As Integer = adp.Fill(sds, "INV")
+                    If rs = 0 Then Continue For
                     Dim Name As String = sds.Tables("INV").Rows(0).Item(4).ToString
                     ' A renamed row no longer matches the Lname filter, so rows sharing a vNo are
-                    ' prefixed once, not again on a repeated vNo. If a voucher has no
-                    ' BonusSalaryItem row, Rows(0) raises, the empty Catch ends the loop, and
-                    ' later salary rows keep the plain name.
+                    ' prefixed once, not again on a repeated vNo. A voucher with no
+                    ' BonusSalaryItem row is skipped and keeps the plain name.
                     st = "update LedgerPrint set Lname=? & Lname where Lname='Salary, Wages, Bonus & Advance' and vNo=" & vNo
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", Name & "-")
@@ -383,6 +383,7 @@ Public Class CashBook
                     st = "select * from BonusSalaryItem where vNo=" & vNo
                     adp = New OleDbDataAdapter(st, cn)
                     Dim rs As Integer = adp.Fill(sds, "INV")
+                    If rs = 0 Then Continue For
                     Dim Name As String = sds.Tables("INV").Rows(0).Item(4).ToString
                     st = "update LedgerPrint set Lname=? & Lname where Lname='Salary, Wages, Bonus & Advance' and vNo=" & vNo
                     cmd = New OleDbCommand(st, cn)
