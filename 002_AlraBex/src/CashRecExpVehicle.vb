@@ -86,7 +86,7 @@ Public Class CashRecExpVehicle
     End Function
     ''' <summary>
     ''' This sets vno.Text as a side effect. save_Click relies on that value for all three inserts
-    ''' that follow.
+    ''' that follow. vno.Text is left empty when the voucher is not saved.
     ''' </summary>
     Public Sub VoucherSave()
         Try
@@ -94,12 +94,16 @@ Public Class CashRecExpVehicle
                 cn.Open()
             End If
             vno.Text = VoucherNo()
+            If vno.Text = "0" Then
+                Throw New Exception("Voucher number not created.")
+            End If
             st = "insert into Voucher values(" & vno.Text & ",'" & dDat.Text & "')"
 
             cmd = New OleDbCommand(st, cn)
             r = cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.ToString)
+            vno.Text = ""
 
         Finally
         End Try
@@ -167,6 +171,9 @@ Public Class CashRecExpVehicle
                     End If
                     ' The voucher has to be saved first, because that step fills in vno.Text.
                     VoucherSave()
+                    If vno.Text = "" Then
+                        Exit Sub
+                    End If
 
                     ' Val reads only the leading number, so "12abc" gives 12 and "abc" gives 0.
                     ' The invariant culture keeps "." as the decimal separator inside the SQL
