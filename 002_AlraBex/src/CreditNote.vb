@@ -140,7 +140,7 @@ Public Class CreditNote
             cmd.Parameters.AddWithValue("?", rdat.Text)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox(ex.ToString)
+            Throw
         Finally
 
         End Try
