@@ -293,7 +293,7 @@ Friend Module Jet
     ' Jet's functions that the program's SQL uses, with their SQLite names.
     Private ReadOnly Functions As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
         {"sum", "sum"}, {"count", "count"}, {"max", "max"}, {"avg", "avg"},
-        {"cdate", "cdate"}, {"format", "format"}, {"val", "val"}, {"ucase", "upper"}}
+        {"cdate", "cdate"}, {"format", "format"}, {"val", "val"}, {"ucase", "upper"}, {"iif", "iif"}}
     Private ReadOnly NotFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
         "in", "values", "exists", "not", "and", "or", "select", "from", "where", "on", "as", "like",
         "between", "is", "union", "all", "by", "having", "set", "distinct", "join"}

@@ -350,7 +350,7 @@ Partial Public Class MainMenu
                         MsgBox(ex.ToString)
                     End Try
                     dsa = New DataSet
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by IIf(vDate='', Null, cdate(vDate))"
                     ' stPrint is assigned again before the report form opens, so this value does
                     ' not outlive the loop.
                     stPrint = st
@@ -481,7 +481,7 @@ Partial Public Class MainMenu
                         MsgBox(ex.ToString)
                     End Try
                     dsa = New DataSet
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by IIf(vDate='', Null, cdate(vDate))"
                     stPrint = st
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(dsa, "INV")
