@@ -291,8 +291,8 @@ Partial Public Class MainMenu
     Private Sub Button33_Click(sender As Object, e As EventArgs) Handles Button33.Click
         Dim o As New CommonExp
         o.CommonExp_Load(sender, e)
-        o.Text = "Courier && Post Expenses"
-        o.ti.Text = "Courier & Post Expenses"
+        o.Text = "Courier & Post Expenses"
+        o.ti.Text = "Courier && Post Expenses"
         o.lna.Text = "Courier & Post Expenses"
         o.Show()
     End Sub
@@ -479,7 +479,7 @@ Partial Public Class MainMenu
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
         Dim o As New CommonExp
         o.CommonExp_Load(sender, e)
-        o.Text = "Insurance && Pollution Exp."
+        o.Text = "Insurance & Pollution Exp."
         o.ti.Text = "Insurance && Pollution Exp."
         o.lna.Text = ""
         o.Show()
@@ -531,7 +531,7 @@ Partial Public Class MainMenu
         Dim o As New CommonExp
         o.CommonExp_Load(sender, e)
         o.Text = "Payment for Advance & Deposits"
-        o.ti.Text = "Payment for Advance & Deposits"
+        o.ti.Text = "Payment for Advance && Deposits"
         o.lna.Text = "<Advance & Deposits>"
         o.lnagrp.Text = "Advance & Deposits"
         o.Show()
