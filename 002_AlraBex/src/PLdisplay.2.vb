@@ -29,7 +29,9 @@ Partial Public Class PLdisplay
         Dim misValue As Object = System.Reflection.Missing.Value
         Dim i As Integer
         Dim j As Integer
+        Dim reportPath As String = Path.GetFullPath("report.xls")
         xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass
+        Try
 
         xlWorkBook = xlApp.Workbooks.Add(misValue)
         xlWorkSheet = xlWorkBook.Sheets("sheet1")
@@ -45,20 +47,22 @@ Partial Public Class PLdisplay
                 ' Grid row i goes to sheet row i + 2 because sheet row 1 holds the headers and
                 ' Excel counts from 1. For example, grid cell (column 0, row 0) lands in sheet
                 ' cell (2, 1).
-                xlWorkSheet.Cells(i + 2, j + 1) = dg1(j, i).Value.ToString()
+                xlWorkSheet.Cells(i + 2, j + 1) = Convert.ToString(dg1(j, i).Value)
             Next
         Next
 
-        xlWorkSheet.SaveAs("report.xls")
+        xlWorkSheet.SaveAs(reportPath)
+        Finally
         ' The workbook is closed and Excel quits before the COM wrappers are released below.
-        xlWorkBook.Close()
+        If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
         xlApp.Quit()
 
         releaseObject(xlApp)
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
+        End Try
         MsgBox("You can find the file report.xls", MsgBoxStyle.OkOnly)
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
     End Sub
 
     ''' <summary>
@@ -102,7 +106,7 @@ Partial Public Class PLdisplay
 
 
             ' This statement has no WHERE clause, so every row of PLToByMaster gets this figure.
-            st = "update PLToByMaster set to1='Opening Stock',to1amt=" & o3
+            st = "update PLToByMaster set to1='Opening Stock',to1amt=" & o3.ToString(Globalization.CultureInfo.InvariantCulture)
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
