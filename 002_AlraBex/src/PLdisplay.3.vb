@@ -201,10 +201,12 @@ Partial Public Class PLdisplay
                 End Try
                 ' The ledger name goes in as a parameter, while the amount is concatenated into
                 ' the SQL text.
-                st = "update PLToByMaster set to" & k & "=?,to" & k & "amt=" & sumofcred
-                cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@Lname", Lname)
-                cmd.ExecuteNonQuery()
+                If k <= 7 Then
+                    st = "update PLToByMaster set to" & k & "=?,to" & k & "amt=" & sumofcred
+                    cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("@Lname", Lname)
+                    cmd.ExecuteNonQuery()
+                End If
 
 
                 k = k + 1
@@ -229,7 +231,7 @@ Partial Public Class PLdisplay
                 Lname = ds1.Tables("cha").Rows(i).Item(1).ToString()
                 Dim sumofcred As Double = 0
                 Try
-                    st = "select sum(Debit) from L" & LACNO
+                    st = "select sum(Credit) from L" & LACNO
                     adp = New OleDbDataAdapter(st, cn)
                     Dim ds11 As New DataSet
                     Dim r1 As Integer = adp.Fill(ds11, "cha")
@@ -239,10 +241,12 @@ Partial Public Class PLdisplay
                 Catch ex As Exception
                     MsgBox("524")
                 End Try
-                st = "update PLToByMaster set by" & k & "=?,by" & k & "amt=" & sumofcred
-                cmd = New OleDbCommand(st, cn)
-                cmd.Parameters.AddWithValue("@Lname", Lname)
-                cmd.ExecuteNonQuery()
+                If k <= 7 Then
+                    st = "update PLToByMaster set by" & k & "=?,by" & k & "amt=" & sumofcred
+                    cmd = New OleDbCommand(st, cn)
+                    cmd.Parameters.AddWithValue("@Lname", Lname)
+                    cmd.ExecuteNonQuery()
+                End If
 
                 k = k + 1
             Next
@@ -280,22 +284,24 @@ Partial Public Class PLdisplay
 
             Dim n As Integer
             ' Row n pairs the nth expense ledger with the nth income ledger, so the loop count
-            ' comes from the expense list only.
-            For n = 0 To r - 1
+            ' comes from the longer of the two lists.
+            For n = 0 To Math.Max(r, r1) - 1
                 Dim lac As Integer = 0
                 Dim lname As String = ""
                 Dim bal As Double = 0
                 Try
-                    lac = Loan.Tables("cha").Rows(n).Item(0).ToString()
-                    lname = Loan.Tables("cha").Rows(n).Item(1).ToString()
-                    bal = 0
+                    If n < r Then
+                        lac = Loan.Tables("cha").Rows(n).Item(0).ToString()
+                        lname = Loan.Tables("cha").Rows(n).Item(1).ToString()
+                        bal = 0
 
-                    st = "select sum(Debit) from L" & lac
-                    adp = New OleDbDataAdapter(st, cn)
-                    Dim Loan2 As New DataSet
-                    Dim r2 As Integer = adp.Fill(Loan2, "cha")
-                    If Not Loan2.Tables("cha").Rows(0).Item(0).ToString() = "" Then
-                        bal = Val(Loan2.Tables("cha").Rows(0).Item(0).ToString())
+                        st = "select sum(Debit) from L" & lac
+                        adp = New OleDbDataAdapter(st, cn)
+                        Dim Loan2 As New DataSet
+                        Dim r2 As Integer = adp.Fill(Loan2, "cha")
+                        If Not Loan2.Tables("cha").Rows(0).Item(0).ToString() = "" Then
+                            bal = Val(Loan2.Tables("cha").Rows(0).Item(0).ToString())
+                        End If
                     End If
 
                 Catch ex As Exception
