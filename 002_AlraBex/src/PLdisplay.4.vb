@@ -126,9 +126,15 @@ Partial Public Class PLdisplay
                                 st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='Cr',OpenDebit=" & OpenD & ",OpenCredit=0"
                             ElseIf OpenC = 0.0 And OpenD = 0.0 Then
                                 st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
 
                             cmd = New OleDbCommand(st, cn)
+                            If OpenD <> 0.0 And OpenC <> 0.0 Then
+                                cmd.Parameters.AddWithValue("?", OpenD)
+                                cmd.Parameters.AddWithValue("?", OpenC)
+                            End If
                             cmd.ExecuteNonQuery()
                         End If
 
@@ -138,7 +144,7 @@ Partial Public Class PLdisplay
 
 
                     ds11 = New DataSet
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by iif(vDate='', null, cdate(vDate))"
                     ' stPrint keeps this query for printing the ledger.
                     stPrint = st
                     adp = New OleDbDataAdapter(st, cn)
@@ -290,9 +296,15 @@ Partial Public Class PLdisplay
                                 st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='Cr',OpenDebit=" & OpenD & ",OpenCredit=0"
                             ElseIf OpenC = 0.0 And OpenD = 0.0 Then
                                 st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate='" & oDat & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
 
                             cmd = New OleDbCommand(st, cn)
+                            If OpenD <> 0.0 And OpenC <> 0.0 Then
+                                cmd.Parameters.AddWithValue("?", OpenD)
+                                cmd.Parameters.AddWithValue("?", OpenC)
+                            End If
                             cmd.ExecuteNonQuery()
                         End If
 
@@ -300,7 +312,7 @@ Partial Public Class PLdisplay
                         MsgBox(ex.ToString)
                     End Try
                     ds11 = New DataSet
-                    st = "select * from LedgerPrint order by cdate(vDate)"
+                    st = "select * from LedgerPrint order by iif(vDate='', null, cdate(vDate))"
                     stPrint = st
                     adp = New OleDbDataAdapter(st, cn)
 
