@@ -150,16 +150,16 @@ Partial Public Class PLdisplay
 
                 Next
 
-                ' The format forces at least four integer digits. 1234.5 shows as "1,234.50", and
-                ' 12.5 shows as "0,012.50".
-                totD.Text = "(Amt:  " & Format(tt, "0,000.00") & ")"
+                ' The format groups thousands and keeps two decimals. 1234.5 shows as "1,234.50", and
+                ' 12.5 shows as "12.50".
+                totD.Text = "(Amt:  " & Format(tt, "#,##0.00") & ")"
 
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
 
             ' Each block reports its own error and lets the next block run. Any error outside
-            ' these blocks is swallowed, and Finally still closes the connection.
+            ' these blocks is reported, and Finally still closes the connection.
             Try
 
                 Dim banliID As Integer
@@ -183,6 +183,7 @@ Partial Public Class PLdisplay
                 MsgBox(ex.ToString)
             End Try
         Catch ex As Exception
+            MsgBox(ex.ToString)
         Finally
             cn.Close()
         End Try
@@ -211,9 +212,8 @@ Partial Public Class PLdisplay
                 gNa = ds.Tables("cha").Rows(p).Item(2).ToString
                 Ad = ds.Tables("cha").Rows(p).Item(3).ToString
                 lId = LedgerId(pNa)
-                ' The account is skipped when LedgerId returns 0, when it has no Ledger row, when
-                ' its L table is empty, or when reading that table fails. So an opening balance
-                ' alone never counts.
+                ' The account is skipped when LedgerId returns 0, when it has no Ledger row, or when
+                ' reading its L table fails. An empty L table leaves only the opening balance.
                 If lId = 0 Then
                     GoTo ko
                 End If
@@ -232,8 +232,8 @@ Partial Public Class PLdisplay
                 If r <> 0 Then
                     dr = ds1.Tables("cha").Rows(0).Item(7).ToString
                     ' Columns 8 and 9 are the opening debit and opening credit. A value that can't
-                    ' convert throws to the outer Catch, which ends the loop and returns the total
-                    ' so far.
+                    ' convert throws to the outer Catch, which reports it, ends the loop and returns
+                    ' the total so far.
                     opbala = ds1.Tables("cha").Rows(0).Item(8).ToString
                     opbala1 = ds1.Tables("cha").Rows(0).Item(9).ToString
                 Else
@@ -250,9 +250,6 @@ Partial Public Class PLdisplay
                     st = "SELECT * from L" & lId
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(ds2, "INV")
-                    If r = 0 Then
-                        GoTo ko
-                    End If
                     For random = 0 To r - 1
 
                         ' Val turns non-numeric text into 0, so bad entry amounts count as
@@ -276,7 +273,7 @@ Partial Public Class PLdisplay
 ko:
             Next
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
         Return gro1
     End Function
@@ -334,9 +331,6 @@ ko:
                     st = "SELECT * from L" & lId
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(ds2, "INV")
-                    If r = 0 Then
-                        GoTo ko
-                    End If
                     For random = 0 To r - 1
 
                         db = db + Val(ds2.Tables("INV").Rows(random).Item(5).ToString)
@@ -358,6 +352,7 @@ ko:
 ko:
             Next
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
         Return gro1
     End Function
