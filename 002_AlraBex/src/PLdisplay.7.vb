@@ -120,7 +120,7 @@ Partial Public Class PLdisplay
             dg4.DataMember = "cha"
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         Finally
             cn.Close()
         End Try
@@ -293,7 +293,7 @@ Partial Public Class PLdisplay
             sa += dsJ1.Tables("cha").Rows(i).Item(1).ToString
         Next
         ' For example, 12345.6 shows as "12,345.60".
-        totD.Text = "(Amt:  " & Format(sa, "0,000.00") & ")"
+        totD.Text = "(Amt:  " & Format(sa, "#,##0.00") & ")"
 
 
     End Sub
