@@ -56,10 +56,9 @@ Partial Public Class PLdisplay
 
             For i = 0 To r - 1
                 lName = ds.Tables("cha").Rows(i).Item(0).ToString
-                ' An all-null sum comes back as an empty string, and CDbl then throws, which ends
-                ' the whole run in the outer Catch.
-                debit = CDbl(ds.Tables("cha").Rows(i).Item(1).ToString)
-                credit = CDbl(ds.Tables("cha").Rows(i).Item(2).ToString)
+                ' An all-null sum comes back as DBNull and is taken as 0.
+                debit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(1)), 0, CDbl(ds.Tables("cha").Rows(i).Item(1).ToString))
+                credit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(2)), 0, CDbl(ds.Tables("cha").Rows(i).Item(2).ToString))
                 opening = debit - credit
 
                 lid = LedgerId(lName)
@@ -130,16 +129,17 @@ Partial Public Class PLdisplay
                     i = adp.Fill(ds, "cha")
                     For j = 0 To i - 1
                         lName = ds.Tables("cha").Rows(j).Item(0).ToString
-                        debit = CDbl(ds.Tables("cha").Rows(j).Item(1).ToString)
-                        credit = CDbl(ds.Tables("cha").Rows(j).Item(2).ToString)
+                        debit = If(IsDBNull(ds.Tables("cha").Rows(j).Item(1)), 0, CDbl(ds.Tables("cha").Rows(j).Item(1).ToString))
+                        credit = If(IsDBNull(ds.Tables("cha").Rows(j).Item(2)), 0, CDbl(ds.Tables("cha").Rows(j).Item(2).ToString))
                         opening = debit - credit
                         pendingAmt = 0
 
                         ' An account that already has a cash row keeps pendingAmt at 0 here, so
                         ' its opening balance is not added a second time.
-                        st = "select * from DueRecePrint where Buyer=?"
+                        st = "select * from DueRecePrint where Buyer=? or Buyer like ?"
                         adp = New OleDbDataAdapter(st, cn)
                         adp.SelectCommand.Parameters.AddWithValue("@Buyer", lName)
+                        adp.SelectCommand.Parameters.AddWithValue("@Suffix", "% - " & lName)
                         ds5 = New DataSet
                         k = adp.Fill(ds5, "cha")
                         If k = 0 Then
@@ -183,8 +183,7 @@ Partial Public Class PLdisplay
                         st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('" & pendingAmt & "',?," & debit & "," & credit & "," & opening & ",0)"
                         cmd = New OleDbCommand(st, cn)
                         ' Adding the bank text in front keeps the same account in different banks
-                        ' on separate rows. It also means the lookup by plain lName above never
-                        ' matches these rows.
+                        ' on separate rows. The lookup above also matches on this suffix.
                         cmd.Parameters.AddWithValue("@Buyer", exp & " - " & lName)
                         cmd.ExecuteNonQuery()
                     Next
@@ -248,8 +247,8 @@ Partial Public Class PLdisplay
 
             For i = 0 To r - 1
                 lName = ds.Tables("cha").Rows(i).Item(0).ToString
-                debit = CDbl(ds.Tables("cha").Rows(i).Item(1).ToString)
-                credit = CDbl(ds.Tables("cha").Rows(i).Item(2).ToString)
+                debit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(1)), 0, CDbl(ds.Tables("cha").Rows(i).Item(1).ToString))
+                credit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(2)), 0, CDbl(ds.Tables("cha").Rows(i).Item(2).ToString))
                 opening = debit - credit
 
                 lid = LedgerId(lName)
