@@ -21,7 +21,7 @@ Partial Public Class PurchaseCMR
             camt.Text = dg1.Rows(e.RowIndex).Cells("Amount").Value
             rNo.Text = dg1.Rows(e.RowIndex).Cells("Receipt_NO").Value
         Catch ex As Exception
-            MsgBox(" Database error." & e.ToString)
+            MsgBox(" Database error." & ex.ToString)
         Finally
         End Try
     End Sub
@@ -93,9 +93,9 @@ Partial Public Class PurchaseCMR
         co.Text = r
 
         ' Totals are summed from the loaded rows, so an empty result gives 0 for quantity and
-        ' amount. Single precision is kept throughout.
+        ' amount. Double precision is kept throughout.
         Dim ri As Integer
-        Dim sumQty, amt As Single
+        Dim sumQty, amt As Double
         sumQty = 0
         amt = 0
         For ri = 0 To r - 1
@@ -291,7 +291,7 @@ Partial Public Class PurchaseCMR
         co.Text = r
 
         Dim ri As Integer
-        Dim sumQty, amt As Single
+        Dim sumQty, amt As Double
         sumQty = 0
         amt = 0
         For ri = 0 To r - 1
@@ -465,7 +465,7 @@ Partial Public Class PurchaseCMR
             Panel1.Visible = True
             MsgBox(" Successfully Commodity Updated.")
         Catch ex As Exception
-            MsgBox("Wrond Data Input." & e.ToString)
+            MsgBox("Wrond Data Input." & ex.ToString)
         Finally
             cn.Close()
         End Try
