@@ -29,11 +29,12 @@ Partial Public Class PurchaseCMR
     Private Sub bsave_1_Click(sender As Object, e As EventArgs) Handles bsave_1.Click
 
         Try
-            ' For example, a quantity of 12.5 at rate 2000 gives "25000.00". A parse failure only
-            ' shows a message, and the save continues.
+            ' For example, a quantity of 12.5 at rate 2000 gives "25000.00". A parse failure
+            ' shows a message, and nothing is saved.
             camt.Text = Format(totQ.Text * crat.Text, "0.00")
         Catch ex As Exception
             MsgBox("Wrong Data Input.")
+            Exit Sub
         End Try
 
         Try
@@ -145,7 +146,7 @@ Partial Public Class PurchaseCMR
             co.Text = r
             dg1.DataSource = dsDepo
             dg1.DataMember = "cha"
-            Dim tqty, tamt As Single
+            Dim tqty, tamt As Double
             Dim tbag As Integer
             tqty = 0
             tbag = 0
@@ -154,7 +155,7 @@ Partial Public Class PurchaseCMR
 
             For i As Integer = 0 To r - 1
                 ' Cells are read by position. Bags sum into an Integer, so fractional bag counts
-                ' are rounded. A non-numeric cell throws, the empty Catch swallows it, and the
+                ' are rounded. A non-numeric cell throws, the Catch shows a message, and the
                 ' total boxes keep their earlier text.
                 tbag = tbag + (dsDepo.Tables("cha").Rows(i).Item(2).ToString)
                 tqty = tqty + (dsDepo.Tables("cha").Rows(i).Item(4).ToString)
@@ -165,7 +166,7 @@ Partial Public Class PurchaseCMR
             gamt.Text = Format(tamt, "0.00")
 
         Catch ex As Exception
-
+            MsgBox("Totals could not be calculated. Check item data." + Environment.NewLine + ex.Message)
         End Try
 
     End Sub
