@@ -70,9 +70,11 @@ Partial Public Class PurchasePaddys
         Dim iRow As Int32
 
         Dim missing As Object = System.Reflection.Missing.Value
+        Dim reportPath As String = IO.Path.GetFullPath("report.xls")
         Dim x1 As New Excel.Application
         Dim wb As Excel.Workbook = x1.Workbooks.Add(missing)
         Dim ws As Excel.Worksheet = CType(wb.Sheets("sheet1"), Excel.Worksheet)
+        Try
 
         'Export Column header
         For iCol = 0 To dg1.ColumnCount - 1
@@ -96,15 +98,17 @@ Partial Public Class PurchasePaddys
             Next
         Next
         ws.Cells.EntireColumn.AutoFit()
-        ws.SaveAs("report.xls")
+        ws.SaveAs(reportPath)
+        Finally
         ' The workbook is closed and Excel quit before the COM objects are released.
-        wb.Close()
+        wb.Close(False)
         x1.Quit()
         releaseObject(x1)
         releaseObject(wb)
         releaseObject(ws)
+        End Try
         MsgBox("You can find the file report.xls")
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
 
     End Sub
     Public Function LedgerPresent(ByVal lna As String) As Integer
@@ -130,7 +134,7 @@ Partial Public Class PurchasePaddys
         If TyNa.Text = "" Then
             MsgBox("Under-Paddy Name Empty.") : Exit Sub
         End If
-        If rNo.Text.Trim = "" Or cNam.Text = "" Or cqt.Text = "0" Or crat.Text = "0" Or camt.Text = "0" Then
+        If rNo.Text.Trim = "" Or cNam.Text = "" Or cbag.Text.Trim = "" Or cqt.Text = "0" Or crat.Text = "0" Or camt.Text = "0" Then
             MsgBox(" Empty Field Data.") : Exit Sub
         End If
 
@@ -142,8 +146,8 @@ Partial Public Class PurchasePaddys
         showItem(st)
         ' The + on text does numeric addition here, so this sums the new bags and the bags already
         ' on this receipt. Example: NTb 100, totalB 80, cbag 30 gives an excess of 10.
-        If Val(NTb.Text) < Val(cbag.Text + 0 + totalB.Text) Then
-            MsgBox("Bag Overflow. Excess Bag=" & (Val(cbag.Text + 0 + totalB.Text) - Val(NTb.Text)))
+        If Val(NTb.Text) < Val(cbag.Text) + Val(totalB.Text) Then
+            MsgBox("Bag Overflow. Excess Bag=" & (Val(cbag.Text) + Val(totalB.Text) - Val(NTb.Text)))
             Exit Sub
         End If
         If cn.State = ConnectionState.Closed Then
@@ -172,6 +176,7 @@ Partial Public Class PurchasePaddys
                 cmd.Parameters.AddWithValue("@rrem", rrem.Text)
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
+                Throw
             End Try
 
             ' The ? placeholders are positional in OleDb, so these parameters must be added in the
