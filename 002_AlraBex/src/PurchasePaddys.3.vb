@@ -87,7 +87,7 @@ Partial Public Class PurchasePaddys
     End Sub
     Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
-            Dim _Font As New Font("Courier New", 8, FontStyle.Bold)
+            Using _Font As New Font("Courier New", 8, FontStyle.Bold)
             Dim PrintRect As RectangleF
             Dim Chars As Integer
             Dim Lines As Integer
@@ -103,7 +103,7 @@ Partial Public Class PurchasePaddys
             ' Continues from offset i, the class field rather than a loop local, so each PrintPage
             ' call picks up where the previous page stopped.
             e.Graphics.MeasureString(Mid(TextToPrint, i + 1), _Font, New SizeF(TextWidth, TextHeight), format, Chars, Lines)
-            e.Graphics.DrawString(TextToPrint.Substring(i, Chars), New Font("Courier New", 8, FontStyle.Bold), Brushes.Black, PrintRect, format)
+            e.Graphics.DrawString(TextToPrint.Substring(i, Chars), _Font, Brushes.Black, PrintRect, format)
             i = i + Chars
             If i < TextToPrint.Length Then
                 e.HasMorePages = True
@@ -113,6 +113,7 @@ Partial Public Class PurchasePaddys
                 ' beginning of TextToPrint.
                 i = 0
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -320,7 +321,11 @@ Partial Public Class PurchasePaddys
 
     Private Sub cbag_Leave(sender As Object, e As EventArgs) Handles cbag.Leave, cqt.Click
         ' Example: 80 bags × 0.62500 gives "50.00".
-        cqt.Text = Format(CDbl(cbag.Text) * CDbl(ckg.Text), "0.00")
+        Try
+            cqt.Text = Format(CDbl(cbag.Text) * CDbl(ckg.Text), "0.00")
+        Catch ex As Exception
+            MsgBox("Wrond Data Input.")
+        End Try
     End Sub
 
     Private Sub cbag_TextChanged(sender As Object, e As EventArgs) Handles cbag.TextChanged
@@ -421,8 +426,8 @@ Partial Public Class PurchasePaddys
 
     Private Sub NetQ_Click(sender As Object, e As EventArgs) Handles NetQ.Leave, NetQ.Click
         ' Example: 52.00 - 1.50 - 0.50 gives "50.00".
-        NetQ.Text = Format(CDbl(TRq.Text) - CDbl(KHq.Text) - CDbl(BGq.Text), "0.00")
         Try
+            NetQ.Text = Format(CDbl(TRq.Text) - CDbl(KHq.Text) - CDbl(BGq.Text), "0.00")
             ' Per-bag quantity to five places, e.g. 50.00 / 80 = 0.62500. A failed division leaves
             ' ckg as it was.
             ckg.Text = Format(CDbl(NetQ.Text) / CDbl(NTb.Text), "0.00000")
