@@ -122,11 +122,13 @@ Partial Public Class PurchasePaddys
                             st = "update LedgerPrint set OpenDate='" & dt1 & "',OpenDrCr='Cr',OpenDebit=" & dr1 & ",OpenCredit=0"
                         ElseIf cr1 = 0 And dr1 = 0 Then
                             st = "update LedgerPrint set OpenDate='" & dt1 & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                        Else
+                            st = "update LedgerPrint set OpenDate='" & dt1 & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                         End If
                         cmd = New OleDb.OleDbCommand(st, cn)
                         If dr1 <> 0 And cr1 <> 0 Then
-                            cmd.Parameters.AddWithValue("?", bName)
-                            cmd.Parameters.AddWithValue("?", dp1.Text)
+                            cmd.Parameters.AddWithValue("?", dr1)
+                            cmd.Parameters.AddWithValue("?", cr1)
                         End If
                         cmd.ExecuteNonQuery()
                     End If
