@@ -90,6 +90,8 @@ Partial Public Class PurchasePaddysReport
         Dim misValue As Object = System.Reflection.Missing.Value
         Dim i As Integer
         Dim j As Integer
+        Dim reportPath As String = IO.Path.GetFullPath("report.xls")
+        Try
         xlWorkBook = xlApp.Workbooks.Add(misValue)
         xlWorkSheet = xlWorkBook.Sheets("sheet1")
 
@@ -118,16 +120,18 @@ Partial Public Class PurchasePaddysReport
         Next
 
         xlWorkSheet.Cells.EntireColumn.AutoFit()
-        xlWorkSheet.SaveAs("report.xls")
-        xlWorkBook.Close()
+        xlWorkSheet.SaveAs(reportPath)
+        Finally
+        If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
         xlApp.Quit()
         releaseObject(xlApp)
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
+        End Try
 
 
         MsgBox("You can find the file report.xls")
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        System.Diagnostics.Process.Start("excel.Exe", """" & reportPath & """")
 
     End Sub
 
@@ -136,7 +140,7 @@ Partial Public Class PurchasePaddysReport
         st = "select * from Ledger where Lname=?"
         adp = New OleDbDataAdapter(st, cn)
         ' OLE DB binds "?" parameters by position, not by name.
-        adp.SelectCommand.Parameters.AddWithValue("?", rBuy.Text)
+        adp.SelectCommand.Parameters.AddWithValue("?", lna)
         ds1 = New DataSet
         ' Fill returns the number of rows added; any match counts as present.
         Dim ct As Integer = adp.Fill(ds1, "cha")
