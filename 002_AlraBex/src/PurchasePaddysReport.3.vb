@@ -251,6 +251,7 @@ Partial Public Class PurchasePaddysReport
                 rNo2.Items.Add(ds1.Tables("cha").Rows(a).Item(0).ToString)
             Next
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -485,9 +486,10 @@ Partial Public Class PurchasePaddysReport
                 MsgBox(ex.ToString)
             End Try
             ' If the update or opening the connection fails, control skips this line. The outer
-            ' Catch is empty, so no message appears.
+            ' Catch shows the error instead.
             MsgBox(" Successfully Saved Data.")
         Catch ex As Exception
+            MsgBox(ex.ToString)
         Finally
             cn.Close()
         End Try
