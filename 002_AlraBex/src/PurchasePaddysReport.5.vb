@@ -127,7 +127,8 @@ Partial Public Class PurchasePaddysReport
                 ' Mid is 1-based and Substring is 0-based, so j + 1 and j both point at the first
                 ' character not yet printed.
                 e.Graphics.MeasureString(Mid(TextToPrint, j + 1), printFont, New SizeF(rightMargin, leftMagin), rect, charsFitted, linesFilled)
-                e.Graphics.DrawString(TextToPrint.Substring(j, charsFitted), New Font("Courier New", 8, FontStyle.Bold), Brushes.Black, clipRectangle, rect)
+                e.Graphics.DrawString(TextToPrint.Substring(j, charsFitted), printFont, Brushes.Black, clipRectangle, rect)
+                printFont.Dispose()
                 j = j + charsFitted
                 ' j carries the print offset from one page to the next. It goes back to 0 after
                 ' the last page so the next print starts at the beginning.
@@ -272,8 +273,8 @@ Partial Public Class PurchasePaddysReport
 
     Private Sub NetQ_Click(sender As System.Object, e As System.EventArgs) Handles NetQ.Leave, NetQ.Click
         ' Net quantity = TRq - KHq - BGq. For example, 100.5 - 2 - 1.25 gives 97.25.
-        NetQ.Text = Format(TRq.Text - KHq.Text - BGq.Text, "0.00")
         Try
+            NetQ.Text = Format(TRq.Text - KHq.Text - BGq.Text, "0.00")
             ' If a value does not parse, ckg keeps its previous text and no message is shown.
             ckg.Text = Format(NetQ.Text / NTb.Text, "0.00000")
         Catch ex As Exception
@@ -378,6 +379,7 @@ Partial Public Class PurchasePaddysReport
             totalQ.Text = 0
             totalAmt.Text = 0
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
