@@ -116,17 +116,21 @@ Partial Public Class PurchasePaddysReport
                             dD1 = dsRO.Tables("cha").Rows(0).Item(7).ToString
                             dOP = dsRO.Tables("cha").Rows(0).Item(8).ToString
                             crOP = dsRO.Tables("cha").Rows(0).Item(9).ToString
-                            ' If both the stored debit and credit are nonzero, no branch sets st.
-                            ' The select in st is then executed as a non-query and LedgerPrint
-                            ' keeps the computed opening.
+                            ' If both the stored debit and credit are nonzero, both are written.
                             If (dOP = 0 And crOP <> 0) Then
                                 st = "update LedgerPrint set OpenDate='" & dD1 & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & crOP & ""
                             ElseIf (crOP = 0 And dOP <> 0) Then
                                 st = "update LedgerPrint set OpenDate='" & dD1 & "',OpenDrCr='Cr',OpenDebit=" & dOP & ",OpenCredit=0"
                             ElseIf (crOP = 0 And dOP = 0) Then
                                 st = "update LedgerPrint set OpenDate='" & dD1 & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate='" & dD1 & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
                             cmd = New OleDbCommand(st, cn)
+                            If dOP <> 0 And crOP <> 0 Then
+                                cmd.Parameters.AddWithValue("?", dOP)
+                                cmd.Parameters.AddWithValue("?", crOP)
+                            End If
                             cmd.ExecuteNonQuery()
 
                         End If
@@ -368,6 +372,7 @@ Partial Public Class PurchasePaddysReport
         menu1.Show()
     End Sub
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        Try
         If cn.State = ConnectionState.Closed Then cn.Open()
         st = "delete from SalePrint"
         cmd = New OleDbCommand(st, cn)
@@ -397,6 +402,12 @@ Partial Public Class PurchasePaddysReport
         adp = New OleDbDataAdapter(st, cn)
         pds = New DataSet
         r = adp.Fill(pds, "INV")
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            Exit Sub
+        Finally
+            cn.Close()
+        End Try
         Dim SaleRep As New SaleDetailPrint
         SaleRep.SetDataSource(pds.Tables("INV"))
         Dim DiskOpts As CrystalDecisions.Shared.DiskFileDestinationOptions
@@ -420,11 +431,12 @@ Partial Public Class PurchasePaddysReport
                 .FormatOptions = WordOptions
             End With
 
-            ' Any export failure is caught with no message, so the success box appears only when
+            ' Any export failure is caught and shown, so the success box appears only when
             ' Export returns normally.
             SaleRep.Export()
             MsgBox("Successfully Saved :" & DiskOpts.DiskFileName)
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
 
 
