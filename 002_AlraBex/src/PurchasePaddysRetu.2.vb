@@ -82,7 +82,9 @@ Partial Public Class PurchasePaddysRetu
         Dim xlWorkSheet As Excel.Worksheet
 
 
+        Dim reportPath As String = IO.Path.GetFullPath("report.xls")
         xlexcel = New Excel.Application
+        Try
 
         xlWorkBook = xlexcel.Workbooks.Add(misValue)
         xlWorkSheet = xlWorkBook.Sheets("sheet1")
@@ -114,15 +116,17 @@ Partial Public Class PurchasePaddysRetu
         Next
 
         xlWorkSheet.Cells.EntireColumn.AutoFit()
-        xlWorkSheet.SaveAs("report.xls")
-        xlWorkBook.Close()
+        xlWorkSheet.SaveAs(reportPath)
+        Finally
+        If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
         xlexcel.Quit()
         releaseObject(xlexcel)
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
+        End Try
 
         MsgBox("You can find the file report.xls")
-        Process.Start("excel.Exe", "report.xls")
+        Process.Start("excel.Exe", """" & reportPath & """")
 
 
     End Sub
@@ -150,17 +154,17 @@ Partial Public Class PurchasePaddysRetu
         If Val(cbag.Text) > Val(NTb.Text) Then MsgBox("Error, No.of Bag.") : Exit Sub
         If TyNa.Text = "" Then MsgBox("Under-Paddy Name Empty.") : Exit Sub
 
-        If rNo.Text.Trim = "" Or cNam.Text = "" Or cqt.Text = "0" Or crat.Text = "0" Or camt.Text = "0" Then MsgBox(" Empty Field Data.") : Exit Sub
+        If rNo.Text.Trim = "" Or cNam.Text = "" Or cbag.Text.Trim = "" Or cqt.Text = "0" Or crat.Text = "0" Or camt.Text = "0" Then MsgBox(" Empty Field Data.") : Exit Sub
         st = "select  * from PaddyITEMRetu where Receipt_NO=" & Val(rNo.Text)
 
         ' Reloading first refreshes totalB, so the overflow check below counts the bags already
         ' saved on this receipt.
         showItem(st)
-        ' The + 0 makes this a numeric sum of the two boxes. Example: 5 new bags, 20 saved and 24
-        ' in total gives an excess of 1.
-        If Val(NTb.Text) < Val(cbag.Text + 0 + totalB.Text) Then
+        ' The two boxes are summed as numbers. Example: 5 new bags, 20 saved and 24 in total gives
+        ' an excess of 1.
+        If Val(NTb.Text) < Val(cbag.Text) + Val(totalB.Text) Then
 
-            MsgBox("Bag Overflow. Excess Bag=" & Val(cbag.Text + 0 + totalB.Text) - Val(NTb.Text))
+            MsgBox("Bag Overflow. Excess Bag=" & Val(cbag.Text) + Val(totalB.Text) - Val(NTb.Text))
             Exit Sub
         End If
 
@@ -192,11 +196,11 @@ Partial Public Class PurchasePaddysRetu
                 cmd.Parameters.AddWithValue("@rBuy", rBuy.Text)
                 cmd.Parameters.AddWithValue("@camt", camt.Text)
                 cmd.Parameters.AddWithValue("@rrem", rrem.Text)
-                ' An error in this ledger posting is discarded, and the item row is still
+                ' An error in this ledger posting is passed on, and the item row is not
                 ' inserted.
                 cmd.ExecuteNonQuery()
             Catch ex As Exception
-
+                Throw
             End Try
 
 
