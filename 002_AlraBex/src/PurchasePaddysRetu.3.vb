@@ -103,7 +103,7 @@ Partial Public Class PurchasePaddysRetu
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
 Handles PrintDocument1.PrintPage
 
-        Dim printFont As Font
+        Dim printFont As Font = Nothing
 
         Try
 
@@ -128,7 +128,7 @@ Handles PrintDocument1.PrintPage
                                 chars, lines)
 
                 e.Graphics.DrawString(TextToPrint.Substring(k, chars), _
-                    New Font("Courier New", 8, FontStyle.Bold), _
+                    printFont, _
                     Brushes.Black, rectPrintingArea, fmt)
 
                 'Determine if there are any more pages to print
@@ -144,6 +144,8 @@ Handles PrintDocument1.PrintPage
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            If printFont IsNot Nothing Then printFont.Dispose()
         End Try
 
     End Sub
@@ -326,7 +328,11 @@ Handles PrintDocument1.PrintPage
     End Sub
     Private Sub cbag_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbag.Leave, cqt.Click
         ' The product is rounded to two decimals.
-        cqt.Text = Format(cbag.Text * ckg.Text, "0.00")
+        Try
+            cqt.Text = Format(cbag.Text * ckg.Text, "0.00")
+        Catch ex As Exception
+            MsgBox("Wrond Data Input.")
+        End Try
     End Sub
     Private Sub cbag_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbag.TextChanged
     End Sub
@@ -420,8 +426,8 @@ Handles PrintDocument1.PrintPage
     Private Sub NetQ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NetQ.Leave, NetQ.Click
         ' Net quantity is TRq less KHq and BGq. It is then spread over NTb, to five decimals, into
         ' ckg.
-        NetQ.Text = Format(TRq.Text - KHq.Text - BGq.Text, "0.00")
         Try
+            NetQ.Text = Format(TRq.Text - KHq.Text - BGq.Text, "0.00")
             ckg.Text = Format(NetQ.Text / NTb.Text, "0.00000")
         Catch ex As Exception
 
