@@ -133,9 +133,15 @@ Partial Public Class PurchasePaddysRetu
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='Cr',OpenDebit=" & oDebit & ",OpenCredit=0"
                             ElseIf oCredit = 0 And oDebit = 0 Then
                                 st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate=?,OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
                             cmd = New OleDbCommand(st, cn)
                             cmd.Parameters.AddWithValue("?", opDate)
+                            If oDebit <> 0 And oCredit <> 0 Then
+                                cmd.Parameters.AddWithValue("?", oDebit)
+                                cmd.Parameters.AddWithValue("?", oCredit)
+                            End If
                             cmd.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
