@@ -267,6 +267,7 @@ Public Class RepotPRINT
                             ' This prints one copy without collation, and page numbers 0 and 0
                             ' mean all pages. Nothing is shown in the viewer for this batch.
                             Report23.PrintToPrinter(1, False, 0, 0)
+                            Report23.Dispose()
 
                         Catch ex
                             ' A failure is reported and the loop goes on to the next receipt. Each
@@ -333,6 +334,7 @@ Public Class RepotPRINT
                             Report7 = New SaleBillPrint
                             Report7.SetDataSource(pds.Tables("INV"))
                             Report7.PrintToPrinter(1, False, 0, 0)
+                            Report7.Dispose()
 
                         Catch ex
                             MsgBox(ex.ToString)
