@@ -38,22 +38,26 @@ Partial Public Class SaleOthersReport
         ' Stops one short of RowCount, so the grid's last row is never exported. Sheet rows are
         ' 1-based and row 1 holds the headers, so grid row r lands on sheet row r + 2. With
         ' RowCount 5, grid rows 0 to 3 fill sheet rows 2 to 5.
+        Dim fileName As String = Path.Combine(Directory.GetCurrentDirectory(), "report.xls")
+        Try
         For r = 0 To dg1.RowCount - 2
             For c = 0 To dg1.ColumnCount - 1
                 xlWorkSheet.Cells(r + 2, c + 1) = dg1.Item(c, r).Value.ToString
             Next c
         Next r
-        ' The file name is relative, and the same name is passed when reopening it below, so both
-        ' calls must keep the same string.
-        xlWorkSheet.SaveAs("report.xls")
-        xlWorkBook.Close()
+        ' The file name is a full path in the working directory, and the same name is passed when
+        ' reopening it below, so both calls must keep the same string.
+        xlWorkSheet.SaveAs(fileName)
+        Finally
+        xlWorkBook.Close(False)
         ' Excel is quit before its COM references are released.
         xlApp.Quit()
         releaseObject(xlApp)
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
+        End Try
         MsgBox("You can find the file report.xls")
-        System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+        System.Diagnostics.Process.Start("excel.Exe", ControlChars.Quote & fileName & ControlChars.Quote)
     End Sub
 
     Sub init()
