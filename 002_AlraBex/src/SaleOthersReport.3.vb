@@ -376,7 +376,7 @@ Partial Public Class SaleOthersReport
                 If dsDepo.Tables("cha").Rows(n).Item(1).ToString.ToLower.Contains("bran") Then
                     ' For bran, net is amount plus tax, e.g. 100 + 18 = 118.
                     net.Text = amt.Text + 0 + CGSTamt.Text + 0
-                    fAmt.Text = net.Text + 0 + Val(net1.Text) + 0 + Val(OtherAmt1.Text) + Val(OtherAmt2.Text) + Val(OtherAmt3.Text)
+                    fAmt.Text = amnt + Val(OtherAmt1.Text) + Val(OtherAmt2.Text) + Val(OtherAmt3.Text)
                 Else
                     net.Text = amt.Text
                     totB.Text = amnt
