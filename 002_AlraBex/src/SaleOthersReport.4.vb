@@ -239,6 +239,8 @@ Partial Public Class SaleOthersReport
         If st.Length > 35 Then
             TextToPrint = TextToPrint & st.Substring(0, 35) & Environment.NewLine
             TextToPrint = TextToPrint & st.Substring(35) & Environment.NewLine
+        Else
+            TextToPrint = TextToPrint & st & Environment.NewLine
         End If
 
         st = "----------------------------------------^--"
@@ -287,7 +289,8 @@ Partial Public Class SaleOthersReport
             ' Mid is 1-based, so Mid(TextToPrint, v + 1) starts at the same character as
             ' Substring(v). With LineLimit, charsFitted counts only whole lines that fit.
             e.Graphics.MeasureString(Mid(TextToPrint, v + 1), printFont, New SizeF(lngWidth, lngHeight), stringFormat, charsFitted, linesFilled)
-            e.Graphics.DrawString(TextToPrint.Substring(v, charsFitted), New Font("Courier New", 8, FontStyle.Bold), Brushes.Black, printArea, stringFormat)
+            e.Graphics.DrawString(TextToPrint.Substring(v, charsFitted), printFont, Brushes.Black, printArea, stringFormat)
+            printFont.Dispose()
 
             ' v carries the print offset across PrintPage calls. It is reset to 0 after the last
             ' page so the next print starts from the beginning.
@@ -329,6 +332,14 @@ Partial Public Class SaleOthersReport
                 cn.Open()
             End If
 
+            ' The ledger is looked up before the SaleItem row is inserted, so an unknown ledger
+            ' leaves no row behind.
+            ledid = LedgerId(Me.comm.Text)
+            If ledid = 0 Then
+                MsgBox(Me.comm.Text & " Invalid Ledger. Create New Ledger.")
+                Exit Sub
+            End If
+
             ' OLE DB binds "?" by position, so the 13 parameters below must stay in SaleItem's
             ' column order. SaleItemsToBePrinted reads them back by the same positions.
             st = "insert into SaleItem values(?,?,?,?,?,?,?,?,?,?,?,?,?)"
@@ -352,14 +363,6 @@ Partial Public Class SaleOthersReport
 
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
-            End If
-
-            ' The SaleItem row is already inserted here, so exiting on an unknown ledger leaves
-            ' that row without a ledger entry.
-            ledid = LedgerId(Me.comm.Text)
-            If ledid = 0 Then
-                MsgBox(Me.comm.Text & " Invalid Ledger. Create New Ledger.")
-                Exit Sub
             End If
 
             Try
@@ -390,11 +393,12 @@ Partial Public Class SaleOthersReport
 
                 cmd.Parameters.AddWithValue("?", net.Text)
                 cmd.Parameters.AddWithValue("?", crem.Text)
-                ' A failure in this insert is swallowed, and the success message below still
-                ' appears.
+                ' A failure in this insert is reported, and the success message below is not
+                ' shown.
                 cmd.ExecuteNonQuery()
             Catch ex6 As Exception
-
+                MsgBox("Ledger Entry Not Saved." & Environment.NewLine & ex6.ToString)
+                Exit Sub
             End Try
 
             MsgBox(" Successfully Saved Data.")
@@ -549,9 +553,9 @@ Partial Public Class SaleOthersReport
 
     Private Sub rat_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rat.Leave
         Try
-            ' am is a Long, so the product is rounded to a whole number before formatting. For
-            ' example, 12.5 × 3.3 = 41.25 becomes "41.00".
-            Dim am As Long
+            ' am is a Double, so the product keeps its fractional part when formatted. For
+            ' example, 12.5 × 3.3 = 41.25 becomes "41.25".
+            Dim am As Double
             am = CDbl(rat.Text) * CDbl(qt.Text)
             amt.Text = Format(am, "0.00")
         Catch ex As Exception

@@ -168,7 +168,7 @@ Public Class SaleOthersReportTests
             f.TyNa.Text = ""
             h.Answers.Enqueue(DialogResult.No)
             h.Click(f.delete_item)
-            Assert.Equal(1, h.Query("select * from SaleItem where Challan=5").Rows.Count)
+            Assert.Equal(0, h.Query("select * from SaleItem where Challan=5").Rows.Count)
             h.Execute("delete from SaleItem where Challan=5")
             ' a bran line first, then a rice line: the memo total takes both
             Choose(h, f.comm, "RICE_BRAN")
