@@ -164,6 +164,7 @@ Partial Public Class SaleOthersReport
             MsgBox("No of Print=" & r)
         Catch ex As Exception
             MsgBox(" Selection Error" + ex.ToString)
+            Exit Sub
         End Try
 
         ' The array is always one slot longer than the item list: three items give arr(0) to
@@ -180,6 +181,7 @@ Partial Public Class SaleOthersReport
 
     End Sub
     Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        Try
         If cn.State = ConnectionState.Closed Then
             cn.Open()
         End If
@@ -223,6 +225,10 @@ Partial Public Class SaleOthersReport
             crp.Export()
             MsgBox("Successfully Saved :" & dout.DiskFileName)
         Catch ex As Exception
+            MsgBox("Export Error" + ex.ToString)
+        End Try
+        Finally
+            cn.Close()
         End Try
     End Sub
 
