@@ -274,12 +274,12 @@ Partial Public Class stock
                         Continue For
                     End If
 
-                    ' Each row is inserted on its own; a failed insert skips only that day.
+                    ' Each row is inserted on its own; a failed insert stops the rebuild and is reported.
                     st = "insert into " + StockTable(chh, "Temp") + " values('" + rep(i).sdat + "'," + CStr(rep(i).open) + "," + CStr(rep(i).rece) + "," + CStr(rep(i).tota) + "," + CStr(rep(i).deli) + "," + CStr(rep(i).clos) + ",'','')"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             Next
