@@ -87,7 +87,7 @@ Partial Public Class stock
                     ' SRate stay blank.
                     If ds2.Tables("cha").Rows(0).Item(0).ToString <> "" Then
                         Rate = ds2.Tables("cha").Rows(0).Item(0).ToString
-                        SRate = ds2.Tables("cha").Rows(0).Item(1).ToString
+                        SRate = ds2.Tables("cha").Rows(0).Item(2).ToString
                     End If
                     ' Val of an empty string is 0, so a blank SRate prints as "0.00".
                     SRate = Format(Val(SRate), "0.00")
