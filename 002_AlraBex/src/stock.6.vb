@@ -115,12 +115,10 @@ Partial Public Class stock
             Dim j As Integer = r
 
             For i = 1 To m - 1
-                ' aa must come out in the same text form as SDate, because a stored row is applied
-                ' only when its SDate equals aa exactly.
+                ' aa is the day's text stored in sdat; stored rows are matched by date value.
                 aa = dt.AddDays(i).ToString.Substring(0, 10)
-                ' A stored row is used only on the day whose string equals its SDate, and p
-                ' advances only then; once every row is used, s8 is set to aa so the day still
-                ' matches with zero movement.
+                ' Stored rows dated on or before this day are applied to it, and p advances past
+                ' each one used; once every row is used, the day gets zero movement.
                 If p < j Then
                     s8 = ds.Tables("cha").Rows(p).Item(0).ToString
                     s1 = ds.Tables("cha").Rows(p).Item(5).ToString
@@ -150,7 +148,7 @@ Partial Public Class stock
                 com(i).opeQty = com(i - 1).cloQty
                 com(i).opeRat = com(i - 1).cloRat
                 com(i).opeAmt = com(i - 1).cloAmt
-                If CStr(aa) = CStr(s8) Then
+                If p < j AndAlso CDate(s8) <= dt.AddDays(i) Then
 
                     com(i).purBag = CDbl(s1)
                     com(i).purQty = CDbl(s2)
@@ -160,6 +158,18 @@ Partial Public Class stock
                     com(i).issQty = CDbl(s6)
                     com(i).issRat = CDbl(s7)
                     com(i).issAmt = CDbl(Sq)
+                    p = p + 1
+                    Do While p < j AndAlso CDate(ds.Tables("cha").Rows(p).Item(0).ToString) <= dt.AddDays(i)
+                        com(i).purBag += CDbl(ds.Tables("cha").Rows(p).Item(5).ToString)
+                        com(i).purQty += CDbl(ds.Tables("cha").Rows(p).Item(6).ToString)
+                        com(i).purRat += CDbl(ds.Tables("cha").Rows(p).Item(7).ToString)
+                        com(i).purAmt += CDbl(ds.Tables("cha").Rows(p).Item(8).ToString)
+                        com(i).issBag += CDbl(ds.Tables("cha").Rows(p).Item(9).ToString)
+                        com(i).issQty += CDbl(ds.Tables("cha").Rows(p).Item(10).ToString)
+                        com(i).issRat += CDbl(ds.Tables("cha").Rows(p).Item(11).ToString)
+                        com(i).issAmt += CDbl(ds.Tables("cha").Rows(p).Item(12).ToString)
+                        p = p + 1
+                    Loop
 
                     com(i).cloBag = com(i).opeBag + com(i).purBag - com(i).issBag
                     com(i).cloQty = com(i).opeQty + com(i).purQty - com(i).issQty
@@ -170,7 +180,6 @@ Partial Public Class stock
                     Else
                         com(i).cloRat = com(i).cloAmt / com(i).cloQty
                     End If
-                    p = p + 1
                 Else
 
                     com(i).purBag = 0
