@@ -150,7 +150,11 @@ Partial Public Class stock
                         else
                             arrCom(klm).Pqty= 0
                         end if
-		                arrCom(klm).millingPercent= format((mpr*100)/mpq,"0.000")
+		                If mpq = 0 Then
+		                    arrCom(klm).millingPercent = CDbl(RpercM.Text)
+		                Else
+		                    arrCom(klm).millingPercent= format((mpr*100)/mpq,"0.000")
+		                End If
                     Catch ex As Exception
                         ' If anything in this block fails, the milling percent typed in RpercM is
                         ' used instead.
