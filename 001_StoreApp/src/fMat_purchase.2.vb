@@ -351,6 +351,7 @@ Partial Public Class fMat_purchase
                     twei_1.Text = Format(tw, "0.000")
                     co.Text = rs1
                 Else
+                    delete_item.Visible = True
                     post_dg.DataSource = ds2
                 End If
 
