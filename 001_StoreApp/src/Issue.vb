@@ -542,12 +542,15 @@ Public Class Issue
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim a, b As Integer
+        Dim appExcel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim wbExcel As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim wsExcel As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim appExcel As New Microsoft.Office.Interop.Excel.Application()
-            Dim wbExcel As Microsoft.Office.Interop.Excel.Workbook = _
+            appExcel = New Microsoft.Office.Interop.Excel.Application()
+            wbExcel = _
             appExcel.Workbooks.Add(misValue)
-            Dim wsExcel = CType(wbExcel.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
+            wsExcel = CType(wbExcel.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
             For a = 0 To (dg1.ColumnCount - 1)
                 wsExcel.Cells(1, a + 1) = dg1.Columns(a).HeaderText
             Next
@@ -568,7 +571,7 @@ Public Class Issue
                 Next
             Next
             wsExcel.Cells.EntireColumn.AutoFit()
-            wsExcel.SaveAs("report.xls", misValue, misValue, misValue, misValue, _
+            wsExcel.SaveAs(IO.Path.GetFullPath("report.xls"), misValue, misValue, misValue, misValue, _
              misValue, misValue, misValue, misValue, misValue)
             wbExcel.Close(misValue, misValue, misValue)
             appExcel.Quit()
@@ -577,9 +580,21 @@ Public Class Issue
             releaseObject(appExcel)
             releaseObject(wbExcel)
             releaseObject(wsExcel)
+            appExcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If appExcel IsNot Nothing Then
+                Try
+                    If wbExcel IsNot Nothing Then wbExcel.Close(False)
+                    appExcel.Quit()
+                Catch
+                End Try
+                releaseObject(wsExcel)
+                releaseObject(wbExcel)
+                releaseObject(appExcel)
+            End If
         Finally
 
         End Try

@@ -258,7 +258,7 @@ Public Class IssueTests
                 Threading.Thread.Sleep(100)
                 waited += 1
             End While
-            Assert.Equal("report.xls", File.ReadAllText("excel-opened.txt").Trim())
+            Assert.Equal(Path.GetFullPath("report.xls"), File.ReadAllText("excel-opened.txt").Trim())
         End Using
     End Sub
 
