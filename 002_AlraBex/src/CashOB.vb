@@ -21,10 +21,10 @@ Public Class CashOB
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
-            Dim xlApp As Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
             Dim i As Integer
             Dim j As Integer
@@ -59,18 +59,29 @@ Public Class CashOB
                 Next
             Next
             xlWorkSheet1.Cells.EntireColumn.AutoFit()
-            xlWorkSheet1.SaveAs("report.xls")
+            xlWorkSheet1.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlApp.Quit()
             releaseObject(xlApp)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet1)
+            xlApp = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            If xlApp IsNot Nothing Then
+                Try
+                    If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+                    xlApp.Quit()
+                Catch
+                End Try
+                releaseObject(xlWorkSheet1)
+                releaseObject(xlWorkBook)
+                releaseObject(xlApp)
+            End If
         End Try
 
     End Sub
@@ -440,8 +451,14 @@ Public Class CashOB
                         st = "update LedgerPrint set OpenDate='" & ob2 & "',OpenDrCr='Cr',OpenDebit=" & opDrv & ",OpenCredit=0"
                     ElseIf opCrv = 0 And opDrv = 0 Then
                         st = "update LedgerPrint set OpenDate='" & ob2 & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                    Else
+                        st = "update LedgerPrint set OpenDate='" & ob2 & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                     End If
                     cmd = New OleDbCommand(st, cn)
+                    If opDrv <> 0 And opCrv <> 0 Then
+                        cmd.Parameters.AddWithValue("?", opDrv)
+                        cmd.Parameters.AddWithValue("?", opCrv)
+                    End If
                     cmd.ExecuteNonQuery()
                 End If
             Catch ex As Exception
