@@ -111,7 +111,7 @@ Public Class DebitNote
             cmd.Parameters.AddWithValue("?", rdat.Text)
             r = cmd.ExecuteNonQuery
         Catch ex As Exception
-            MsgBox(ex.ToString)
+            Throw
         Finally
         End Try
     End Sub
