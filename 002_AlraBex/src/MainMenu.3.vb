@@ -134,7 +134,7 @@ Partial Public Class MainMenu
 
                 Dst = New DataSet
                 ' stPrint holds the last query text; it is set again before the report form opens.
-                st = "select * from LedgerPrint order by cdate(vDate)"
+                st = "select * from LedgerPrint order by IIf(vDate='', Null, cdate(vDate))"
                 stPrint = st
                 adp = New OleDb.OleDbDataAdapter(st, cn)
                 r = adp.Fill(Dst, "INV")
