@@ -3,7 +3,7 @@ Partial Public Class PurchaseCMR
     Inherits System.Windows.Forms.Form
 
     Sub DisplayRepo(ByVal sss As String)
-        Dim amt, qty As Single
+        Dim amt, qty As Double
         st = sss
         adp = New OleDb.OleDbDataAdapter(st, cn)
         dsDepo = New DataSet
