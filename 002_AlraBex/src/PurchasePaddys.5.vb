@@ -23,6 +23,7 @@ Partial Public Class PurchasePaddys
                 rNo.Items.Add(ds1.Tables("cha").Rows(a).Item(0).ToString)
             Next
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -384,6 +385,7 @@ Partial Public Class PurchasePaddys
             End Try
             MsgBox(" Successfully Saved Data.")
         Catch ex As Exception
+            MsgBox(ex.ToString)
         Finally
             cn.Close()
         End Try
