@@ -124,18 +124,22 @@ Partial Public Class SaleOthersReport
                             oCredit = CDbl(ds2.Tables("cha").Rows(0).Item(8).ToString)
                             oDepo = CDbl(ds2.Tables("cha").Rows(0).Item(9).ToString)
 
-                            ' When both stored opening amounts are nonzero, none of these branches
-                            ' sets st, so the opening update built earlier from the pre-period
-                            ' totals is executed again.
+                            ' When both stored opening amounts are nonzero, both are written.
                             If oCredit = 0.0 And oDepo <> 0.0 Then
                                 st = "update LedgerPrint set OpenDate='" & str & "',OpenDrCr='Dr',OpenDebit=0,OpenCredit=" & oDepo
                             ElseIf oDepo = 0.0 And oCredit <> 0.0 Then
                                 st = "update LedgerPrint set OpenDate='" & str & "',OpenDrCr='Cr',OpenDebit=" & oCredit & ",OpenCredit=0"
                             ElseIf oDepo = 0.0 And oCredit = 0.0 Then
                                 st = "update LedgerPrint set OpenDate='" & str & "',OpenDrCr='',OpenDebit=0,OpenCredit=0"
+                            Else
+                                st = "update LedgerPrint set OpenDate='" & str & "',OpenDrCr='',OpenDebit=?,OpenCredit=?"
                             End If
 
                             cmd = New OleDbCommand(st, cn)
+                            If oCredit <> 0.0 And oDepo <> 0.0 Then
+                                cmd.Parameters.AddWithValue("?", oCredit)
+                                cmd.Parameters.AddWithValue("?", oDepo)
+                            End If
                             cmd.ExecuteNonQuery()
                         End If
 
