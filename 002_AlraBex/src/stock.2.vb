@@ -72,11 +72,14 @@ Partial Public Class stock
     Private Sub exp_excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim rowCounter As Integer
         Dim colCounter As Integer
+        Dim appExcel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim newBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim newSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim appExcel As New Microsoft.Office.Interop.Excel.Application
-            Dim newBook As Microsoft.Office.Interop.Excel.Workbook = appExcel.Workbooks.Add(misValue)
-            Dim newSheet As Microsoft.Office.Interop.Excel.Worksheet = newBook.Sheets("sheet1")
+            appExcel = New Microsoft.Office.Interop.Excel.Application
+            newBook = appExcel.Workbooks.Add(misValue)
+            newSheet = newBook.Sheets("sheet1")
 
 
             For colCounter = 0 To dg1.ColumnCount - 1
@@ -103,15 +106,27 @@ Partial Public Class stock
             Next
 
             newSheet.Cells.EntireColumn.AutoFit()
-            newSheet.SaveAs("report.xls")
+            newSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             newBook.Close()
             appExcel.Quit()
             releaseObject(appExcel)
             releaseObject(newBook)
             releaseObject(newSheet)
+            appExcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(ex.ToString)
+            If appExcel IsNot Nothing Then
+                Try
+                    If newBook IsNot Nothing Then newBook.Close(False)
+                    appExcel.Quit()
+                Catch
+                End Try
+                releaseObject(newSheet)
+                releaseObject(newBook)
+                releaseObject(appExcel)
+            End If
         End Try
     End Sub
 
