@@ -138,6 +138,12 @@ Public Class AlraBexMainMenuTests
             Assert.Equal({"Ravi Traders", "rec", "6000", "2000", "4000"}, {rows(1)("Buyer"), rows(1)("BrandName"), rows(1)("NetAmt"), rows(1)("LessAmt"), rows(1)("Amount")}.Select(Function(v) v.ToString()))
             Assert.All(rows.Cast(Of DataRow), Sub(r) Assert.Equal("Statement of Debit and Credit.", r("Remark")))
             Assert.Empty(h.Messages)
+            ' a buyer whose ledger has no entries yet: his row shows the opening alone
+            h.Execute("delete from L12")
+            h.Raise(m.Button69, "OnClick")
+            Assert.Empty(h.Messages)
+            rows = Report(h).Rows
+            Assert.Equal({"Ravi Traders", "1000"}, {rows(1)("Buyer"), rows(1)("Amount")}.Select(Function(v) v.ToString()))
         End Using
     End Sub
 

@@ -35,6 +35,12 @@ Public Class CashBookTests
             Assert.Equal({"2", "3"}, Column(t, "vNo"))
             Assert.Equal({"01-05-2025 To 31-05-2025", "Cash Book", "01-05-2025", "6000", "0", "7500"}, {"Period", "HeadLedger", "OpenDate", "OpenDebit", "OpenCredit", "CloseCredit"}.Select(Function(c) t.Rows(0)(c).ToString()))
             Assert.Empty(h.Messages)
+            ' two salary payments, only the second with its payee: that one is named after the payee
+            h.Execute("insert into L8 values(6,'16-05-2025','Cr','Salary, Wages, Bonus & Advance','Payment',0,500,'')")
+            h.Execute("insert into L8 values(7,'17-05-2025','Cr','Salary, Wages, Bonus & Advance','Payment',0,700,'')")
+            h.Execute("insert into BonusSalaryItem values(7,'17-05-2025','',700,'Mohan')")
+            h.Click(f.print)
+            Assert.Equal({"Electric Expenses", "Ravi Traders", "Salary, Wages, Bonus & Advance", "Mohan-Salary, Wages, Bonus & Advance"}, Column(Report(h), "Lname"))
         End Using
     End Sub
 

@@ -103,6 +103,14 @@ Public Class PLdisplayTests
             Assert.Equal({"0|Salary Exp|0|0|5000|-5000"}, Summary(h))
             h.Click(f.Button4)
             Assert.Equal({"0|Salary Exp|0|0|5000|-5000", "0|SBI - Salary Exp|0|1200|0|1200"}, Summary(h))
+            ' Rent (opening 1000) has entries in two banks and none in cash: its opening is counted once, with the first bank
+            h.Ledger(21, "Rent", "Indirect Expenses", openDebit:=1000)
+            h.Ledger(31, "UCO-C/A, 9", "Bank Accounts")
+            h.Execute("insert into BankMaster values(31,'UCO-C/A, 9','C/A','UCO','Main','9')")
+            Entry(h, 30, 5, "14-05-2025", "Rent", "Receipt Journal", 200, 0)
+            Entry(h, 31, 6, "15-05-2025", "Rent", "Receipt Journal", 300, 0)
+            h.Click(f.Button4)
+            Assert.Equal({"0|Salary Exp|0|0|5000|-5000", "0|SBI - Rent|1000|200|0|1200", "0|SBI - Salary Exp|0|1200|0|1200", "0|UCO - Rent|0|300|0|300"}, Summary(h))
         End Using
     End Sub
 

@@ -80,6 +80,14 @@ Public Class PurchaseCMRTests
             Assert.Contains("Seller is New One. At first Create its Ledger.", h.Messages)
             Assert.Empty(h.Rows("select * from CMRPaddyItem"))
             Assert.Empty(h.Rows("select * from L41"))
+            ' master saved, but the quantity box cleared: refused, the earlier amount is not saved
+            f.rBuy.Text = "Ram"
+            h.Click(f.saveMaster)
+            f.camt.Text = "67850.00" : f.totQ.Text = "" : f.crat.Text = "2300"
+            h.Click(f.bsave_1)
+            Assert.Contains("Wrong Data Input.", h.Messages)
+            Assert.Empty(h.Rows("select * from CMRPaddyItem"))
+            Assert.Empty(h.Rows("select * from L41"))
         End Using
     End Sub
 

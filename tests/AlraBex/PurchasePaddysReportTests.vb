@@ -134,6 +134,14 @@ Public Class PurchasePaddysReportTests
             Assert.Equal("Ramesh", t.Rows(0)("Buyer").ToString)
             Assert.Equal({"99250", "50000", "49250"}, {t.Rows(0)("NetAmt").ToString, t.Rows(0)("LessAmt").ToString, t.Rows(0)("Amount").ToString})
             Assert.Contains("Suresh invalid Ledger.", h.Messages)
+            ' a stored opening of 1000 Dr and 300 Cr dated 01-12 replaces the worked-out one (with the earlier 5000) and counts once
+            h.Execute("update Ledger set OpenDate='01-12-2026',OpenDebit=1000,OpenCredit=300 where Lname='Ramesh'")
+            h.Execute("insert into L12 values(5,'20-11-2026','Dr','Cash','Payment',5000,0,'')")
+            h.Messages.Clear()
+            h.Click(f.Button12)
+            t = Shown(h)
+            Assert.Equal({"99550", "51000", "48550"}, {t.Rows(0)("NetAmt").ToString, t.Rows(0)("LessAmt").ToString, t.Rows(0)("Amount").ToString})
+            Assert.Equal({"Suresh invalid Ledger."}, h.Messages)
         End Using
     End Sub
 

@@ -178,6 +178,15 @@ Public Class SaleOthersReportTests
             f.qt.Text = "5" : f.amt.Text = "15000" : f.CGSTamt.Text = "0" : f.net.Text = "15000" : f.TyNa.Text = "Gold"
             h.Click(f.bsave_1)
             Assert.Equal("25500", f.fAmt.Text)
+            ' then a bran line with an oil/FFA cut of 200 (net 10300): the total is the stored nets, the cut counted once
+            Choose(h, f.comm, "RICE_BRAN")
+            f.qt.Text = "5" : f.amt.Text = "10000" : f.CGSTamt.Text = "500" : f.foil.Text = "23.5" : f.ffa.Text = "6" : f.TyNa.Text = "Bran2"
+            h.Click(f.bsave_1)
+            Assert.Equal("35800", f.fAmt.Text)
+            ' leaving the rate makes the amount rate × quantity, fraction kept
+            f.rat.Text = "12.5" : f.qt.Text = "3.3"
+            h.Raise(f.rat, "OnLeave")
+            Assert.Equal("41.25", f.amt.Text)
         End Using
     End Sub
 

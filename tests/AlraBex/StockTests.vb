@@ -91,6 +91,8 @@ Public Class StockTests
             h.Click(f.Button4)
             row = Report(h, name).Rows.Cast(Of DataRow).Single()
             Assert.Equal("RICE_MOTA 100 75 8 167 Rice Stock 204", Cells(row, "Commodity", "Opening", "Received", "Sale", "Closing", "FromCommo", "ToCommo"))
+            ' the company sale's rate (3200 for 1 qty) and its 2 bags
+            Assert.Equal("3200.00 [B/g:2]", row("FromDate").ToString())
             h.Click(f.Button2)
             Assert.Equal({"RICE_MOTA 167", "SILKY_BRAN 52"}, Report(h, name).Rows.Cast(Of DataRow).Select(Function(r) Cells(r, "Commodity", "Closing")))
         End Using
