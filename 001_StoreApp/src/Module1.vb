@@ -33,9 +33,9 @@ Module Module1
     Public arr() As String
     Public w As String
     Public u(9), teen(9), t(9) As String
-    ' Character offset into the memo text, carried across PrintPage calls (SaleOthersReport.4).
+    ' Character offset into the memo text, carried across PrintPage calls (SaleOthersReport.MemoPrint).
     Public v As Integer
-    ' One row per rice of the cost-per-kg report (stock.8).
+    ' One row per rice of the cost-per-kg report (stock.RiceCost).
     Public arrCom() As RiceCost
     Public Structure RiceCost
         Dim Rna, Pna As String

@@ -1,5 +1,5 @@
 ' Designer part of the AlraBex MainMenu: the menu strip, the financial-year label l1 and the buttons
-' that Mainmenu.vb, MainMenu.2.vb and MainMenu.3.vb handle, in a plain grid of group boxes.
+' that Mainmenu.vb, MainMenu.PartyBalances.vb and MainMenu.DueStatements.vb handle, in a plain grid of group boxes.
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MainMenu
 

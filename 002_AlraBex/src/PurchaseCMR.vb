@@ -324,7 +324,7 @@ Partial Public Class PurchaseCMR
         dg1.DataMember = "cha"
     End Sub
 
-    ' LedgerId and VoucherSave stand once, Shared, in PurchasePaddysReport.3.vb; VoucherSave runs on this form's vno and rdat.
+    ' LedgerId and VoucherSave stand once, Shared, in PurchasePaddysReport.Vouchers.vb; VoucherSave runs on this form's vno and rdat.
     Function LedgerId(ByVal ln As String) As Integer
         Return PurchasePaddysReport.LedgerId(ln)
     End Function

@@ -1,4 +1,4 @@
-' Record structures of AlraBex: comm, a day of a stock register (PLdisplay.6, stock.3); DenaPauna,
+' Record structures of AlraBex: comm, a day of a stock register (PLdisplay.StockBalance, stock.PeriodicRegister); DenaPauna,
 ' a ledger name with its amount (CashBook).
 Friend Structure comm
     Dim sdat As String
