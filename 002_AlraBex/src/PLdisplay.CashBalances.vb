@@ -68,19 +68,19 @@ Partial Public Class PLdisplay
             coun = adp.Fill(ds11, "cha")
             Dim dbb, crr, balc As Double
             For jj As Integer = 0 To coun - 1
-                Dim namae As String = ds11.Tables("cha").Rows(jj).Item(0).ToString
+                Dim entryType As String = ds11.Tables("cha").Rows(jj).Item(0).ToString
                 ' Column 1 is sum(Debit) and goes to RecAmt. Column 2 is sum(Credit) and goes to
                 ' NetAmt. Debit 5000 and credit 1200 give a balance of 3800.
                 crr = ds11.Tables("cha").Rows(jj).Item(1).ToString
                 dbb = ds11.Tables("cha").Rows(jj).Item(2).ToString
                 balc = crr - dbb
-                If namae = "Receipt" Then
+                If entryType = "Receipt" Then
                     st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0','Cash Received'," & crr & "," & dbb & "," & balc & ",1)"
-                ElseIf namae = "Payment" Then
+                ElseIf entryType = "Payment" Then
                     st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0','Cash Payment'," & crr & "," & dbb & "," & balc & ",2)"
-                ElseIf namae = "Sale" Then
+                ElseIf entryType = "Sale" Then
                     st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0','Cash Sale'," & crr & "," & dbb & "," & balc & ",3)"
-                ElseIf namae = "Purchase" Then
+                ElseIf entryType = "Purchase" Then
                     st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0','Cash Purchase'," & crr & "," & dbb & "," & balc & ",4)"
                 Else
                     st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0','Cash Others'," & crr & "," & dbb & "," & balc & ",5)"
@@ -162,17 +162,17 @@ Partial Public Class PLdisplay
                 coun1 = adp.Fill(ds11, "cha")
                 Dim dbb, crr, balc As Double
                 For jj As Integer = 0 To coun1 - 1
-                    Dim namae As String = ds11.Tables("cha").Rows(jj).Item(0).ToString
+                    Dim entryType As String = ds11.Tables("cha").Rows(jj).Item(0).ToString
                     crr = ds11.Tables("cha").Rows(jj).Item(1).ToString
                     dbb = ds11.Tables("cha").Rows(jj).Item(2).ToString
                     balc = crr - dbb
                     Dim buyer As String
                     ' Only "Receipt Journal" and "Payment Journal" get their own rows. Every other
                     ' vType goes to code 9.
-                    If namae = "Receipt Journal" Then
+                    If entryType = "Receipt Journal" Then
                         st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0',?," & crr & "," & dbb & "," & balc & ",7)"
                         buyer = bbranch & "- Received"
-                    ElseIf namae = "Payment Journal" Then
+                    ElseIf entryType = "Payment Journal" Then
                         st = "insert into DueRecePrint(OverdueDay, Buyer, RecAmt, NetAmt, PendingAmt, Invoice) values('0',?," & crr & "," & dbb & "," & balc & ",8)"
                         buyer = bbranch & "- Payment"
 

@@ -242,7 +242,7 @@ Partial Public Class PLdisplay
                 Dim db, cb As Double
                 db = 0
                 cb = 0
-                Dim random As Integer
+                Dim rowIndex As Integer
                 Dim ds2 As DataSet = New DataSet
                 Try
 
@@ -250,12 +250,12 @@ Partial Public Class PLdisplay
                     st = "SELECT * from L" & lId
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(ds2, "INV")
-                    For random = 0 To r - 1
+                    For rowIndex = 0 To r - 1
 
                         ' Val turns non-numeric text into 0, so bad entry amounts count as
                         ' nothing.
-                        db = db + Val(ds2.Tables("INV").Rows(random).Item(5).ToString)
-                        cb = cb + Val(ds2.Tables("INV").Rows(random).Item(6).ToString)
+                        db = db + Val(ds2.Tables("INV").Rows(rowIndex).Item(5).ToString)
+                        cb = cb + Val(ds2.Tables("INV").Rows(rowIndex).Item(6).ToString)
                     Next
                 Catch ex As Exception
                     GoTo ko
@@ -324,17 +324,17 @@ ko:
                 Dim db, cb As Double
                 db = 0
                 cb = 0
-                Dim random As Integer
+                Dim rowIndex As Integer
                 Dim ds2 As DataSet = New DataSet
                 Try
 
                     st = "SELECT * from L" & lId
                     adp = New OleDbDataAdapter(st, cn)
                     r = adp.Fill(ds2, "INV")
-                    For random = 0 To r - 1
+                    For rowIndex = 0 To r - 1
 
-                        db = db + Val(ds2.Tables("INV").Rows(random).Item(5).ToString)
-                        cb = cb + Val(ds2.Tables("INV").Rows(random).Item(6).ToString)
+                        db = db + Val(ds2.Tables("INV").Rows(rowIndex).Item(5).ToString)
+                        cb = cb + Val(ds2.Tables("INV").Rows(rowIndex).Item(6).ToString)
                     Next
                 Catch ex As Exception
                     GoTo ko
