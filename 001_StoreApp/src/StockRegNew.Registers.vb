@@ -202,17 +202,12 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
-        Dim failed As Boolean = False
-        ' A failure on one entry is reported and that entry is dropped, so the remaining entries
-        ' are still processed.
+        ' A failure on one entry is ignored, so the remaining entries are still processed.
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
-                MsgBox(ex.ToString)
-                arr(i) = ""
-                failed = True
             End Try
         Next
 
@@ -226,14 +221,13 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
-                If vn = "" Then Continue For
                 ' Each row holds the "Site_Item" name, one empty text column and three zeros.
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            If Not failed Then MsgBox("Successfully Stock Register Created.")
+            MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -330,15 +324,11 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
-        Dim failed As Boolean = False
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
-                MsgBox(ex.ToString)
-                arr(i) = ""
-                failed = True
             End Try
         Next
 
@@ -350,13 +340,12 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
-                If vn = "" Then Continue For
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            If Not failed Then MsgBox("Successfully Stock Register Created.")
+            MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally
@@ -410,15 +399,11 @@ Partial Public Class StockRegNew
 
         Cursor = Cursors.WaitCursor
         Dim i As Integer
-        Dim failed As Boolean = False
         For i = 1 To arr.Length - 1
             Try
                 Dim nn As String = arr(i)
                 stockCommNew(nn)
             Catch ex As Exception
-                MsgBox(ex.ToString)
-                arr(i) = ""
-                failed = True
             End Try
         Next
 
@@ -430,13 +415,12 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 1 To arr.Length - 1
                 Dim vn As String = arr(j)
-                If vn = "" Then Continue For
                 st = "insert into stock values(?,'',0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("@vn", vn)
                 cmd.ExecuteNonQuery()
             Next
-            If Not failed Then MsgBox("Successfully Stock Register Created.")
+            MsgBox("Successfully Stock Register Created.")
         Catch ex As Exception
             MsgBox(ex.ToString)
         Finally

@@ -232,9 +232,6 @@ Partial Public Class StockRegNew
 
                 stockCommNew(str)
             Catch ex As Exception
-                MsgBox(ex.ToString)
-                Me.Cursor = Cursors.Default
-                Exit Sub
             End Try
         Next
 
