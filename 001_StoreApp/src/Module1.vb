@@ -80,4 +80,10 @@ Module Module1
         teen = {"", "Eleven", "Twelve", "Thirteen", "Fourteen", "Fifteen", "Sixteen", "Seventeen", "Eighteen", "Nineteen"}
         t = {"", "Ten", "Twenty", "Thirty", "Forty", "Fifty", "Sixty", "Seventy", "Eighty", "Ninety"}
     End Sub
+
+    ' A sum read back from the database: an all-null sum (DBNull or empty) counts as 0.
+    Public Function sum_value(ByVal value As Object) As Double
+        If IsDBNull(value) OrElse value.ToString = "" Then Return 0
+        Return CDbl(value.ToString)
+    End Function
 End Module

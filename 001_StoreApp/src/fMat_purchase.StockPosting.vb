@@ -128,11 +128,6 @@ Partial Public Class fMat_purchase
         End Try
     End Sub
 
-    Private Function sum_value(ByVal v As Object) As Double
-        If IsDBNull(v) OrElse v.ToString = "" Then Return 0
-        Return CDbl(v.ToString)
-    End Function
-
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         ' Zero means nothing from this posting reached stock, so leaving discards it. The user may
         ' cancel and stay on the form.

@@ -56,9 +56,8 @@ Partial Public Class PLdisplay
 
             For i = 0 To r - 1
                 lName = ds.Tables("cha").Rows(i).Item(0).ToString
-                ' An all-null sum comes back as DBNull and is taken as 0.
-                debit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(1)), 0, CDbl(ds.Tables("cha").Rows(i).Item(1).ToString))
-                credit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(2)), 0, CDbl(ds.Tables("cha").Rows(i).Item(2).ToString))
+                debit = sum_value(ds.Tables("cha").Rows(i).Item(1))
+                credit = sum_value(ds.Tables("cha").Rows(i).Item(2))
                 opening = debit - credit
 
                 lid = LedgerId(lName)
@@ -129,8 +128,8 @@ Partial Public Class PLdisplay
                     i = adp.Fill(ds, "cha")
                     For j = 0 To i - 1
                         lName = ds.Tables("cha").Rows(j).Item(0).ToString
-                        debit = If(IsDBNull(ds.Tables("cha").Rows(j).Item(1)), 0, CDbl(ds.Tables("cha").Rows(j).Item(1).ToString))
-                        credit = If(IsDBNull(ds.Tables("cha").Rows(j).Item(2)), 0, CDbl(ds.Tables("cha").Rows(j).Item(2).ToString))
+                        debit = sum_value(ds.Tables("cha").Rows(j).Item(1))
+                        credit = sum_value(ds.Tables("cha").Rows(j).Item(2))
                         opening = debit - credit
                         pendingAmt = 0
 
@@ -247,8 +246,8 @@ Partial Public Class PLdisplay
 
             For i = 0 To r - 1
                 lName = ds.Tables("cha").Rows(i).Item(0).ToString
-                debit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(1)), 0, CDbl(ds.Tables("cha").Rows(i).Item(1).ToString))
-                credit = If(IsDBNull(ds.Tables("cha").Rows(i).Item(2)), 0, CDbl(ds.Tables("cha").Rows(i).Item(2).ToString))
+                debit = sum_value(ds.Tables("cha").Rows(i).Item(1))
+                credit = sum_value(ds.Tables("cha").Rows(i).Item(2))
                 opening = debit - credit
 
                 lid = LedgerId(lName)
