@@ -585,16 +585,7 @@ Public Class Issue
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
             MsgBox(ex.ToString)
-            If appExcel IsNot Nothing Then
-                Try
-                    If wbExcel IsNot Nothing Then wbExcel.Close(False)
-                    appExcel.Quit()
-                Catch
-                End Try
-                releaseObject(wsExcel)
-                releaseObject(wbExcel)
-                releaseObject(appExcel)
-            End If
+            QuitExcel(appExcel, wbExcel, wsExcel)
         Finally
 
         End Try

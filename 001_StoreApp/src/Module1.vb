@@ -81,6 +81,24 @@ Module Module1
         t = {"", "Ten", "Twenty", "Thirty", "Forty", "Fifty", "Sixty", "Seventy", "Eighty", "Ninety"}
     End Sub
 
+    ' After a failed Excel export: the book is closed unsaved, Excel quits and the three objects
+    ' are released. Nothing is done when Excel was never started.
+    Public Sub QuitExcel(ByVal app As Object, ByVal book As Object, ByVal sheet As Object)
+        If app Is Nothing Then Exit Sub
+        Try
+            If book IsNot Nothing Then book.Close(False)
+            app.Quit()
+        Catch
+        End Try
+        For Each obj As Object In {sheet, book, app}
+            Try
+                System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+            Catch
+            End Try
+        Next
+        GC.Collect()
+    End Sub
+
     ' A sum read back from the database: an all-null sum (DBNull or empty) counts as 0.
     Public Function sum_value(ByVal value As Object) As Double
         If IsDBNull(value) OrElse value.ToString = "" Then Return 0

@@ -338,16 +338,7 @@ Public Class Shortage
             Process.Start("excel.Exe", """" + rptPath + """")
 
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                Try
-                    If oBook IsNot Nothing Then oBook.Close(False)
-                    oExcel.Quit()
-                Catch
-                End Try
-                releaseObject(oSheet)
-                releaseObject(oBook)
-                releaseObject(oExcel)
-            End If
+            QuitExcel(oExcel, oBook, oSheet)
             MsgBox(" Export Error" + System.Environment.NewLine + ex.ToString)
         End Try
     End Sub

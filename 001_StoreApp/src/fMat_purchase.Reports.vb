@@ -353,16 +353,7 @@ Partial Public Class fMat_purchase
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.ToString)
-            If xlApp IsNot Nothing Then
-                Try
-                    If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
-                    xlApp.Quit()
-                Catch
-                End Try
-                releaseObject(xlWorkSheet)
-                releaseObject(xlWorkBook)
-                releaseObject(xlApp)
-            End If
+            QuitExcel(xlApp, xlWorkBook, xlWorkSheet)
         Finally
             Me.Cursor = Cursors.Default
         End Try

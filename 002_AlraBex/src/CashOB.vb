@@ -72,16 +72,7 @@ Public Class CashOB
 
         Catch ex As Exception
             MsgBox(ex.ToString)
-            If xlApp IsNot Nothing Then
-                Try
-                    If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
-                    xlApp.Quit()
-                Catch
-                End Try
-                releaseObject(xlWorkSheet1)
-                releaseObject(xlWorkBook)
-                releaseObject(xlApp)
-            End If
+            QuitExcel(xlApp, xlWorkBook, xlWorkSheet1)
         End Try
 
     End Sub

@@ -117,16 +117,7 @@ Partial Public Class stock
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
             MsgBox(ex.ToString)
-            If appExcel IsNot Nothing Then
-                Try
-                    If newBook IsNot Nothing Then newBook.Close(False)
-                    appExcel.Quit()
-                Catch
-                End Try
-                releaseObject(newSheet)
-                releaseObject(newBook)
-                releaseObject(appExcel)
-            End If
+            QuitExcel(appExcel, newBook, newSheet)
         End Try
     End Sub
 
