@@ -350,7 +350,6 @@ Partial Public Class fMat_purchase
             xlApp = Nothing
             MsgBox("You can find the file report1.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report1.xls") & """")
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             MsgBox(ex.ToString)
             QuitExcel(xlApp, xlWorkBook, xlWorkSheet)
