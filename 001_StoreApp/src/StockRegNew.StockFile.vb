@@ -20,19 +20,21 @@ Partial Public Class StockRegNew
             opBags = CDbl(ds1.Tables("cha").Rows(0).Item(2).ToString)
         End If
         Dim ii As Integer
+        ' The register's name comes from the site and item names, so it is quoted to keep spaces in it.
+        Dim stockTable As String = New OleDbCommandBuilder().QuoteIdentifier("Stock" & lnam & "_" & lchh, cn)
 
         Me.Cursor = Cursors.WaitCursor
 
         Try
-            st = "CREATE TABLE Stock" & lnam & "_" & lchh & "(SDate text primary key,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number,IssBag number,IssQty number,IssRat number,IssAmt number)"
+            st = "CREATE TABLE " & stockTable & "(SDate text primary key,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number,IssBag number,IssQty number,IssRat number,IssAmt number)"
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-            st = "delete from Stock" & lnam & "_" & lchh
+            st = "delete from " & stockTable
             cmd = New OleDbCommand(st, cn)
             cmd.ExecuteNonQuery()
         End Try
-        st = "insert into Stock" & lnam & "_" & lchh & " values('" & startDat & "'," & ocqty & "," & opBags & "," & oprat & "," & (oprat * opBags) & ",0,0,0,0,0,0,0,0)"
+        st = "insert into " & stockTable & " values('" & startDat & "'," & ocqty & "," & opBags & "," & oprat & "," & (oprat * opBags) & ",0,0,0,0,0,0,0,0)"
         cmd = New OleDbCommand(st, cn)
         ii = cmd.ExecuteNonQuery()
 
@@ -60,11 +62,11 @@ Partial Public Class StockRegNew
             Dim ocbag As String
             Billam = 0
             ocbag = 0
-            st = "Update Stock" & lnam & "_" & lchh & " set PurQty=PurQty+" & BillQty & ",PurAmt=PurAmt+" & (BillQty) & " where  SDate='" & rdt & "'"
+            st = "Update " & stockTable & " set PurQty=PurQty+" & BillQty & ",PurAmt=PurAmt+" & (BillQty) & " where  SDate='" & rdt & "'"
             cmd = New OleDbCommand(st, cn)
             ii = cmd.ExecuteNonQuery
             If ii = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & rdt & "',0,0,0,0," & 0 & "," & BillQty & "," & 0 & "," & BillQty & ",0,0,0,0)"
+                st = "insert into " & stockTable & " values('" & rdt & "',0,0,0,0," & 0 & "," & BillQty & "," & 0 & "," & BillQty & ",0,0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             End If
@@ -85,11 +87,11 @@ Partial Public Class StockRegNew
             rdt = ds3.Tables("cha").Rows(i).Item(1).ToString
             BillQty = 0
             Billam = 0
-            st = "Update Stock" & lnam & "_" & lchh & " set PurQty=PurQty+" & rdt & ",PurRat=PurRat+" & rdt & " where  SDate='" & dt & "'"
+            st = "Update " & stockTable & " set PurQty=PurQty+" & rdt & ",PurRat=PurRat+" & rdt & " where  SDate='" & dt & "'"
             cmd = New OleDbCommand(st, cn)
             ii = cmd.ExecuteNonQuery
             If ii = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & dt & "',0,0,0,0," & 0 & "," & rdt & "," & rdt & "," & 0 & ",0,0,0,0)"
+                st = "insert into " & stockTable & " values('" & dt & "',0,0,0,0," & 0 & "," & rdt & "," & rdt & "," & 0 & ",0,0,0,0)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             End If
@@ -109,11 +111,11 @@ Partial Public Class StockRegNew
             totQyt = 0
             rdt = 0
             rdt = ds2.Tables("cha").Rows(i).Item(1).ToString
-            st = "Update Stock" & lnam & "_" & lchh & " set IssQty=IssQty+" & rdt & ",IssAmt=IssAmt+" & rdt & " where  SDate='" & dt & "'"
+            st = "Update " & stockTable & " set IssQty=IssQty+" & rdt & ",IssAmt=IssAmt+" & rdt & " where  SDate='" & dt & "'"
             cmd = New OleDbCommand(st, cn)
             ii = cmd.ExecuteNonQuery
             If ii = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & dt & "',0,0,0,0,0,0,0,0," & 0 & "," & rdt & "," & 0 & "," & rdt & ")"
+                st = "insert into " & stockTable & " values('" & dt & "',0,0,0,0,0,0,0,0," & 0 & "," & rdt & "," & 0 & "," & rdt & ")"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             End If
@@ -134,11 +136,11 @@ Partial Public Class StockRegNew
             itmnam = ds3.Tables("cha").Rows(i).Item(1).ToString
             BillQty = 0
             Billam = 0
-            st = "Update Stock" & lnam & "_" & lchh & " set IssQty=IssQty+" & itmnam & ",IssRat=IssRat+" & itmnam & " where  SDate='" & rdt & "'"
+            st = "Update " & stockTable & " set IssQty=IssQty+" & itmnam & ",IssRat=IssRat+" & itmnam & " where  SDate='" & rdt & "'"
             cmd = New OleDbCommand(st, cn)
             ii = cmd.ExecuteNonQuery
             If ii = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & rdt & "',0,0,0,0,0,0,0,0," & 0 & "," & itmnam & "," & itmnam & "," & 0 & ")"
+                st = "insert into " & stockTable & " values('" & rdt & "',0,0,0,0,0,0,0,0," & 0 & "," & itmnam & "," & itmnam & "," & 0 & ")"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             End If
@@ -159,11 +161,11 @@ Partial Public Class StockRegNew
             itmnam = ds3.Tables("cha").Rows(i).Item(1).ToString
             BillQty = 0
             Billam = 0
-            st = "Update Stock" & lnam & "_" & lchh & " set IssBag=IssBag+" & itmnam & ",IssQty=IssQty+" & itmnam & " where  SDate='" & rdt & "'"
+            st = "Update " & stockTable & " set IssBag=IssBag+" & itmnam & ",IssQty=IssQty+" & itmnam & " where  SDate='" & rdt & "'"
             cmd = New OleDbCommand(st, cn)
             ii = cmd.ExecuteNonQuery
             If ii = 0 Then
-                st = "insert into Stock" & lnam & "_" & lchh & " values('" & rdt & "',0,0,0,0,0,0,0,0," & (itmnam) & "," & itmnam & "," & 0 & "," & 0 & ")"
+                st = "insert into " & stockTable & " values('" & rdt & "',0,0,0,0,0,0,0,0," & (itmnam) & "," & itmnam & "," & 0 & "," & 0 & ")"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
             End If

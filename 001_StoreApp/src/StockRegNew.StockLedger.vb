@@ -13,21 +13,21 @@ Partial Public Class StockRegNew
                 Try
                     ' If the table already exists, the CREATE fails and the catch empties it
                     ' instead, so each run starts from an empty ledger table.
-                    st = "CREATE TABLE Stock" + chh + "Temp (SDate text ,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number," + _
+                    st = "CREATE TABLE " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn) + " (SDate text ,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number," + _
                             "IssBag number,IssQty number,IssRat number,IssAmt number,CloBag number,CloQty number,CloRat number,CloAmt number)"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
-                    st = "delete from Stock" + chh + "Temp"
+                    st = "delete from " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn)
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 End Try
 
                 If startDat = "" Then
-                    st = "select * from stock" + chh + " order by CDate(SDate)"
+                    st = "select * from " + New OleDbCommandBuilder().QuoteIdentifier("stock" + chh, cn) + " order by CDate(SDate)"
                 Else
-                    st = "select * from stock" + chh + " where CDate(SDate)<=CDate(?)   order by CDate(SDate)"
+                    st = "select * from " + New OleDbCommandBuilder().QuoteIdentifier("stock" + chh, cn) + " where CDate(SDate)<=CDate(?)   order by CDate(SDate)"
                 End If
                 adp = New OleDbDataAdapter(st, cn)
                 ' The upper bound is dp.Text. The register holds only its own pair's rows, from that
@@ -176,7 +176,7 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 0 To nod - 1
                 Try
-                    st = "insert into Stock" + chh + "Temp " _
+                    st = "insert into " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn) + " " _
                         + "values(" _
                         + "?," _
                         + commNew(j).opeBag.ToString + "," _
@@ -227,7 +227,7 @@ Partial Public Class StockRegNew
                     Dim str1 As String = arr(j)
                     ' Reads the per-item ledger table named Stock<item>Temp, limited to the chosen
                     ' range.
-                    st = "select * from Stock" + str1 + "Temp where CDate(SDate) between CDate(?) and CDate(?) order by CDate(SDate)"
+                    st = "select * from " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + str1 + "Temp", cn) + " where CDate(SDate) between CDate(?) and CDate(?) order by CDate(SDate)"
                     adp = New OleDbDataAdapter(st, cn)
                     adp.SelectCommand.Parameters.AddWithValue("?", dp1.Text)
                     adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)

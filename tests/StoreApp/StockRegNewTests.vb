@@ -62,6 +62,13 @@ Public Class StockRegNewTests
             ' North opens on 01-04 although South (the last pair) opens on 10-04.
             Assert.Equal(100.0, Closing(h, "North_Cement"))
             Assert.Equal(55.0, Closing(h, "South_Cement"))
+            ' An item name with a space makes a register of its own too.
+            h.Execute("insert into CommoLocation values('North','Red Bricks',40,'01-04-2026','Nos')")
+            f.cnam.Text = "Red Bricks"
+            h.Messages.Clear()
+            h.Click(f.StockItemBased)
+            Assert.Equal({"Successfully Stock Register Created."}, h.Messages)
+            Assert.Equal(40.0, CDbl(h.Query("select CloQty from [StockNorth_Red BricksTemp] where SDate='30-04-2026'").Rows(0)(0)))
         End Using
     End Sub
 
