@@ -81,15 +81,18 @@ Public Class CashOB
     ''' CashOB is emptied before the insert, so it holds one row, the latest save.
     ''' </summary>
     Private Sub save1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save1.Click
+        Dim tr As OleDbTransaction = Nothing
         Try
             ' cn is shared across the form. Each handler that opens it closes it again in Finally.
             If cn.State = ConnectionState.Closed Then cn.Open()
+            ' The delete and the insert stand or fall together, so a refused insert keeps the saved row.
+            tr = cn.BeginTransaction()
             st = "delete from CashOB"
-            cmd = New OleDbCommand(st, cn)
+            cmd = New OleDbCommand(st, cn, tr)
             cmd.ExecuteNonQuery()
 
             st = "insert into CashOB values(?,?,?,?,?)"
-            cmd = New OleDbCommand(st, cn)
+            cmd = New OleDbCommand(st, cn, tr)
             ' OLE DB binds ? placeholders by position, not by name. These five have to stay in
             ' CashOB's column order: date, mill Dr, mill Cr, second-unit Dr, second-unit Cr.
             cmd.Parameters.AddWithValue("@OpenDate", OBdat.Text)
@@ -98,8 +101,10 @@ Public Class CashOB
             cmd.Parameters.AddWithValue("@opDrM", opDrM.Text)
             cmd.Parameters.AddWithValue("@opCrM", opCrM.Text)
             cmd.ExecuteNonQuery()
+            tr.Commit()
             MsgBox("Save Successfully.")
         Catch ex As Exception
+            If tr IsNot Nothing AndAlso tr.Connection IsNot Nothing Then tr.Rollback()
             MsgBox(ex.ToString)
         Finally
             cn.Close()
