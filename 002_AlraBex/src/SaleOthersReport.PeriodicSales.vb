@@ -21,14 +21,15 @@ Partial Public Class SaleOthersReport
             cmd.Parameters.AddWithValue("?", crem.Text)
             cmd.Parameters.AddWithValue("?", cNo.Text)
             cmd.ExecuteNonQuery()
-            ' Every SaleItem row of the challan gets the same GST rate, GST amount and NetAmt, and
-            ' that NetAmt is the whole challan's net.
-            st = "update  SaleItem  set GSTRate=?,GSTAmt=?,NetAmt=? where Challan=?"
+            ' The GST rate, GST amount and NetAmt on screen are the shown item's, so only that
+            ' commodity's SaleItem rows of the challan get them.
+            st = "update  SaleItem  set GSTRate=?,GSTAmt=?,NetAmt=? where Challan=? and Commodity=?"
             cmd = New OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CGSTrat.Text)
             cmd.Parameters.AddWithValue("?", CGSTamt.Text)
             cmd.Parameters.AddWithValue("?", net.Text)
             cmd.Parameters.AddWithValue("?", cNo.Text)
+            cmd.Parameters.AddWithValue("?", comm.Text)
             cmd.ExecuteNonQuery()
             ' This recomputes net only after both updates have run, so the NetAmount and NetAmt
             ' just saved hold the net shown before the click, not this result.

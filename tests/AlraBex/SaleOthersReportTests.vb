@@ -203,6 +203,10 @@ Public Class SaleOthersReportTests
             Assert.Contains(" Successfully Commodity Updated.", h.Messages)
             Assert.Equal({"23.5", "6", "0", "0", "200", "10300"}, h.Query("select Oil,FFA,OilPrem,OilRebate,FFARebate,NetAmount from SaleMaster where Challan=2").Rows(0).ItemArray.Select(Function(x) x.ToString))
             Assert.Equal({"5", "500", "10300"}, h.Query("select GSTRate,GSTAmt,NetAmt from SaleItem where Challan=2").Rows(0).ItemArray.Select(Function(x) x.ToString))
+            ' With a second item on the challan, an update leaves that item's figures alone.
+            h.Execute("insert into SaleItem values(2,'RICE_BOLD',1,50,0.5,3000,1500,0,0,0,0,1500,'Gold')")
+            h.Click(f.UpdateBran)
+            Assert.Equal({"0", "0", "1500"}, h.Query("select GSTRate,GSTAmt,NetAmt from SaleItem where Challan=2 and Commodity='RICE_BOLD'").Rows(0).ItemArray.Select(Function(x) x.ToString))
         End Using
     End Sub
 
