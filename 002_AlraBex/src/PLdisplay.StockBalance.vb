@@ -75,7 +75,7 @@ Partial Public Class PLdisplay
 
         For j = 0 To X - 1
             ' A failure for one commodity, such as a missing stock table or a non-numeric field,
-            ' skips the rest of that commodity without any message and continues with the next.
+            ' skips the rest of that commodity with a message and continues with the next.
             Try
                 PP = ds1.Tables("cha").Rows(j).Item(0).ToString
                 ' Opening value is rate times opening quantity, summed over every commodity in the
@@ -138,7 +138,7 @@ Partial Public Class PLdisplay
                     End If
                 End If
             Catch ex As Exception
-
+                MsgBox(PP + " Closing Stock Not Valued." + Environment.NewLine + ex.ToString)
             End Try
         Next
 

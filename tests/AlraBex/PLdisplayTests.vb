@@ -50,6 +50,10 @@ Public Class PLdisplayTests
             h.Click(f.weerepo)
             Assert.IsType(Of PL)(Report(h, 1))
             Assert.Equal("10000", Report(h, 1).Table.Rows(0)("PurPadAmt").ToString())
+            ' A paddy whose stock register was never made is not valued, and the statement says so.
+            h.Execute("insert into Commo values('PADDY_A',2000,10,'01-04-2025',0)")
+            h.Click(f.Button2)
+            Assert.Contains(h.Messages, Function(m) m.StartsWith("PADDY_A Closing Stock Not Valued."))
         End Using
     End Sub
 
