@@ -5,29 +5,34 @@ Partial Public Class StockRegNew
     Sub stockCommNew(ByVal chh As String)
         Try
             Dim dstock As New DataSet
+            Dim registerTable, tempTable As String
 
             Try
                 ' Any failure inside this block, including a failed open, is reported as a missing
                 ' opening balance and ends the method. The Finally still closes the connection.
                 If cn.State = ConnectionState.Closed Then cn.Open()
+                ' The register and its ledger are named from the site and item, so the names are
+                ' quoted to keep spaces in them.
+                registerTable = New OleDbCommandBuilder().QuoteIdentifier("stock" + chh, cn)
+                tempTable = New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn)
                 Try
                     ' If the table already exists, the CREATE fails and the catch empties it
                     ' instead, so each run starts from an empty ledger table.
-                    st = "CREATE TABLE " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn) + " (SDate text ,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number," + _
+                    st = "CREATE TABLE " + tempTable + " (SDate text ,OpeBag number,OpeQty number,OpeRat number,OpeAmt number,PurBag number,PurQty number,PurRat number,PurAmt number," + _
                             "IssBag number,IssQty number,IssRat number,IssAmt number,CloBag number,CloQty number,CloRat number,CloAmt number)"
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
 
                 Catch ex As Exception
-                    st = "delete from " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn)
+                    st = "delete from " + tempTable
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 End Try
 
                 If startDat = "" Then
-                    st = "select * from " + New OleDbCommandBuilder().QuoteIdentifier("stock" + chh, cn) + " order by CDate(SDate)"
+                    st = "select * from " + registerTable + " order by CDate(SDate)"
                 Else
-                    st = "select * from " + New OleDbCommandBuilder().QuoteIdentifier("stock" + chh, cn) + " where CDate(SDate)<=CDate(?)   order by CDate(SDate)"
+                    st = "select * from " + registerTable + " where CDate(SDate)<=CDate(?)   order by CDate(SDate)"
                 End If
                 adp = New OleDbDataAdapter(st, cn)
                 ' The upper bound is dp.Text. The register holds only its own pair's rows, from that
@@ -176,7 +181,7 @@ Partial Public Class StockRegNew
             Dim j As Integer
             For j = 0 To nod - 1
                 Try
-                    st = "insert into " + New OleDbCommandBuilder().QuoteIdentifier("Stock" + chh + "Temp", cn) + " " _
+                    st = "insert into " + tempTable + " " _
                         + "values(" _
                         + "?," _
                         + commNew(j).opeBag.ToString + "," _
